@@ -1,0 +1,348 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()>
+Partial Class frmEmbroiderySettings
+    Inherits DevExpress.XtraEditors.XtraForm
+
+    'Form overrides dispose to clean up the component list.
+    <System.Diagnostics.DebuggerNonUserCode()>
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        If disposing AndAlso components IsNot Nothing Then
+            components.Dispose()
+        End If
+        MyBase.Dispose(disposing)
+    End Sub
+
+    'Required by the Windows Form Designer
+    Private components As System.ComponentModel.IContainer
+
+    'NOTE: The following procedure is required by the Windows Form Designer
+    'It can be modified using the Windows Form Designer.  
+    'Do not modify it using the code editor.
+    <System.Diagnostics.DebuggerStepThrough()>
+    Private Sub InitializeComponent()
+        Me.components = New System.ComponentModel.Container()
+        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(frmEmbroiderySettings))
+        Me.imgList = New System.Windows.Forms.ImageList(Me.components)
+        Me.GroupControl1 = New DevExpress.XtraEditors.GroupControl()
+        Me.XtraScrollableControl1 = New DevExpress.XtraEditors.XtraScrollableControl()
+        Me.chkSet14 = New DevExpress.XtraEditors.CheckEdit()
+        Me.chkSet13 = New DevExpress.XtraEditors.CheckEdit()
+        Me.chkSet1 = New DevExpress.XtraEditors.CheckEdit()
+        Me.chkSet8 = New DevExpress.XtraEditors.CheckEdit()
+        Me.chkSet7 = New DevExpress.XtraEditors.CheckEdit()
+        Me.chkSet6 = New DevExpress.XtraEditors.CheckEdit()
+        Me.chkSet5 = New DevExpress.XtraEditors.CheckEdit()
+        Me.chkSet12 = New DevExpress.XtraEditors.CheckEdit()
+        Me.chkSet4 = New DevExpress.XtraEditors.CheckEdit()
+        Me.chkSet3 = New DevExpress.XtraEditors.CheckEdit()
+        Me.chkSet10 = New DevExpress.XtraEditors.CheckEdit()
+        Me.chkSet2 = New DevExpress.XtraEditors.CheckEdit()
+        Me.chkSet9 = New DevExpress.XtraEditors.CheckEdit()
+        Me.chkSet11 = New DevExpress.XtraEditors.CheckEdit()
+        Me.btnCancel = New DevExpress.XtraEditors.SimpleButton()
+        Me.btnSave = New DevExpress.XtraEditors.SimpleButton()
+        CType(Me.GroupControl1, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.GroupControl1.SuspendLayout()
+        Me.XtraScrollableControl1.SuspendLayout()
+        CType(Me.chkSet14.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.chkSet13.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.chkSet1.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.chkSet8.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.chkSet7.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.chkSet6.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.chkSet5.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.chkSet12.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.chkSet4.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.chkSet3.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.chkSet10.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.chkSet2.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.chkSet9.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.chkSet11.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.SuspendLayout()
+        '
+        'imgList
+        '
+        Me.imgList.ImageStream = CType(resources.GetObject("imgList.ImageStream"), System.Windows.Forms.ImageListStreamer)
+        Me.imgList.TransparentColor = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(0, Byte), Integer), CType(CType(255, Byte), Integer))
+        Me.imgList.Images.SetKeyName(0, "")
+        Me.imgList.Images.SetKeyName(1, "")
+        Me.imgList.Images.SetKeyName(2, "")
+        '
+        'GroupControl1
+        '
+        Me.GroupControl1.Appearance.BackColor = System.Drawing.Color.White
+        Me.GroupControl1.Appearance.Options.UseBackColor = True
+        Me.GroupControl1.AppearanceCaption.Font = New System.Drawing.Font("Verdana", 11.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.GroupControl1.AppearanceCaption.Options.UseFont = True
+        Me.GroupControl1.Controls.Add(Me.XtraScrollableControl1)
+        Me.GroupControl1.Location = New System.Drawing.Point(12, 12)
+        Me.GroupControl1.Name = "GroupControl1"
+        Me.GroupControl1.Size = New System.Drawing.Size(309, 297)
+        Me.GroupControl1.TabIndex = 189
+        Me.GroupControl1.Text = "Select items to print"
+        '
+        'XtraScrollableControl1
+        '
+        Me.XtraScrollableControl1.Appearance.BackColor = System.Drawing.Color.White
+        Me.XtraScrollableControl1.Appearance.Options.UseBackColor = True
+        Me.XtraScrollableControl1.Controls.Add(Me.chkSet14)
+        Me.XtraScrollableControl1.Controls.Add(Me.chkSet13)
+        Me.XtraScrollableControl1.Controls.Add(Me.chkSet1)
+        Me.XtraScrollableControl1.Controls.Add(Me.chkSet8)
+        Me.XtraScrollableControl1.Controls.Add(Me.chkSet7)
+        Me.XtraScrollableControl1.Controls.Add(Me.chkSet6)
+        Me.XtraScrollableControl1.Controls.Add(Me.chkSet5)
+        Me.XtraScrollableControl1.Controls.Add(Me.chkSet12)
+        Me.XtraScrollableControl1.Controls.Add(Me.chkSet4)
+        Me.XtraScrollableControl1.Controls.Add(Me.chkSet3)
+        Me.XtraScrollableControl1.Controls.Add(Me.chkSet10)
+        Me.XtraScrollableControl1.Controls.Add(Me.chkSet2)
+        Me.XtraScrollableControl1.Controls.Add(Me.chkSet9)
+        Me.XtraScrollableControl1.Controls.Add(Me.chkSet11)
+        Me.XtraScrollableControl1.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.XtraScrollableControl1.Location = New System.Drawing.Point(2, 25)
+        Me.XtraScrollableControl1.LookAndFeel.SkinName = "MySkin_Silver"
+        Me.XtraScrollableControl1.LookAndFeel.UseDefaultLookAndFeel = False
+        Me.XtraScrollableControl1.Name = "XtraScrollableControl1"
+        Me.XtraScrollableControl1.Size = New System.Drawing.Size(305, 270)
+        Me.XtraScrollableControl1.TabIndex = 0
+        '
+        'chkSet14
+        '
+        Me.chkSet14.Location = New System.Drawing.Point(154, 94)
+        Me.chkSet14.Name = "chkSet14"
+        Me.chkSet14.Properties.Appearance.Font = New System.Drawing.Font("Verdana", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.chkSet14.Properties.Appearance.Options.UseFont = True
+        Me.chkSet14.Properties.Caption = "Color Family"
+        Me.chkSet14.Size = New System.Drawing.Size(124, 20)
+        Me.chkSet14.TabIndex = 309
+        '
+        'chkSet13
+        '
+        Me.chkSet13.Location = New System.Drawing.Point(154, 133)
+        Me.chkSet13.Name = "chkSet13"
+        Me.chkSet13.Properties.Appearance.Font = New System.Drawing.Font("Verdana", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.chkSet13.Properties.Appearance.Options.UseFont = True
+        Me.chkSet13.Properties.Caption = "Images"
+        Me.chkSet13.Size = New System.Drawing.Size(124, 20)
+        Me.chkSet13.TabIndex = 308
+        '
+        'chkSet1
+        '
+        Me.chkSet1.Location = New System.Drawing.Point(19, 18)
+        Me.chkSet1.Name = "chkSet1"
+        Me.chkSet1.Properties.Appearance.Font = New System.Drawing.Font("Verdana", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.chkSet1.Properties.Appearance.Options.UseFont = True
+        Me.chkSet1.Properties.Caption = "Category"
+        Me.chkSet1.Size = New System.Drawing.Size(124, 20)
+        Me.chkSet1.TabIndex = 301
+        '
+        'chkSet8
+        '
+        Me.chkSet8.Location = New System.Drawing.Point(19, 208)
+        Me.chkSet8.Name = "chkSet8"
+        Me.chkSet8.Properties.Appearance.Font = New System.Drawing.Font("Verdana", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.chkSet8.Properties.Appearance.Options.UseFont = True
+        Me.chkSet8.Properties.Caption = "Colors"
+        Me.chkSet8.Size = New System.Drawing.Size(124, 20)
+        Me.chkSet8.TabIndex = 300
+        '
+        'chkSet7
+        '
+        Me.chkSet7.Location = New System.Drawing.Point(19, 183)
+        Me.chkSet7.Name = "chkSet7"
+        Me.chkSet7.Properties.Appearance.Font = New System.Drawing.Font("Verdana", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.chkSet7.Properties.Appearance.Options.UseFont = True
+        Me.chkSet7.Properties.Caption = "Formats"
+        Me.chkSet7.Size = New System.Drawing.Size(124, 20)
+        Me.chkSet7.TabIndex = 299
+        '
+        'chkSet6
+        '
+        Me.chkSet6.Location = New System.Drawing.Point(19, 158)
+        Me.chkSet6.Name = "chkSet6"
+        Me.chkSet6.Properties.Appearance.Font = New System.Drawing.Font("Verdana", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.chkSet6.Properties.Appearance.Options.UseFont = True
+        Me.chkSet6.Properties.Caption = "Stitch Count"
+        Me.chkSet6.Size = New System.Drawing.Size(124, 20)
+        Me.chkSet6.TabIndex = 298
+        '
+        'chkSet5
+        '
+        Me.chkSet5.Location = New System.Drawing.Point(19, 133)
+        Me.chkSet5.Name = "chkSet5"
+        Me.chkSet5.Properties.Appearance.Font = New System.Drawing.Font("Verdana", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.chkSet5.Properties.Appearance.Options.UseFont = True
+        Me.chkSet5.Properties.Caption = "Dimensions"
+        Me.chkSet5.Size = New System.Drawing.Size(124, 20)
+        Me.chkSet5.TabIndex = 297
+        '
+        'chkSet12
+        '
+        Me.chkSet12.Location = New System.Drawing.Point(154, 68)
+        Me.chkSet12.Name = "chkSet12"
+        Me.chkSet12.Properties.Appearance.Font = New System.Drawing.Font("Verdana", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.chkSet12.Properties.Appearance.Options.UseFont = True
+        Me.chkSet12.Properties.Caption = "Color Palette"
+        Me.chkSet12.Size = New System.Drawing.Size(124, 20)
+        Me.chkSet12.TabIndex = 291
+        '
+        'chkSet4
+        '
+        Me.chkSet4.Location = New System.Drawing.Point(19, 93)
+        Me.chkSet4.Name = "chkSet4"
+        Me.chkSet4.Properties.Appearance.Font = New System.Drawing.Font("Verdana", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.chkSet4.Properties.Appearance.Options.UseFont = True
+        Me.chkSet4.Properties.Caption = "Source"
+        Me.chkSet4.Size = New System.Drawing.Size(124, 20)
+        Me.chkSet4.TabIndex = 286
+        '
+        'chkSet3
+        '
+        Me.chkSet3.Location = New System.Drawing.Point(19, 68)
+        Me.chkSet3.Name = "chkSet3"
+        Me.chkSet3.Properties.Appearance.Font = New System.Drawing.Font("Verdana", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.chkSet3.Properties.Appearance.Options.UseFont = True
+        Me.chkSet3.Properties.Caption = "Artist"
+        Me.chkSet3.Size = New System.Drawing.Size(124, 20)
+        Me.chkSet3.TabIndex = 285
+        '
+        'chkSet10
+        '
+        Me.chkSet10.Location = New System.Drawing.Point(154, 18)
+        Me.chkSet10.Name = "chkSet10"
+        Me.chkSet10.Properties.Appearance.Font = New System.Drawing.Font("Verdana", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.chkSet10.Properties.Appearance.Options.UseFont = True
+        Me.chkSet10.Properties.Caption = "Description"
+        Me.chkSet10.Size = New System.Drawing.Size(124, 20)
+        Me.chkSet10.TabIndex = 283
+        '
+        'chkSet2
+        '
+        Me.chkSet2.Location = New System.Drawing.Point(19, 43)
+        Me.chkSet2.Name = "chkSet2"
+        Me.chkSet2.Properties.Appearance.Font = New System.Drawing.Font("Verdana", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.chkSet2.Properties.Appearance.Options.UseFont = True
+        Me.chkSet2.Properties.Caption = "Company"
+        Me.chkSet2.Size = New System.Drawing.Size(124, 20)
+        Me.chkSet2.TabIndex = 282
+        '
+        'chkSet9
+        '
+        Me.chkSet9.Location = New System.Drawing.Point(19, 233)
+        Me.chkSet9.Name = "chkSet9"
+        Me.chkSet9.Properties.Appearance.Font = New System.Drawing.Font("Verdana", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.chkSet9.Properties.Appearance.Options.UseFont = True
+        Me.chkSet9.Properties.Caption = "Color Stops"
+        Me.chkSet9.Size = New System.Drawing.Size(124, 20)
+        Me.chkSet9.TabIndex = 282
+        '
+        'chkSet11
+        '
+        Me.chkSet11.Location = New System.Drawing.Point(154, 43)
+        Me.chkSet11.Name = "chkSet11"
+        Me.chkSet11.Properties.Appearance.Font = New System.Drawing.Font("Verdana", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.chkSet11.Properties.Appearance.Options.UseFont = True
+        Me.chkSet11.Properties.Caption = "Notes"
+        Me.chkSet11.Size = New System.Drawing.Size(124, 20)
+        Me.chkSet11.TabIndex = 282
+        '
+        'btnCancel
+        '
+        Me.btnCancel.Appearance.Font = New System.Drawing.Font("Verdana", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.btnCancel.Appearance.Options.UseFont = True
+        Me.btnCancel.AppearanceHovered.Font = New System.Drawing.Font("Verdana", 9.75!)
+        Me.btnCancel.AppearanceHovered.ForeColor = System.Drawing.Color.FromArgb(CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer))
+        Me.btnCancel.AppearanceHovered.Options.UseFont = True
+        Me.btnCancel.AppearanceHovered.Options.UseForeColor = True
+        Me.btnCancel.AppearancePressed.Font = New System.Drawing.Font("Verdana", 9.75!)
+        Me.btnCancel.AppearancePressed.ForeColor = System.Drawing.Color.FromArgb(CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer))
+        Me.btnCancel.AppearancePressed.Options.UseFont = True
+        Me.btnCancel.AppearancePressed.Options.UseForeColor = True
+        Me.btnCancel.ButtonStyle = DevExpress.XtraEditors.Controls.BorderStyles.HotFlat
+        Me.btnCancel.ImageOptions.Image = CType(resources.GetObject("btnCancel.ImageOptions.Image"), System.Drawing.Image)
+        Me.btnCancel.Location = New System.Drawing.Point(181, 339)
+        Me.btnCancel.Name = "btnCancel"
+        Me.btnCancel.Size = New System.Drawing.Size(102, 51)
+        Me.btnCancel.TabIndex = 191
+        Me.btnCancel.Tag = "1"
+        Me.btnCancel.Text = "Cancel"
+        '
+        'btnSave
+        '
+        Me.btnSave.Appearance.Font = New System.Drawing.Font("Verdana", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.btnSave.Appearance.Options.UseFont = True
+        Me.btnSave.AppearanceHovered.Font = New System.Drawing.Font("Verdana", 9.75!)
+        Me.btnSave.AppearanceHovered.ForeColor = System.Drawing.Color.FromArgb(CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer))
+        Me.btnSave.AppearanceHovered.Options.UseFont = True
+        Me.btnSave.AppearanceHovered.Options.UseForeColor = True
+        Me.btnSave.AppearancePressed.Font = New System.Drawing.Font("Verdana", 9.75!)
+        Me.btnSave.AppearancePressed.ForeColor = System.Drawing.Color.FromArgb(CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer))
+        Me.btnSave.AppearancePressed.Options.UseFont = True
+        Me.btnSave.AppearancePressed.Options.UseForeColor = True
+        Me.btnSave.ButtonStyle = DevExpress.XtraEditors.Controls.BorderStyles.HotFlat
+        Me.btnSave.ImageOptions.Image = CType(resources.GetObject("btnSave.ImageOptions.Image"), System.Drawing.Image)
+        Me.btnSave.Location = New System.Drawing.Point(61, 339)
+        Me.btnSave.Name = "btnSave"
+        Me.btnSave.Size = New System.Drawing.Size(98, 51)
+        Me.btnSave.TabIndex = 190
+        Me.btnSave.Tag = "2"
+        Me.btnSave.Text = "Save"
+        '
+        'frmEmbroiderySettings
+        '
+        Me.Appearance.BackColor = System.Drawing.Color.White
+        Me.Appearance.Options.UseBackColor = True
+        Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.ClientSize = New System.Drawing.Size(331, 390)
+        Me.Controls.Add(Me.btnCancel)
+        Me.Controls.Add(Me.btnSave)
+        Me.Controls.Add(Me.GroupControl1)
+        Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedToolWindow
+        Me.MaximizeBox = False
+        Me.MinimizeBox = False
+        Me.Name = "frmEmbroiderySettings"
+        Me.ShowInTaskbar = False
+        Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
+        Me.Text = "Embroidery Settings"
+        CType(Me.GroupControl1, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.GroupControl1.ResumeLayout(False)
+        Me.XtraScrollableControl1.ResumeLayout(False)
+        CType(Me.chkSet14.Properties, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.chkSet13.Properties, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.chkSet1.Properties, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.chkSet8.Properties, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.chkSet7.Properties, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.chkSet6.Properties, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.chkSet5.Properties, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.chkSet12.Properties, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.chkSet4.Properties, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.chkSet3.Properties, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.chkSet10.Properties, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.chkSet2.Properties, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.chkSet9.Properties, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.chkSet11.Properties, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.ResumeLayout(False)
+
+    End Sub
+
+    Public WithEvents imgList As ImageList
+    Friend WithEvents GroupControl1 As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents XtraScrollableControl1 As DevExpress.XtraEditors.XtraScrollableControl
+    Friend WithEvents chkSet12 As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents chkSet4 As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents chkSet3 As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents chkSet10 As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents chkSet2 As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents chkSet9 As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents chkSet11 As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents chkSet1 As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents chkSet8 As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents chkSet7 As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents chkSet6 As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents chkSet5 As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents chkSet13 As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents btnCancel As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents btnSave As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents chkSet14 As DevExpress.XtraEditors.CheckEdit
+End Class

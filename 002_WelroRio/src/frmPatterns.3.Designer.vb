@@ -1,0 +1,55 @@
+Partial Class frmPatterns
+    Inherits DevExpress.XtraEditors.XtraForm
+
+    Friend WithEvents GroupControl4 As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents picPhoto3 As Windows.Forms.PictureBox
+    Friend WithEvents GroupControl5 As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents picPhoto4 As Windows.Forms.PictureBox
+    Friend WithEvents rtfNotes As Windows.Forms.RichTextBox
+    Friend WithEvents XtraTabControl1 As DevExpress.XtraTab.XtraTabControl
+    Friend WithEvents tabDetails As DevExpress.XtraTab.XtraTabPage
+    Friend WithEvents XtraScrollableControl7 As DevExpress.XtraEditors.XtraScrollableControl
+    Friend WithEvents GroupControl9 As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents tabNotes As DevExpress.XtraTab.XtraTabPage
+    Friend WithEvents XtraScrollableControl8 As DevExpress.XtraEditors.XtraScrollableControl
+    Friend WithEvents cboConstruction As DevExpress.XtraEditors.ComboBoxEdit
+    Public WithEvents Label21 As Windows.Forms.Label
+    Friend WithEvents XtraScrollableControl6 As DevExpress.XtraEditors.XtraScrollableControl
+    Friend WithEvents txtPrice As FocusedTextBox.FocusedTextBox
+    Friend WithEvents Label20 As Windows.Forms.Label
+    Friend WithEvents BarManager1 As DevExpress.XtraBars.BarManager
+    Friend WithEvents Help As DevExpress.XtraBars.Bar
+    Friend WithEvents btnNew As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents btnOpen As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents btnSave As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents btnDelete As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents mnuPrint As DevExpress.XtraBars.BarSubItem
+    Friend WithEvents btnPrint As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents btnPrintAll As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents btnBlankReport As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents btnHelp As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents btnDone As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents barDockControlTop As DevExpress.XtraBars.BarDockControl
+    Friend WithEvents barDockControlBottom As DevExpress.XtraBars.BarDockControl
+    Friend WithEvents barDockControlLeft As DevExpress.XtraBars.BarDockControl
+    Friend WithEvents barDockControlRight As DevExpress.XtraBars.BarDockControl
+    Friend WithEvents btnDeleteType As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents btnAddType As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents btnDeleteCategory As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents btnAddCategory As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents btnDeleteCompany As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents btnAddCompany As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents btnVendors As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents btnPicClear1 As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents btnPicZoom1 As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents btnPicOpen1 As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents btnPicClear2 As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents btnPicZoom2 As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents btnPicOpen2 As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents btnPicClear3 As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents btnPicZoom3 As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents btnPicOpen3 As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents btnPicClear4 As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents btnPicZoom4 As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents btnPicOpen4 As DevExpress.XtraEditors.SimpleButton
+End Class
