@@ -17,11 +17,11 @@ Module modEquipment
         '-----------------------------------------------------------------------
         Const FIRST% = 0
 
-        Dim Conn As New SqlServer.SqlCeConnection(gsMaterialsData)
+        Dim Conn As New SqlServerCe.SqlCeConnection(gsMaterialsData)
         Dim SelectStr As String = ""
         Dim dt As New DataTable
         Dim dr As DataRow
-        Dim da As SqlServer.SqlCeDataAdapter
+        Dim da As SqlServerCe.SqlCeDataAdapter
         Dim iRecCount As Integer
         Dim i As Integer
 
@@ -30,7 +30,7 @@ Module modEquipment
             SelectStr = "SELECT * FROM Equipment ORDER BY Name"
             ' Fill opens the closed connection and closes it again, so no Open or Close is needed
             ' here.
-            da = New SqlServer.SqlCeDataAdapter(SelectStr, Conn)
+            da = New SqlServerCe.SqlCeDataAdapter(SelectStr, Conn)
             da.Fill(dt)
 
             ' The tree is cleared only after Fill succeeds, so a failed read leaves the previous
@@ -119,10 +119,10 @@ Module modEquipment
         '  PURPOSE: Looks for a Equipment record in the data table.
         '-----------------------------------------------------------------------
 
-        Dim Conn As New SqlServer.SqlCeConnection(gsMaterialsData)
+        Dim Conn As New SqlServerCe.SqlCeConnection(gsMaterialsData)
         Dim SelectStr As String = ""
         Dim dt As New DataTable
-        Dim da As SqlServer.SqlCeDataAdapter
+        Dim da As SqlServerCe.SqlCeDataAdapter
 
         '** See if we already have the record in the collection **
         CheckForEquipmentRecord = False
@@ -132,7 +132,7 @@ Module modEquipment
             '** Load the records in a DataTable **
             SelectStr = "SELECT * FROM Equipment " &
                         "WHERE Name = '" & Replace(udtEquipment.Name, "'", "''") & "'"
-            da = New SqlServer.SqlCeDataAdapter(SelectStr, Conn)
+            da = New SqlServerCe.SqlCeDataAdapter(SelectStr, Conn)
             da.Fill(dt)
             '** Search for Equipment record **
             '------------------------------------------------------------------------
@@ -157,10 +157,10 @@ Module modEquipment
         '  PURPOSE: Gets the current number of records in the table.
         '-----------------------------------------------------------------------
 
-        Dim Conn As New SqlServer.SqlCeConnection(gsMaterialsData)
+        Dim Conn As New SqlServerCe.SqlCeConnection(gsMaterialsData)
         Dim SelectStr As String = ""
         Dim dt As New DataTable
-        Dim da As SqlServer.SqlCeDataAdapter
+        Dim da As SqlServerCe.SqlCeDataAdapter
 
         ' 0 is also the result when the read fails.
         GetEquipmentRecordCount = 0
@@ -169,7 +169,7 @@ Module modEquipment
             SelectStr = "SELECT * FROM Equipment"
             ' Every row is loaded just to be counted, and the count ignores the Active and Type
             ' filters.
-            da = New SqlServer.SqlCeDataAdapter(SelectStr, Conn)
+            da = New SqlServerCe.SqlCeDataAdapter(SelectStr, Conn)
             da.Fill(dt)
             '** Return the record count
             GetEquipmentRecordCount = dt.Rows.Count
@@ -186,8 +186,8 @@ Module modEquipment
         '-----------------------------------------------------------------------
         '  PURPOSE: Adds a new Equipment record to the data table.
         '-----------------------------------------------------------------------
-        Dim Conn As New SqlServer.SqlCeConnection(gsMaterialsData)
-        Dim Cmd As New SqlServer.SqlCeCommand
+        Dim Conn As New SqlServerCe.SqlCeConnection(gsMaterialsData)
+        Dim Cmd As New SqlServerCe.SqlCeCommand
         Dim sSQL As String = Nothing
 
         Try
@@ -222,8 +222,8 @@ Module modEquipment
         '  PURPOSE: Updates an Equipment record in the data table.
         '-----------------------------------------------------------------------
         Const ADDED% = 1
-        Dim Conn As New SqlServer.SqlCeConnection(gsMaterialsData)
-        Dim Cmd As New SqlServer.SqlCeCommand
+        Dim Conn As New SqlServerCe.SqlCeConnection(gsMaterialsData)
+        Dim Cmd As New SqlServerCe.SqlCeCommand
         Dim sSQL As String = Nothing
 
         Try
@@ -271,18 +271,18 @@ Module modEquipment
         '-----------------------------------------------------------------------
         '  PURPOSE: Loads a Equipment record into the collection.
         '-----------------------------------------------------------------------
-        Dim Conn As New SqlServer.SqlCeConnection(gsMaterialsData)
+        Dim Conn As New SqlServerCe.SqlCeConnection(gsMaterialsData)
         Dim SelectStr As String = ""
         Dim dt As New DataTable
         Dim dr As DataRow
-        Dim da As SqlServer.SqlCeDataAdapter
+        Dim da As SqlServerCe.SqlCeDataAdapter
         Dim i As Integer = 0
 
         Try
             '** Load the records in a DataTable **
             SelectStr = "SELECT * FROM Equipment " &
                         "WHERE Name = '" & Replace(udtEquipment.Name, "'", "''") & "'"
-            da = New SqlServer.SqlCeDataAdapter(SelectStr, Conn)
+            da = New SqlServerCe.SqlCeDataAdapter(SelectStr, Conn)
             ' When no row matches, Exit Sub still runs the Finally, and udtEquipment is left
             ' exactly as it was.
             da.Fill(dt)
@@ -330,9 +330,9 @@ Module modEquipment
         '  PURPOSE: Deletes a current Equipment record.
         '-----------------------------------------------------------------------
 
-        Dim Conn As New SqlServer.SqlCeConnection(gsMaterialsData)
+        Dim Conn As New SqlServerCe.SqlCeConnection(gsMaterialsData)
         Dim sDeleteStr As String = ""
-        Dim Cmd As New SqlServer.SqlCeCommand
+        Dim Cmd As New SqlServerCe.SqlCeCommand
 
         Try
             '** Set the command connection ***
@@ -363,16 +363,16 @@ Module modEquipment
         '           combo boxes.
         '   INPUTS: None.
         '-----------------------------------------------------------------------
-        Dim Conn As New SqlServer.SqlCeConnection(gsMaterialsData)
+        Dim Conn As New SqlServerCe.SqlCeConnection(gsMaterialsData)
         Dim SelectStr As String = ""
         Dim dt As New DataTable
         Dim dr As DataRow
-        Dim da As SqlServer.SqlCeDataAdapter
+        Dim da As SqlServerCe.SqlCeDataAdapter
         Dim i As Integer = 0
         Try
             '** Load the data with the DataAdapter **
             SelectStr = "SELECT * FROM EquipmentTypes ORDER BY Name"
-            da = New SqlServer.SqlCeDataAdapter(SelectStr, Conn)
+            da = New SqlServerCe.SqlCeDataAdapter(SelectStr, Conn)
             da.Fill(dt)
 
             ' cboType is refilled only when giWelcomeFlag is 5. Otherwise it keeps its current
@@ -415,16 +415,16 @@ Module modEquipment
         '           equipment type list.
         '   INPUTS: None.
         '-----------------------------------------------------------------------
-        Dim Conn As New SqlServer.SqlCeConnection(gsMaterialsData)
+        Dim Conn As New SqlServerCe.SqlCeConnection(gsMaterialsData)
         Dim SelectStr As String = ""
         Dim dt As New DataTable
         Dim dr As DataRow
-        Dim da As SqlServer.SqlCeDataAdapter
+        Dim da As SqlServerCe.SqlCeDataAdapter
         Dim i As Integer = 0
         Try
             '** Load the data with the DataAdapter **
             SelectStr = "SELECT * FROM EquipmentTypes ORDER BY Name"
-            da = New SqlServer.SqlCeDataAdapter(SelectStr, Conn)
+            da = New SqlServerCe.SqlCeDataAdapter(SelectStr, Conn)
             da.Fill(dt)
             ' for grid only
             giGridItemsCount = dt.Rows.Count
@@ -451,10 +451,10 @@ Module modEquipment
         '  PURPOSE: Looks for a EquipmentTypes record in the data table.
         '-----------------------------------------------------------------------
 
-        Dim Conn As New SqlServer.SqlCeConnection(gsMaterialsData)
+        Dim Conn As New SqlServerCe.SqlCeConnection(gsMaterialsData)
         Dim SelectStr As String = ""
         Dim dt As New DataTable
-        Dim da As SqlServer.SqlCeDataAdapter
+        Dim da As SqlServerCe.SqlCeDataAdapter
 
         '** See if we already have the record in the collection **
         CheckForEquipmentTypeRecord = False
@@ -464,7 +464,7 @@ Module modEquipment
             '** Load the records in a DataTable **
             SelectStr = "SELECT * FROM EquipmentTypes " &
                         "WHERE Name = '" & Replace(udtEquipment.Type, "'", "''") & "'"
-            da = New SqlServer.SqlCeDataAdapter(SelectStr, Conn)
+            da = New SqlServerCe.SqlCeDataAdapter(SelectStr, Conn)
             da.Fill(dt)
             '** Search for Equipment Type record **
             '------------------------------------------------------------------------
@@ -488,8 +488,8 @@ Module modEquipment
         '-----------------------------------------------------------------------
         '  PURPOSE: Adds a new Equipment Type record to the data table.
         '-----------------------------------------------------------------------
-        Dim Conn As New SqlServer.SqlCeConnection(gsMaterialsData)
-        Dim Cmd As New SqlServer.SqlCeCommand
+        Dim Conn As New SqlServerCe.SqlCeConnection(gsMaterialsData)
+        Dim Cmd As New SqlServerCe.SqlCeCommand
         Dim sSQL As String = Nothing
 
         Try
@@ -518,9 +518,9 @@ Module modEquipment
         '  PURPOSE: Deletes a current Equipment Type record.
         '-----------------------------------------------------------------------
 
-        Dim Conn As New SqlServer.SqlCeConnection(gsMaterialsData)
+        Dim Conn As New SqlServerCe.SqlCeConnection(gsMaterialsData)
         Dim sDeleteStr As String = ""
-        Dim Cmd As New SqlServer.SqlCeCommand
+        Dim Cmd As New SqlServerCe.SqlCeCommand
 
         Try
             '** Set the command connection ***
@@ -549,8 +549,8 @@ Module modEquipment
         '-----------------------------------------------------------------------
         '  PURPOSE: Updates the PrintSettings record in the data table.
         '-----------------------------------------------------------------------
-        Dim Conn As New SqlServer.SqlCeConnection(gsMaterialsData)
-        Dim Cmd As New SqlServer.SqlCeCommand
+        Dim Conn As New SqlServerCe.SqlCeConnection(gsMaterialsData)
+        Dim Cmd As New SqlServerCe.SqlCeCommand
         Dim sSQL As String = Nothing
 
         Try
@@ -597,17 +597,17 @@ Module modEquipment
         '-----------------------------------------------------------------------
         '  PURPOSE: Loads a PrintSettings record into the collection.
         '-----------------------------------------------------------------------
-        Dim Conn As New SqlServer.SqlCeConnection(gsMaterialsData)
+        Dim Conn As New SqlServerCe.SqlCeConnection(gsMaterialsData)
         Dim SelectStr As String = ""
         Dim dt As New DataTable
         Dim dr As DataRow
-        Dim da As SqlServer.SqlCeDataAdapter
+        Dim da As SqlServerCe.SqlCeDataAdapter
 
         Try
             '** Load the records in a DataTable **
             SelectStr = "SELECT * FROM EquipmentPrintSettings " &
                         "WHERE ID = 0"
-            da = New SqlServer.SqlCeDataAdapter(SelectStr, Conn)
+            da = New SqlServerCe.SqlCeDataAdapter(SelectStr, Conn)
             ' With no ID 0 row, Exit Sub leaves udtEquipmentSettings unchanged.
             da.Fill(dt)
             '** Just return if there are no records **

@@ -3,16 +3,6 @@ Imports System.IO
 Partial Module modGenerateHTML
 
     ''' <summary>
-    ''' These are module-level, so they keep their values between calls. sBodyText is reset at the
-    ''' start of each report, and the paths are refilled only when images are shown.
-    ''' </summary>
-    Private sBodyText As String,
-    sReportPath As String,
-    sImagePath As String,
-    sBorderImage As String,
-    sImageName As String
-
-    ''' <summary>
     ''' Builds the full report from the module-level udtNotion and udtNotionSettings and writes it
     ''' to sHTMLName. It also loads vendor and colour records into udtVendor and udtColor as a side
     ''' effect.
