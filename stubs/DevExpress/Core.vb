@@ -11,39 +11,25 @@ Namespace DevExpress.Utils
 
     Public Enum HorzAlignment
         [Default]
-        Near
         Center
-        Far
-    End Enum
-
-    Public Enum VertAlignment
-        [Default]
-        Top
-        Center
-        Bottom
     End Enum
 
     Public Enum WordWrap
         [Default]
         Wrap
-        NoWrap
     End Enum
 
     Public Enum FormatType
         None
-        Numeric
-        DateTime
         Custom
     End Enum
 
     Public Class FormatInfo
         Public Property FormatType As FormatType
-        Public Property FormatString As String = ""
     End Class
 
     Public Class TextOptions
         Public Property HAlignment As HorzAlignment
-        Public Property VAlignment As VertAlignment
         Public Property WordWrap As WordWrap
     End Class
 
@@ -51,9 +37,7 @@ Namespace DevExpress.Utils
         Public Property UseFont As Boolean
         Public Property UseBackColor As Boolean
         Public Property UseForeColor As Boolean
-        Public Property UseBorderColor As Boolean
         Public Property UseTextOptions As Boolean
-        Public Property UseImage As Boolean
     End Class
 
     ''' An appearance holds colours and font; when it belongs to a control it hands them to that control.
@@ -68,7 +52,6 @@ Namespace DevExpress.Utils
         Public ReadOnly Property Options As New AppearanceOptions
         Public ReadOnly Property TextOptions As New TextOptions
         Public Property BorderColor As Color = Color.Empty
-        Public Property Image As Image
         Public Property Font As Font
             Get
                 Return If(mFont, Control.DefaultFont)
@@ -134,6 +117,10 @@ Namespace DevExpress.LookAndFeel
     Public Class UserLookAndFeel
         Private Shared ReadOnly mDefault As New UserLookAndFeel With {.UseDefaultLookAndFeel = False}
         Private mSkin As String
+        Public Sub New(Optional owner As Object = Nothing)
+            Me.Owner = owner
+        End Sub
+        Public ReadOnly Property Owner As Object
         Public Shared ReadOnly Property [Default] As UserLookAndFeel
             Get
                 Return mDefault
