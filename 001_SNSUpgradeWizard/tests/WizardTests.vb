@@ -23,6 +23,7 @@ Public Class WizardTests
                                   Dim frm = SNSUpgradeWizard.My.MyProject.Forms.frmUpgrade
                                   frm.Show()
                                   frm.btnUpgrade.PerformClick()
+                                  Assert.True(frm.Enabled)
                                   frm.Close()
                               End Sub)
         Assert.Equal(2, said.Count)
@@ -56,6 +57,7 @@ Public Class WizardTests
                                   Assert.False(b.IsDisposed)
                                   Assert.NotEqual(folder, SNSUpgradeWizard.My.MyProject.Forms.frmUpgrade.txtFolder.Text)
                                   b.btnCancel.PerformClick()
+                                  Assert.True(b.IsDisposed)
                               End Sub)
         Assert.Contains("files are not located in this folder", said.Single())
     End Sub

@@ -6,6 +6,13 @@ Imports System.IO
 
 Friend Module TestSupport
 
+    ''' <summary>The program's default form instances (My.Forms in the program).</summary>
+    Friend ReadOnly Property Forms As WelroRio.My.MyProject.MyForms
+        Get
+            Return WelroRio.My.MyProject.Forms
+        End Get
+    End Property
+
     ''' <summary>
     ''' Copies the data folders that the build lays out beside WelroRio.exe (Databases, BackUp,
     ''' the item folders, Contents, Help) into a new temporary folder and points the program at it.
@@ -14,7 +21,7 @@ Friend Module TestSupport
         Dim sSource As String = Path.GetDirectoryName(GetType(WelroRio.frmMain).Assembly.Location)
         Dim sTarget As String = Path.Combine(Path.GetTempPath(), "sns-" & Guid.NewGuid().ToString("N"))
         For Each sDir As String In Directory.GetDirectories(sSource)
-            My.Computer.FileSystem.CopyDirectory(sDir, Path.Combine(sTarget, Path.GetFileName(sDir)))
+            FileIO.FileSystem.CopyDirectory(sDir, Path.Combine(sTarget, Path.GetFileName(sDir)))
         Next
         WelroRio.gsSystemPath = sTarget
         WelroRio.gsMaterialsData = "Data Source=" & sTarget & "\Databases\SNS.sdf;Password=test;"

@@ -206,6 +206,24 @@ Namespace DevExpress.XtraEditors
         Public ReadOnly Property LookAndFeel As New UserLookAndFeel
         Public ReadOnly Property Appearance As AppearanceObject
         Public ReadOnly Property IconOptions As New FormIconOptions(Me)
+
+        ' A dialog that disposes itself while shown modally (frmDialog does) would leave Mono's
+        ' other windows disabled, so the disposal waits until ShowDialog has returned.
+        Private mDisposeAfterDialog As Boolean
+        Protected Overrides Sub Dispose(disposing As Boolean)
+            If disposing AndAlso Modal Then
+                mDisposeAfterDialog = True
+                DialogResult = DialogResult.Cancel
+                Return
+            End If
+            MyBase.Dispose(disposing)
+        End Sub
+
+        Public Shadows Function ShowDialog() As DialogResult
+            Dim result As DialogResult = MyBase.ShowDialog()
+            If mDisposeAfterDialog Then Dispose()
+            Return result
+        End Function
     End Class
 
     Public Class FormIconOptions

@@ -99,7 +99,7 @@ Namespace DevExpress.XtraRichEdit
         End Sub
 
         Public Sub SaveDocument(fileName As String, format As DocumentFormat)
-            Using fs As New FileStream(fileName, FileMode.Create)
+            Using fs As New FileStream(DocIO.NativePath(fileName), FileMode.Create)
                 DocIO.SaveStream(Document, fs, format)
             End Using
         End Sub
@@ -109,7 +109,7 @@ Namespace DevExpress.XtraRichEdit
         End Sub
 
         Public Sub ExportToPdf(fileName As String)
-            PdfExport.Save(Document, fileName)
+            PdfExport.Save(Document, DocIO.NativePath(fileName))
         End Sub
 
         Public Sub BeginUpdate()
@@ -223,19 +223,22 @@ Namespace DevExpress.XtraRichEdit
                 box.SelectionFont = fn(If(box.SelectionFont, box.Font))
                 Return
             End If
-            Dim i = start, e = start + len
-            While i < e
+            ' All fonts are read before any is set: Mono can read a stale font right after a set.
+            Dim groups As New List(Of Tuple(Of Integer, Integer, Font))
+            For i = start To start + len - 1
                 box.Select(i, 1)
-                Dim f = If(box.SelectionFont, box.Font), j = i + 1
-                While j < e
-                    box.Select(j, 1)
-                    If Not SameFont(If(box.SelectionFont, box.Font), f) Then Exit While
-                    j += 1
-                End While
-                box.Select(i, j - i)
-                box.SelectionFont = fn(f)
-                i = j
-            End While
+                Dim f = If(box.SelectionFont, box.Font)
+                If groups.Count > 0 AndAlso SameFont(groups(groups.Count - 1).Item3, f) Then
+                    Dim g = groups(groups.Count - 1)
+                    groups(groups.Count - 1) = Tuple.Create(g.Item1, g.Item2 + 1, g.Item3)
+                Else
+                    groups.Add(Tuple.Create(i, 1, f))
+                End If
+            Next
+            For Each g In groups
+                box.Select(g.Item1, g.Item2)
+                box.SelectionFont = fn(g.Item3)
+            Next
         End Sub
 
         ''' Paragraphs with their runs of equal font and colour, in document (unzoomed) sizes.
@@ -302,7 +305,13 @@ Namespace DevExpress.XtraRichEdit
         Private ReadOnly Latin1 As Encoding = Encoding.GetEncoding("iso-8859-1")
         Private Const FieldMark As Char = ChrW(&HF8FF)
 
+        ''' The program joins paths with backslashes; on Unix they become slashes.
+        Friend Function NativePath(p As String) As String
+            Return If(Path.DirectorySeparatorChar = "/"c, p.Replace("\"c, "/"c), p)
+        End Function
+
         Friend Sub LoadFile(doc As Document, fileName As String, format As DocumentFormat)
+            fileName = NativePath(fileName)
             Using fs = File.OpenRead(fileName)
                 LoadStream(doc, fs, format, Path.GetDirectoryName(Path.GetFullPath(fileName)))
             End Using
@@ -747,7 +756,7 @@ Namespace DevExpress.XtraRichEdit
         Private Function LocalPath(src As String, baseDir As String) As String
             If src.StartsWith("file:", StringComparison.OrdinalIgnoreCase) Then src = New Uri(src).LocalPath
             If src.Contains("://") Then Return Nothing
-            src = Uri.UnescapeDataString(src)
+            src = DocIO.NativePath(Uri.UnescapeDataString(src))
             If Not Path.IsPathRooted(src) AndAlso baseDir <> "" Then src = Path.Combine(baseDir, src)
             Return src
         End Function
@@ -759,9 +768,7 @@ Namespace DevExpress.XtraRichEdit
                 End If
                 Dim p = LocalPath(src, baseDir)
                 If p Is Nothing OrElse Not File.Exists(p) Then Return Nothing
-                Using img = Image.FromFile(p)
-                    Return New Bitmap(img)
-                End Using
+                Return New Bitmap(Image.FromStream(New MemoryStream(File.ReadAllBytes(p))))
             Catch ex As Exception
                 Return Nothing
             End Try
