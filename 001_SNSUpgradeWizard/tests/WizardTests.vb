@@ -16,6 +16,25 @@ Public Class WizardTests
     End Sub
 
     <Fact>
+    Public Sub StartOpensTheWizardAndDoneEndsIt()
+        gsMaterialsData = ""
+        Dim isDefaultInstance As Boolean
+        OnUiThread(Sub()
+                       Dim t As New System.Windows.Forms.Timer With {.Interval = 200}
+                       AddHandler t.Tick, Sub()
+                                              t.Stop()
+                                              Dim frm = Application.OpenForms.OfType(Of frmUpgrade)().Single()
+                                              isDefaultInstance = frm Is SNSUpgradeWizard.My.MyProject.Forms.frmUpgrade
+                                              frm.btnDone.PerformClick()
+                                          End Sub
+                       t.Start()
+                       SNSUpgradeWizard.My.MyProject.Application.Run(New String() {})
+                   End Sub)
+        Assert.True(isDefaultInstance)
+        Assert.Equal("Data Source=" & gsSystemPath & "\Databases\SNS.sdf;", gsMaterialsData)
+    End Sub
+
+    <Fact>
     Public Sub UpgradeCopiesTheOldInstallAndUpgradesItsDatabase()
         Dim old = MakeOldInstall("upgrade")
         Dim said = OnUiThread(Sub()

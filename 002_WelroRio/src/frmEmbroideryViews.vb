@@ -48,7 +48,7 @@ Public Class frmEmbroideryViews
 
     Private Sub cboShowType_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cboShowCompany.SelectedIndexChanged
         If bIsLoading Then Exit Sub
-        udtShow.ShowType = cboShowCompany.Text
+        udtShow.ShowCompany = cboShowCompany.Text
     End Sub
 
     Private Sub cboShowCategory_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cboShowCategory.SelectedIndexChanged

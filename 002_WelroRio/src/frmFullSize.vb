@@ -119,7 +119,7 @@ Public Class frmFullSize
         ' When no case sets sImage, or the file is missing, nothing is loaded and the form keeps
         ' its designer size and centred start position.
         If System.IO.File.Exists(sImage) Then
-            picPhoto.Load(sImage)
+            picPhoto.Load(sImage.Replace("\", "/"))
             ' Zoom fits the whole original into the window while keeping its aspect ratio.
             picPhoto.SizeMode = PictureBoxSizeMode.Zoom
 

@@ -188,6 +188,33 @@ Partial Public Class frmGallery
 
     End Sub
 
+    Private Sub btnViews_ItemClick(ByVal sender As Object, ByVal e As ItemClickEventArgs) Handles btnViews.ItemClick
+
+        ' The chosen kind's filter dialog sets the udtShow fields the catalog reads.
+        Select Case sStashType
+            Case "Fabrics"
+                frmFabricViews.ShowDialog()
+            Case "Notions"
+                frmNotionViews.ShowDialog()
+            Case "Embroidery"
+                frmEmbroideryViews.ShowDialog()
+            Case "Equipment"
+                frmEquipmentViews.ShowDialog()
+            Case "Patterns"
+                frmPatternViews.ShowDialog()
+            Case "Publications"
+                frmPublicationViews.ShowDialog()
+            Case "Projects"
+                frmProjectViews.ShowDialog()
+        End Select
+
+        GenerateCatalogHTML(sStashType, sView, sSize, sWidth)
+        If File.Exists(sHTMLName) Then
+            webCatalog.Navigate(sHTMLName)
+        End If
+
+    End Sub
+
     ''' <summary>
     ''' Size and layout changes keep the current filters; only a change of stash kind clears them.
     ''' </summary>
@@ -259,7 +286,7 @@ Partial Public Class frmGallery
 
     Private Sub cboEMBShowType_SelectedIndexChanged(ByVal sender As Object, ByVal e As EventArgs) Handles cboEMBShowCompany.SelectedIndexChanged
 
-        If bIsLoading = False Then udtShow.ShowType = cboEMBShowCompany.Text
+        If bIsLoading = False Then udtShow.ShowCompany = cboEMBShowCompany.Text
         GenerateCatalogHTML(sStashType, sView, sSize, sWidth)
         If File.Exists(sHTMLName) Then
             webCatalog.Navigate(sHTMLName)

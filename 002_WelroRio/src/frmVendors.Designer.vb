@@ -835,6 +835,7 @@ Partial Class frmVendors
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.ClientSize = New System.Drawing.Size(1103, 814)
         Me.ControlBox = False
+        Me.KeyPreview = True
         Me.Controls.Add(Me.XtraTabControl2)
         Me.Controls.Add(Me.barDockControlLeft)
         Me.Controls.Add(Me.barDockControlRight)

@@ -120,7 +120,7 @@ Public Class frmVendors
         'allow "Enter" to be used instead of the Tab key
         If e.KeyCode = Keys.Enter Then
             'make sure the active control is a textbox
-            If ActiveControl.GetType Is GetType(TextBox) Then
+            If TypeOf ActiveControl Is TextBox Then
                 ' The key press is suppressed so a plain TextBox does not also handle the Enter
                 ' key.
                 e.SuppressKeyPress = True

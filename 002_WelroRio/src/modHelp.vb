@@ -692,7 +692,7 @@ Module modHelp
         ' row nor its image row is written, and the rest of the page still builds.
         If System.IO.File.Exists(sImageName) = True Then
 
-            myBitMap = New Bitmap(sImageName)
+            myBitMap = New Bitmap(sImageName.Replace("\", "/"))
 
             sBodyText = sBodyText & "<tr>" & vbCrLf
             sBodyText = sBodyText & "<td colspan=""3"">" & vbCrLf
@@ -737,7 +737,7 @@ Module modHelp
 
         If System.IO.File.Exists(sImageName) = True Then
 
-            myBitMap = New Bitmap(sImageName)
+            myBitMap = New Bitmap(sImageName.Replace("\", "/"))
             ' This leaves the module field sBorderImage holding the green border after the call.
             ' GenerateHelpHTML sets it back to the blue border before writing the next page
             ' heading.

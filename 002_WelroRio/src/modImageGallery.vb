@@ -176,7 +176,7 @@ Module modImageGallery
                                 End If
                                 sBodyText += "<td ""colspan=1"">" & vbCrLf
                                 ' check image d=height and width
-                                Dim bmTest As New Bitmap(sImagePath + sImageData)
+                                Dim bmTest As New Bitmap((sImagePath + sImageData).Replace("\", "/"))
                                 ' Scale is taken from the longer side. A square image takes the
                                 ' width branch and gets the same result.
                                 If bmTest.Height > bmTest.Width Then
@@ -234,7 +234,7 @@ Module modImageGallery
                             End If
                             sBodyText += "<td ""colspan=1"">" & vbCrLf
                             ' check image d=height and width
-                            Dim bmTest As New Bitmap(sImagePath + sImageData)
+                            Dim bmTest As New Bitmap((sImagePath + sImageData).Replace("\", "/"))
                             If bmTest.Height > bmTest.Width Then
                                 If bmTest.Height > iImgBorder Then
                                     dImageScale = ((bmTest.Height - iImgBorder) / iImgBorder) + 1
@@ -340,7 +340,7 @@ Module modImageGallery
                                     End If
                                     sBodyText += "<td ""colspan=1"">" & vbCrLf
                                     ' check image d=height and width
-                                    Dim bmTest As New Bitmap(sImagePath + sImageData)
+                                    Dim bmTest As New Bitmap((sImagePath + sImageData).Replace("\", "/"))
                                     If bmTest.Height > bmTest.Width Then
                                         If bmTest.Height > iImgBorder Then
                                             ' At Small (64), a 96 x 192 image gives ((192 - 64) /
@@ -386,7 +386,7 @@ Module modImageGallery
                                 End If
                                 sBodyText += "<td ""colspan=1"">" & vbCrLf
                                 ' check image d=height and width
-                                Dim bmTest As New Bitmap(sImagePath + sImageData)
+                                Dim bmTest As New Bitmap((sImagePath + sImageData).Replace("\", "/"))
                                 If bmTest.Height > bmTest.Width Then
                                     If bmTest.Height > iImgBorder Then
                                         dImageScale = ((bmTest.Height - iImgBorder) / iImgBorder) + 1
@@ -484,7 +484,7 @@ Module modImageGallery
                                     End If
                                     sBodyText += "<td ""colspan=1"">" & vbCrLf
                                     ' check image d=height and width
-                                    Dim bmTest As New Bitmap(sImagePath + sImageData)
+                                    Dim bmTest As New Bitmap((sImagePath + sImageData).Replace("\", "/"))
                                     If bmTest.Height > bmTest.Width Then
                                         If bmTest.Height > iImgBorder Then
                                             ' Same rule as the other categories: the longer side
@@ -530,7 +530,7 @@ Module modImageGallery
                         End If
                         sBodyText += "<td ""colspan=1"">" & vbCrLf
                         ' check image d=height and width
-                        Dim bmTest As New Bitmap(sImagePath + sImageData)
+                        Dim bmTest As New Bitmap((sImagePath + sImageData).Replace("\", "/"))
                         If bmTest.Height > bmTest.Width Then
                             If bmTest.Height > iImgBorder Then
                                 dImageScale = ((bmTest.Height - iImgBorder) / iImgBorder) + 1
@@ -622,7 +622,7 @@ Module modImageGallery
                             End If
                             sBodyText += "<td ""colspan=1"">" & vbCrLf
                             ' check image d=height and width
-                            Dim bmTest As New Bitmap(sImagePath + sImageData)
+                            Dim bmTest As New Bitmap((sImagePath + sImageData).Replace("\", "/"))
                             If bmTest.Height > bmTest.Width Then
                                 If bmTest.Height > iImgBorder Then
                                     dImageScale = ((bmTest.Height - iImgBorder) / iImgBorder) + 1
@@ -663,7 +663,7 @@ Module modImageGallery
                         End If
                         sBodyText += "<td ""colspan=1"">" & vbCrLf
                         ' check image d=height and width
-                        Dim bmTest As New Bitmap(sImagePath + sImageData)
+                        Dim bmTest As New Bitmap((sImagePath + sImageData).Replace("\", "/"))
                         If bmTest.Height > bmTest.Width Then
                             If bmTest.Height > iImgBorder Then
                                 dImageScale = ((bmTest.Height - iImgBorder) / iImgBorder) + 1
@@ -768,7 +768,7 @@ Module modImageGallery
                                     End If
                                     sBodyText += "<td ""colspan=1"">" & vbCrLf
                                     ' check image d=height and width
-                                    Dim bmTest As New Bitmap(sImagePath + sImageData)
+                                    Dim bmTest As New Bitmap((sImagePath + sImageData).Replace("\", "/"))
                                     If bmTest.Height > bmTest.Width Then
                                         If bmTest.Height > iImgBorder Then
                                             ' The longer side becomes iImgBorder. At Medium (128),
@@ -811,7 +811,7 @@ Module modImageGallery
                                 End If
                                 sBodyText += "<td ""colspan=1"">" & vbCrLf
                                 ' check image d=height and width
-                                Dim bmTest As New Bitmap(sImagePath + sImageData)
+                                Dim bmTest As New Bitmap((sImagePath + sImageData).Replace("\", "/"))
                                 If bmTest.Height > bmTest.Width Then
                                     If bmTest.Height > iImgBorder Then
                                         dImageScale = ((bmTest.Height - iImgBorder) / iImgBorder) + 1
@@ -853,7 +853,7 @@ Module modImageGallery
                             End If
                             sBodyText += "<td ""colspan=1"">" & vbCrLf
                             ' check image d=height and width
-                            Dim bmTest As New Bitmap(sImagePath + sImageData)
+                            Dim bmTest As New Bitmap((sImagePath + sImageData).Replace("\", "/"))
                             If bmTest.Height > bmTest.Width Then
                                 If bmTest.Height > iImgBorder Then
                                     dImageScale = ((bmTest.Height - iImgBorder) / iImgBorder) + 1
@@ -894,7 +894,7 @@ Module modImageGallery
                             End If
                             sBodyText += "<td ""colspan=1"">" & vbCrLf
                             ' check image d=height and width
-                            Dim bmTest As New Bitmap(sImagePath + sImageData)
+                            Dim bmTest As New Bitmap((sImagePath + sImageData).Replace("\", "/"))
                             If bmTest.Height > bmTest.Width Then
                                 If bmTest.Height > iImgBorder Then
                                     dImageScale = ((bmTest.Height - iImgBorder) / iImgBorder) + 1
@@ -1003,7 +1003,7 @@ Module modImageGallery
                                             End If
                                             sBodyText += "<td ""colspan=1"">" & vbCrLf
                                             ' check image d=height and width
-                                            Dim bmTest As New Bitmap(sImagePath + sImageData)
+                                            Dim bmTest As New Bitmap((sImagePath + sImageData).Replace("\", "/"))
                                             If bmTest.Height > bmTest.Width Then
                                                 If bmTest.Height > iImgBorder Then
                                                     dImageScale = ((bmTest.Height - iImgBorder) / iImgBorder) + 1
@@ -1043,7 +1043,7 @@ Module modImageGallery
                                         End If
                                         sBodyText += "<td ""colspan=1"">" & vbCrLf
                                         ' check image d=height and width
-                                        Dim bmTest As New Bitmap(sImagePath + sImageData)
+                                        Dim bmTest As New Bitmap((sImagePath + sImageData).Replace("\", "/"))
                                         If bmTest.Height > bmTest.Width Then
                                             If bmTest.Height > iImgBorder Then
                                                 dImageScale = ((bmTest.Height - iImgBorder) / iImgBorder) + 1
@@ -1084,7 +1084,7 @@ Module modImageGallery
                                     End If
                                     sBodyText += "<td ""colspan=1"">" & vbCrLf
                                     ' check image d=height and width
-                                    Dim bmTest As New Bitmap(sImagePath + sImageData)
+                                    Dim bmTest As New Bitmap((sImagePath + sImageData).Replace("\", "/"))
                                     If bmTest.Height > bmTest.Width Then
                                         If bmTest.Height > iImgBorder Then
                                             dImageScale = ((bmTest.Height - iImgBorder) / iImgBorder) + 1
@@ -1125,7 +1125,7 @@ Module modImageGallery
                                 End If
                                 sBodyText += "<td ""colspan=1"">" & vbCrLf
                                 ' check image d=height and width
-                                Dim bmTest As New Bitmap(sImagePath + sImageData)
+                                Dim bmTest As New Bitmap((sImagePath + sImageData).Replace("\", "/"))
                                 If bmTest.Height > bmTest.Width Then
                                     If bmTest.Height > iImgBorder Then
                                         dImageScale = ((bmTest.Height - iImgBorder) / iImgBorder) + 1
@@ -1223,7 +1223,7 @@ Module modImageGallery
                             End If
                             sBodyText += "<td ""colspan=1"">" & vbCrLf
                             ' check image d=height and width
-                            Dim bmTest As New Bitmap(sImagePath + sImageData)
+                            Dim bmTest As New Bitmap((sImagePath + sImageData).Replace("\", "/"))
                             If bmTest.Height > bmTest.Width Then
                                 If bmTest.Height > iImgBorder Then
                                     dImageScale = ((bmTest.Height - iImgBorder) / iImgBorder) + 1
@@ -1263,7 +1263,7 @@ Module modImageGallery
                         End If
                         sBodyText += "<td ""colspan=1"">" & vbCrLf
                         ' check image d=height and width
-                        Dim bmTest As New Bitmap(sImagePath + sImageData)
+                        Dim bmTest As New Bitmap((sImagePath + sImageData).Replace("\", "/"))
                         If bmTest.Height > bmTest.Width Then
                             If bmTest.Height > iImgBorder Then
                                 dImageScale = ((bmTest.Height - iImgBorder) / iImgBorder) + 1
@@ -1304,7 +1304,7 @@ Module modImageGallery
                     End If
                     sBodyText += "<td ""colspan=1"">" & vbCrLf
                     ' check image d=height and width
-                    Dim bmTest As New Bitmap(sImagePath + sImageData)
+                    Dim bmTest As New Bitmap((sImagePath + sImageData).Replace("\", "/"))
                     If bmTest.Height > bmTest.Width Then
                         If bmTest.Height > iImgBorder Then
                             dImageScale = ((bmTest.Height - iImgBorder) / iImgBorder) + 1
@@ -1344,7 +1344,7 @@ Module modImageGallery
                     End If
                     sBodyText += "<td ""colspan=1"">" & vbCrLf
                     ' check image d=height and width
-                    Dim bmTest As New Bitmap(sImagePath + sImageData)
+                    Dim bmTest As New Bitmap((sImagePath + sImageData).Replace("\", "/"))
                     If bmTest.Height > bmTest.Width Then
                         If bmTest.Height > iImgBorder Then
                             dImageScale = ((bmTest.Height - iImgBorder) / iImgBorder) + 1

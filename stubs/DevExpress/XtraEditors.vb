@@ -254,6 +254,7 @@ Namespace DevExpress.XtraEditors
             End Get
             Set(value As Image)
                 mButton.Image = value
+                Apply()
             End Set
         End Property
         Public Property Location As ImageLocation
@@ -262,25 +263,28 @@ Namespace DevExpress.XtraEditors
             End Get
             Set(value As ImageLocation)
                 mLocation = value
-                Select Case value
-                    Case ImageLocation.MiddleCenter
-                        mButton.ImageAlign = ContentAlignment.MiddleCenter
-                        mButton.TextImageRelation = If(mButton.Text = "", TextImageRelation.Overlay, TextImageRelation.ImageBeforeText)
-                    Case ImageLocation.TopCenter
-                        mButton.ImageAlign = ContentAlignment.TopCenter
-                        mButton.TextImageRelation = TextImageRelation.ImageAboveText
-                    Case ImageLocation.MiddleRight
-                        mButton.ImageAlign = ContentAlignment.MiddleRight
-                        mButton.TextImageRelation = TextImageRelation.TextBeforeImage
-                    Case ImageLocation.TopLeft
-                        mButton.ImageAlign = ContentAlignment.TopLeft
-                        mButton.TextImageRelation = TextImageRelation.ImageBeforeText
-                    Case Else
-                        mButton.ImageAlign = ContentAlignment.MiddleLeft
-                        mButton.TextImageRelation = TextImageRelation.ImageBeforeText
-                End Select
+                Apply()
             End Set
         End Property
+        Friend Sub Apply()
+            Dim rel = TextImageRelation.ImageBeforeText, align = ContentAlignment.MiddleLeft
+            Select Case mLocation
+                Case ImageLocation.MiddleCenter
+                    align = ContentAlignment.MiddleCenter
+                    If mButton.Text = "" Then rel = TextImageRelation.Overlay
+                Case ImageLocation.TopCenter
+                    align = ContentAlignment.TopCenter
+                    rel = TextImageRelation.ImageAboveText
+                Case ImageLocation.MiddleRight
+                    align = ContentAlignment.MiddleRight
+                    rel = TextImageRelation.TextBeforeImage
+                Case ImageLocation.TopLeft
+                    align = ContentAlignment.TopLeft
+                    rel = TextImageRelation.Overlay
+            End Select
+            mButton.ImageAlign = align
+            mButton.TextImageRelation = If(mButton.Image Is Nothing, TextImageRelation.Overlay, rel)
+        End Sub
     End Class
 
     Public Class SimpleButton
@@ -292,8 +296,11 @@ Namespace DevExpress.XtraEditors
         Public Sub New()
             Appearance = New AppearanceObject(Me)
             ImageOptions = New SimpleButtonImageOptions(Me)
-            TextImageRelation = TextImageRelation.ImageBeforeText
             UseVisualStyleBackColor = True
+        End Sub
+        Protected Overrides Sub OnTextChanged(e As EventArgs)
+            MyBase.OnTextChanged(e)
+            ImageOptions.Apply()
         End Sub
         Public ReadOnly Property Appearance As AppearanceObject
         Public ReadOnly Property AppearanceHovered As New AppearanceObject
@@ -422,7 +429,7 @@ Namespace DevExpress.XtraEditors
         Inherits UserControl
         Implements ISupportInitialize
         Protected ReadOnly Box As New TextBox With {.Dock = DockStyle.Fill, .BorderStyle = BorderStyle.None}
-        Protected ReadOnly DropButton As New Button With {.Dock = DockStyle.Right, .Width = 22, .Text = "▼", .FlatStyle = FlatStyle.Flat}
+        Protected ReadOnly DropButton As New Button With {.Dock = DockStyle.Right, .Width = 18, .FlatStyle = FlatStyle.Flat}
         Public Event EditValueChanged As EventHandler
         Public Sub New()
             BorderStyle = BorderStyle.FixedSingle
@@ -431,9 +438,16 @@ Namespace DevExpress.XtraEditors
             Controls.Add(Box)
             Controls.Add(DropButton)
             AddHandler DropButton.Click, Sub() OnDropButtonClick()
+            AddHandler DropButton.Paint, AddressOf PaintArrow
             AddHandler Box.TextChanged, Sub() OnTextChanged(EventArgs.Empty)
         End Sub
         Protected MustOverride Sub OnDropButtonClick()
+        Private Sub PaintArrow(sender As Object, e As PaintEventArgs)
+            Dim cx = DropButton.Width \ 2, cy = DropButton.Height \ 2
+            Using b As New SolidBrush(If(Enabled, SystemColors.ControlText, SystemColors.GrayText))
+                e.Graphics.FillPolygon(b, {New Point(cx - 4, cy - 2), New Point(cx + 5, cy - 2), New Point(cx, cy + 3)})
+            End Using
+        End Sub
         <Browsable(True), EditorBrowsable(EditorBrowsableState.Always), DesignerSerializationVisibility(DesignerSerializationVisibility.Visible)>
         Public Overrides Property Text As String
             Get

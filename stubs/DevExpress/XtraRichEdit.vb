@@ -560,9 +560,9 @@ Namespace DevExpress.XtraRichEdit
                           Return If(m.Success, CSng(m.Groups(1).Value), d)
                       End Function
             Dim land = Regex.IsMatch(rtf, "\\landscape(?![a-z])")
-            Dim w = num("paperw", 12240), h = num("paperh", 15840)
+            Dim w = num("paperw", sec.WidthTw), h = num("paperh", sec.HeightTw)
             sec.SetPaper(If(land, h, w), If(land, w, h), land)
-            sec.MarginTw = {num("margl", 1800), num("margr", 1800), num("margt", 1440), num("margb", 1440)}
+            sec.MarginTw = {num("margl", sec.MarginTw(0)), num("margr", sec.MarginTw(1)), num("margt", sec.MarginTw(2)), num("margb", sec.MarginTw(3))}
             sec.DifferentFirstPage = Regex.IsMatch(rtf, "\\titlepg(?![a-z])")
             Dim footer As String = Nothing
             For Each word In {"footerr", "footer", "footerl", "footerf", "headerr", "header", "headerl", "headerf"}
@@ -798,6 +798,7 @@ Namespace DevExpress.XtraRichEdit
                               End If
                               pending = False
                               cellHas = True
+                              If tableDepth > 0 AndAlso cellIndex <= 1 AndAlso cur.Empty() Then cur.Align = stack(stack.Count - 1).Align
                               add(t)
                           End Sub
             Dim tokens = Regex.Matches(html, "<!--[\s\S]*?-->|<!\[CDATA\[[\s\S]*?\]\]>|<!?[^>]*?>|[^<]+")
@@ -901,7 +902,17 @@ Namespace DevExpress.XtraRichEdit
             For Each p In paras
                 If body.Length > 0 Then body.Append("\par").Append(vbCrLf)
                 body.Append("\pard").Append(Choose(CInt(p.Align) + 1, "\ql", "\qr", "\qc")).Append(" ")
+                ' Neighbouring runs of one format are merged (Mono's RichTextBox misdraws a tab run followed by a like run).
+                Dim merged As New List(Of HRun)
                 For Each r In p.Runs.Where(Function(x) x.Text <> "")
+                    Dim l = If(merged.Count > 0, merged(merged.Count - 1).S, Nothing)
+                    If l IsNot Nothing AndAlso l.Font = r.S.Font AndAlso l.Size = r.S.Size AndAlso l.Bold = r.S.Bold AndAlso l.Italic = r.S.Italic AndAlso l.Under = r.S.Under AndAlso l.Color = r.S.Color Then
+                        merged(merged.Count - 1).Text &= r.Text
+                    Else
+                        merged.Add(New HRun With {.Text = r.Text, .S = r.S})
+                    End If
+                Next
+                For Each r In merged
                     If Not fonts.Contains(r.S.Font) Then fonts.Add(r.S.Font)
                     If Not colors.Contains(r.S.Color.ToArgb()) Then colors.Add(r.S.Color.ToArgb())
                     body.AppendFormat("{{\f{0}\fs{1}{2}{3}{4}\cf{5} {6}}}", fonts.IndexOf(r.S.Font), CInt(r.S.Size * 2), If(r.S.Bold, "\b", ""), If(r.S.Italic, "\i", ""),
@@ -956,7 +967,10 @@ Namespace DevExpress.XtraRichEdit
             Return f
         End Function
 
-        Private Function Measure(s As String, f As Font) As Single
+        ''' Text width in points; the PDF export measures with its own fonts instead.
+        Private Measure As Func(Of String, Font, Single) = AddressOf GdiMeasure
+
+        Private Function GdiMeasure(s As String, f As Font) As Single
             SyncLock Measurer
                 Return Measurer.MeasureString(s, f, PointF.Empty, Typo).Width * 72 / Measurer.DpiX
             End SyncLock
@@ -1023,7 +1037,18 @@ Namespace DevExpress.XtraRichEdit
             Return lines
         End Function
 
-        Friend Function Build(doc As Document, autoFitWindow As Boolean) As List(Of LaidPage)
+        Friend Function Build(doc As Document, autoFitWindow As Boolean, Optional measureWith As Func(Of String, Font, Single) = Nothing) As List(Of LaidPage)
+            SyncLock Typo
+                Measure = If(measureWith, AddressOf GdiMeasure)
+                Try
+                    Return BuildPages(doc, autoFitWindow)
+                Finally
+                    Measure = AddressOf GdiMeasure
+                End Try
+            End SyncLock
+        End Function
+
+        Private Function BuildPages(doc As Document, autoFitWindow As Boolean) As List(Of LaidPage)
             Dim sec = doc.Sections(0)
             Dim W = sec.PageWidthTw / 20, H = sec.PageHeightTw / 20
             Dim L = sec.MarginTw(0) / 20, R = sec.MarginTw(1) / 20, T = sec.MarginTw(2) / 20
@@ -1217,10 +1242,17 @@ Namespace DevExpress.XtraRichEdit
             Dim pdf As New PdfSharp.Pdf.PdfDocument()
             Dim fonts As New Dictionary(Of String, PdfSharp.Drawing.XFont)
             Dim streams As New List(Of MemoryStream)
-            For Each p In PageLayout.Build(doc, rc IsNot Nothing AndAlso rc.AutoFitWindow)
+            Dim xfont = Function(f As Font)
+                            Dim key = f.Name & f.SizeInPoints & f.Style
+                            If Not fonts.ContainsKey(key) Then fonts(key) = New PdfSharp.Drawing.XFont(f.Name, f.SizeInPoints, CType(f.Style And 3, PdfSharp.Drawing.XFontStyleEx))
+                            Return fonts(key)
+                        End Function
+            Dim mg = PdfSharp.Drawing.XGraphics.CreateMeasureContext(New PdfSharp.Drawing.XSize(2000, 2000), PdfSharp.Drawing.XGraphicsUnit.Point, PdfSharp.Drawing.XPageDirection.Downwards)
+            For Each p In PageLayout.Build(doc, rc IsNot Nothing AndAlso rc.AutoFitWindow, Function(s, f) CSng(mg.MeasureString(s, xfont(f), PdfSharp.Drawing.XStringFormats.Default).Width))
                 Dim pg = pdf.AddPage()
                 pg.Width = PdfSharp.Drawing.XUnit.FromPoint(p.Width)
                 pg.Height = PdfSharp.Drawing.XUnit.FromPoint(p.Height)
+                If p.Items.Count = 0 Then Continue For ' PDFsharp writes a broken stream for an empty drawing
                 Using gx = PdfSharp.Drawing.XGraphics.FromPdfPage(pg)
                     For Each it In p.Items
                         If it.Image IsNot Nothing Then
@@ -1228,9 +1260,7 @@ Namespace DevExpress.XtraRichEdit
                             streams.Add(ms)
                             gx.DrawImage(PdfSharp.Drawing.XImage.FromStream(ms), it.X, it.Y, it.W, it.H)
                         Else
-                            Dim key = it.Font.Name & it.Font.SizeInPoints & it.Font.Style
-                            If Not fonts.ContainsKey(key) Then fonts(key) = New PdfSharp.Drawing.XFont(it.Font.Name, it.Font.SizeInPoints, CType(it.Font.Style And 3, PdfSharp.Drawing.XFontStyleEx))
-                            gx.DrawString(it.Text, fonts(key), New PdfSharp.Drawing.XSolidBrush(PdfSharp.Drawing.XColor.FromArgb(it.Color.ToArgb())), it.X, it.Y, PdfSharp.Drawing.XStringFormats.TopLeft)
+                            gx.DrawString(it.Text, xfont(it.Font), New PdfSharp.Drawing.XSolidBrush(PdfSharp.Drawing.XColor.FromArgb(it.Color.ToArgb())), it.X, it.Y, PdfSharp.Drawing.XStringFormats.TopLeft)
                             If it.Font.Underline Then gx.DrawLine(New PdfSharp.Drawing.XPen(PdfSharp.Drawing.XColor.FromArgb(it.Color.ToArgb()), 0.5), it.X, it.Y + it.Ascent + 1.5, it.X + it.W, it.Y + it.Ascent + 1.5)
                         End If
                     Next

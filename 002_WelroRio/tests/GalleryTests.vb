@@ -1,0 +1,111 @@
+Imports System.IO
+Imports System.Text.RegularExpressions
+
+' The image gallery and its views (issue 16), and the full-size picture (issue 13).
+Public Class GalleryTests
+
+    ' A saved fabric as the fabric screen leaves it: the row, and its picture in Images\ and Images\Original\.
+    Private Shared Sub AddFabric(sName As String, sConstruction As String, bActive As Boolean, Optional sImage As String = "")
+        Using cn As New SqlServerCe.SqlCeConnection(gsMaterialsData), cmd As New SqlServerCe.SqlCeCommand("INSERT INTO Fabrics (Name, Construction, Active, Image1, Image2, ColorFamily) VALUES (@n, @c, @a, @i, '', 'All')", cn)
+            cmd.Parameters.AddWithValue("@n", sName)
+            cmd.Parameters.AddWithValue("@c", sConstruction)
+            cmd.Parameters.AddWithValue("@a", bActive.ToString)
+            cmd.Parameters.AddWithValue("@i", sImage)
+            cn.Open()
+            cmd.ExecuteNonQuery()
+            cmd.CommandText = "INSERT INTO ConstructionTypes (Name) VALUES (@c)"
+            If sConstruction <> "" AndAlso Not GetType(GalleryTests).Assembly Is Nothing Then Try : cmd.ExecuteNonQuery() : Catch : End Try
+        End Using
+        If sImage = "" Then Return
+        Using bm As New Bitmap(300, 200)
+            bm.Save(Path.Combine(gsSystemPath, "Fabrics", "Images", sImage))
+            bm.Save(Path.Combine(gsSystemPath, "Fabrics", "Images", "Original", sImage))
+        End Using
+    End Sub
+
+    ' The pictures the page shows, the blank placeholder left out.
+    Private Shared Function Pictures() As String()
+        Dim sPage = File.ReadAllText(gsSystemPath & "\Contents\HTML\gallery.htm")
+        Return Regex.Matches(sPage, "<img src=""[^""]*?([^""\\]+)""").Cast(Of Match).Select(Function(m) m.Groups(1).Value).Where(Function(s) s <> "Blank_256.png").ToArray()
+    End Function
+
+    Private Shared Function OpenGallery() As frmGallery
+        NewProgramFolder()
+        LoadSettings()
+        AddFabric("Linen", "Woven", True, "linen.png")
+        AddFabric("Jersey", "Knit", False, "jersey.png")
+        AddFabric("Plain", "Woven", True)
+        Forms.frmMain.Show()
+        Forms.frmGallery.Show()
+        Pump()
+        Return Forms.frmGallery
+    End Function
+
+    <Fact>
+    Public Sub GalleryShowsTheSavedPicturesAndActiveOnlyDropsInactiveOnes()
+        Dim f = OpenGallery()
+        Assert.Equal({"linen.png", "jersey.png"}, Pictures())
+        Assert.Contains("width=""128"" height=""85.3", File.ReadAllText(gsSystemPath & "\Contents\HTML\gallery.htm"))
+        f.chkActive.PerformClick()
+        Assert.Equal({"linen.png"}, Pictures())
+        f.btnStash.EditValue = "Patterns"
+        Assert.Empty(Pictures())
+        f.btnDone.PerformClick()
+        Assert.True(Forms.frmWelcome.Visible)
+        Forms.frmWelcome.Dispose()
+        Forms.frmMain.Dispose()
+    End Sub
+
+    <Fact>
+    Public Sub ViewsOpensTheKindsFilterAndItsChoiceNarrowsThePage()
+        Dim f = OpenGallery()
+        Assert.False(f.btnViews.Enabled)
+        f.btnStash.EditValue = "Fabrics"
+        Using oTimer As New Timer With {.Interval = 50}
+            AddHandler oTimer.Tick, Sub()
+                                        Dim oViews = Application.OpenForms.OfType(Of frmFabricViews).FirstOrDefault()
+                                        If oViews Is Nothing OrElse Not oViews.Visible Then Return
+                                        oTimer.Stop()
+                                        oViews.cboShowConstruction.SelectedIndex = oViews.cboShowConstruction.Properties.Items.IndexOf("Knit")
+                                        oViews.btnSelect.PerformClick()
+                                    End Sub
+            oTimer.Start()
+            f.btnViews.PerformClick()
+        End Using
+        Assert.Equal("Knit", udtShow.ShowConstruction)
+        Assert.Equal({"jersey.png"}, Pictures())
+        f.Dispose()
+        Forms.frmMain.Dispose()
+    End Sub
+
+    <Fact>
+    Public Sub PrintOpensTheReportEditorWithThePage()
+        Dim f = OpenGallery()
+        Using New DialogAnswerer()
+            f.btnPrint.PerformClick()
+            Pump()
+        End Using
+        Assert.True(Forms.frmReport.Visible)
+        Assert.Equal(gsSystemPath & "\Contents\HTML\gallery.htm", gsReportDocLoad)
+        Assert.Equal(gsSystemPath & "\Contents\HTML\Gallery", gsReportDocSave)
+        Assert.Contains("Image Gallery", Forms.frmReport.rtfEdit.Text)
+        Forms.frmReport.Dispose()
+        f.Dispose()
+        Forms.frmMain.Dispose()
+    End Sub
+
+    <Fact>
+    Public Sub FullSizeShowsTheOriginalOfTheClickedPicture()
+        NewProgramFolder()
+        LoadSettings()
+        AddFabric("Linen", "Woven", True, "linen.png")
+        udtFabric.Image1 = "linen.png"
+        giWelcomeFlag = 0
+        giImageClicked = 1
+        Forms.frmFullSize.Show()
+        Assert.Equal(New Size(300, 200), Forms.frmFullSize.picPhoto.Image.Size)
+        Forms.frmFullSize.btnDone.PerformClick()
+        Assert.True(Forms.frmFullSize.IsDisposed OrElse Not Forms.frmFullSize.Visible)
+    End Sub
+
+End Class
