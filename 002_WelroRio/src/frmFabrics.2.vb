@@ -157,7 +157,7 @@ Partial Public Class frmFabrics
             ' A missing image file is skipped; the picture stays empty and its zoom button stays
             ' disabled from ClearFabricRecord.
             If My.Computer.FileSystem.FileExists(sImagePath & udtFabric.Image1) Then
-                picPhoto1.Load(sImagePath & udtFabric.Image1)
+                picPhoto1.Load((sImagePath & udtFabric.Image1).Replace("\", "/"))
                 picPhoto1.SizeMode = PictureBoxSizeMode.Zoom
                 btnPicZoom1.Enabled = True
             End If
@@ -165,7 +165,7 @@ Partial Public Class frmFabrics
         If udtFabric.Image2 <> "" Then
             GetReportsFilePath("Fabric", sReportPath, sImagePath)
             If My.Computer.FileSystem.FileExists(sImagePath & udtFabric.Image2) Then
-                picPhoto2.Load(sImagePath & udtFabric.Image2)
+                picPhoto2.Load((sImagePath & udtFabric.Image2).Replace("\", "/"))
                 picPhoto2.SizeMode = PictureBoxSizeMode.Zoom
                 btnPicZoom2.Enabled = True
             End If

@@ -94,10 +94,10 @@ Public Class frmLicense
                 sMsg &= "Activation offline via email may take up to 24 hours to complete. " & vbCrLf & vbCrLf
                 sMsg &= "Activation offline via telephone must be completed during our regular business hours M-F 9AM to 4:30PM USA Central Time." & vbCrLf & vbCrLf
 
-                ' A response of 6 takes the branch the message calls Yes. Any other response goes
-                ' to offline activation.
+                ' A response of 2 (Yes) takes the branch the message calls Yes. Any other response
+                ' goes to offline activation.
                 iResponse = CustomBox(sMsg, 2)
-                If iResponse = 6 Then
+                If iResponse = 2 Then
                     gbInternetConnection = True
                     ' Both frames sit at the same location, so exactly one of them must be
                     ' visible.

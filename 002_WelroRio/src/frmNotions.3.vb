@@ -216,7 +216,7 @@ Partial Public Class frmNotions
         If udtNotion.Image1 <> "" Then 'load notion photo#1
             Call GetReportsFilePath("Notion", sReportPath, sImagePath)
             If My.Computer.FileSystem.FileExists(sImagePath & udtNotion.Image1) Then
-                picPhoto1.Load(sImagePath & udtNotion.Image1)
+                picPhoto1.Load((sImagePath & udtNotion.Image1).Replace("\", "/"))
                 picPhoto1.SizeMode = PictureBoxSizeMode.Zoom
             End If
         End If
@@ -226,7 +226,7 @@ Partial Public Class frmNotions
             Call GetReportsFilePath("Notion", sReportPath, sImagePath)
 
             If My.Computer.FileSystem.FileExists(sImagePath & udtNotion.Image2) Then
-                picPhoto2.Load(sImagePath & udtNotion.Image2)
+                picPhoto2.Load((sImagePath & udtNotion.Image2).Replace("\", "/"))
                 picPhoto2.SizeMode = PictureBoxSizeMode.Zoom
             End If
         End If

@@ -531,7 +531,7 @@ Partial Friend Module modGenerateHTML
                                         ' The bitmap is loaded only to read its pixel width and
                                         ' height. The img tag then shows the picture at its stored
                                         ' size.
-                                        Dim objSourceImage As New Bitmap(sImageName)
+                                        Dim objSourceImage As New Bitmap(sImageName.Replace("\", "/"))
                                         sBodyText += "<tr>" & vbCrLf
                                         sBodyText += "<td align=""center"">" & vbCrLf
                                         ' src is the full local path of the image. The report
@@ -543,7 +543,7 @@ Partial Friend Module modGenerateHTML
 
                                     sImageName = sImagePath & udtFabric.Image2
                                     If File.Exists(sImageName) = True Then
-                                        Dim objSourceImage As New Bitmap(sImageName)
+                                        Dim objSourceImage As New Bitmap(sImageName.Replace("\", "/"))
                                         sBodyText += "<td>" & vbCrLf
                                         sBodyText += "<div>&nbsp;</div>" & vbCrLf
                                         sBodyText += "</td>" & vbCrLf

@@ -460,7 +460,7 @@ Partial Module modGenerateHTML
 
                 ' The bitmap is opened only to read its pixel size, so the img tag shows the photo
                 ' at its native width and height.
-                Dim oImage As New Bitmap(sImageName)
+                Dim oImage As New Bitmap(sImageName.Replace("\", "/"))
 
                 sBodyText &= "<tr>" & vbNewLine
                 sBodyText &= "<td align=""center"">" & vbNewLine
@@ -477,7 +477,7 @@ Partial Module modGenerateHTML
 
             If System.IO.File.Exists(sImageName) Then
 
-                Dim oImage As New Bitmap(sImageName)
+                Dim oImage As New Bitmap(sImageName.Replace("\", "/"))
 
                 sBodyText &= "<td>" & vbNewLine
                 sBodyText &= "<div>&nbsp;</div>" & vbNewLine

@@ -563,7 +563,7 @@ Partial Module modGenerateHTML
                                         ' width and height, which go into the img tag. The src is
                                         ' the local file path, so the page shows the image only
                                         ' where that path resolves.
-                                        Dim imgFront As Bitmap = New Bitmap(sImageName)
+                                        Dim imgFront As Bitmap = New Bitmap(sImageName.Replace("\", "/"))
                                         sBodyText &= "<tr>" & vbCrLf
                                         sBodyText &= "<td align=""center"">" & vbCrLf
                                         sBodyText &= "<div><img src=""" & sImageName & """" & "class=""center"" width=""" & imgFront.Width & """ height=""" & imgFront.Height & """ /></div>" & vbCrLf
@@ -573,7 +573,7 @@ Partial Module modGenerateHTML
                                     ' Notions Back Image
                                     sImageName = sImagePath & udtNotion.Image2
                                     If File.Exists(sImageName) Then
-                                        Dim imgBack As Bitmap = New Bitmap(sImageName)
+                                        Dim imgBack As Bitmap = New Bitmap(sImageName.Replace("\", "/"))
                                         sBodyText &= "<td>" & vbCrLf
                                         sBodyText &= "<div>&nbsp;</div>" & vbCrLf
                                         sBodyText &= "</td>" & vbCrLf

@@ -606,7 +606,7 @@ Partial Module modGenerateHTML
                 ' The Bitmap is opened only to read its pixel width and height for the img tag. A
                 ' file that exists but is not a readable image makes this constructor throw, and
                 ' the page is never written.
-                Dim Picture As New Bitmap(sImageName)
+                Dim Picture As New Bitmap(sImageName.Replace("\", "/"))
 
                 sBodyText &= "<tr>" & vbCrLf
                 sBodyText &= "<td align=" & Chr(34) & "center" & Chr(34) & ">" & vbCrLf
@@ -621,7 +621,7 @@ Partial Module modGenerateHTML
             ' The spacer cell before the back picture puts it in the third column, under the Back
             ' Image label.
             If File.Exists(sImageName) Then
-                Dim Picture As New Bitmap(sImageName)
+                Dim Picture As New Bitmap(sImageName.Replace("\", "/"))
 
                 sBodyText &= "<td>" & vbCrLf
                 sBodyText &= "<div>" & "&nbsp;" & "</div>" & vbCrLf

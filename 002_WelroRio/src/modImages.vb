@@ -319,7 +319,7 @@ Module modImages
 
             ' The full-size copy goes to the Original subfolder under the same name. No format is
             ' passed, so the extension in destFileName does not choose the encoding here.
-            oBitmap.Save(sOrigFilePath & "\Original\" & destFileName)
+            oBitmap.Save((sOrigFilePath & "\Original\" & destFileName).Replace("\", "/"))
 
             Call resizeImage(sFileName, sOrigFilePath, destFileName, x, y)
 
@@ -337,7 +337,7 @@ Module modImages
         Try
             ' destFolder is joined straight to the name, so it must end with a path separator.
             ' When called from OpenImage, any older file of this name has already been deleted.
-            fName = destFolder & destFileName
+            fName = (destFolder & destFileName).Replace("\", "/")
             iSourceImage = Drawing.Bitmap.FromFile(sourceFileName)
 
             ' The match is case-sensitive. Only .jpg, .jpeg, .JPG and .JPEG are caught for JPEG,

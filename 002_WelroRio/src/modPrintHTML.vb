@@ -211,7 +211,7 @@ Module modPrintHTML
 
             If bWatermark Then
                 If File.Exists(sLogo) Then
-                    Dim w As DevExpress.XtraRichEdit.API.Native.Shape = footerSub.Shapes.InsertPicture(footerSub.CreatePosition(footerSub.Range.End.ToInt), Image.FromFile(sLogo))
+                    Dim w As DevExpress.XtraRichEdit.API.Native.Shape = footerSub.Shapes.InsertPicture(footerSub.CreatePosition(footerSub.Range.End.ToInt), Image.FromFile(sLogo.Replace("\", "/")))
                     ' The offset is in the document's current unit, and CLng rounds to a whole
                     ' number (to even on .5). Letter gives 8.5-1.5 = 7 and 11-0.5 = 10.5, which
                     ' becomes 10.

@@ -6,16 +6,8 @@ Public Class GalleryTests
 
     ' A saved fabric as the fabric screen leaves it: the row, and its picture in Images\ and Images\Original\.
     Private Shared Sub AddFabric(sName As String, sConstruction As String, bActive As Boolean, Optional sImage As String = "")
-        Using cn As New SqlServerCe.SqlCeConnection(gsMaterialsData), cmd As New SqlServerCe.SqlCeCommand("INSERT INTO Fabrics (Name, Construction, Active, Image1, Image2, ColorFamily) VALUES (@n, @c, @a, @i, '', 'All')", cn)
-            cmd.Parameters.AddWithValue("@n", sName)
-            cmd.Parameters.AddWithValue("@c", sConstruction)
-            cmd.Parameters.AddWithValue("@a", bActive.ToString)
-            cmd.Parameters.AddWithValue("@i", sImage)
-            cn.Open()
-            cmd.ExecuteNonQuery()
-            cmd.CommandText = "INSERT INTO ConstructionTypes (Name) VALUES (@c)"
-            If sConstruction <> "" AndAlso Not GetType(GalleryTests).Assembly Is Nothing Then Try : cmd.ExecuteNonQuery() : Catch : End Try
-        End Using
+        udtFabric = New NewMaterial With {.Name = sName, .Construction = sConstruction, .Active = bActive, .Image1 = sImage, .ColorFamily = "All"}
+        SaveFabricRecord()
         If sImage = "" Then Return
         Using bm As New Bitmap(300, 200)
             bm.Save(Path.Combine(gsSystemPath, "Fabrics", "Images", sImage))
@@ -32,6 +24,11 @@ Public Class GalleryTests
     Private Shared Function OpenGallery() As frmGallery
         NewProgramFolder()
         LoadSettings()
+        LoadFabricArrays()
+        For Each sType In {"Knit", "Woven"}
+            udtFabric.Construction = sType
+            SaveConstructionTypeRecord()
+        Next
         AddFabric("Linen", "Woven", True, "linen.png")
         AddFabric("Jersey", "Knit", False, "jersey.png")
         AddFabric("Plain", "Woven", True)
@@ -98,14 +95,16 @@ Public Class GalleryTests
     Public Sub FullSizeShowsTheOriginalOfTheClickedPicture()
         NewProgramFolder()
         LoadSettings()
+        LoadFabricArrays()
         AddFabric("Linen", "Woven", True, "linen.png")
         udtFabric.Image1 = "linen.png"
         giWelcomeFlag = 0
         giImageClicked = 1
-        Forms.frmFullSize.Show()
-        Assert.Equal(New Size(300, 200), Forms.frmFullSize.picPhoto.Image.Size)
-        Forms.frmFullSize.btnDone.PerformClick()
-        Assert.True(Forms.frmFullSize.IsDisposed OrElse Not Forms.frmFullSize.Visible)
+        Dim f = Forms.frmFullSize
+        f.Show()
+        Assert.Equal(New Size(300, 200), f.picPhoto.Image.Size)
+        f.btnDone.PerformClick()
+        Assert.True(f.IsDisposed)
     End Sub
 
 End Class

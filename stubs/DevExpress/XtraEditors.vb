@@ -348,6 +348,7 @@ Namespace DevExpress.XtraEditors
         Public Event EditValueChanged As EventHandler
         Public Sub New()
             Properties.OwnerEdit = Me
+            AutoSize = True
         End Sub
         Public ReadOnly Property Properties As New RepositoryItemCheckEdit
         Public Property EditValue As Object

@@ -140,7 +140,7 @@ Namespace DevExpress.XtraRichEdit
         End Sub
 
         Friend Sub UndoLast()
-            If undoStack.Count > 0 AndAlso undoStack.Peek().Item2 = edits Then
+            If undoStack.Count > 0 AndAlso (undoStack.Peek().Item2 = edits OrElse Not CanUndo) Then
                 DocIO.LoadString(Document, undoStack.Pop().Item1, DocumentFormat.Rtf, "")
             Else
                 Undo()
@@ -303,6 +303,23 @@ Namespace DevExpress.XtraRichEdit
     ''' RTF, HTML and plain text in and out.
     Friend Module DocIO
         Private ReadOnly Latin1 As Encoding = Encoding.GetEncoding("iso-8859-1")
+        Private ReadOnly Aliases As New Dictionary(Of String, String)(StringComparer.OrdinalIgnoreCase)
+
+        ''' Mono names a font by the family it found (Arial shows as Nimbus Sans); files keep the name the document asked for.
+        Friend Sub RememberFont(name As String)
+            Using f As New Font(name, 10)
+                SyncLock Aliases
+                    If Not Aliases.ContainsKey(f.Name) Then Aliases(f.Name) = name
+                End SyncLock
+            End Using
+        End Sub
+
+        Friend Function FontName(f As Font) As String
+            Dim n As String = Nothing
+            SyncLock Aliases
+                Return If(Aliases.TryGetValue(f.Name, n), n, f.Name)
+            End SyncLock
+        End Function
         Private Const FieldMark As Char = ChrW(&HF8FF)
 
         ''' The program joins paths with backslashes; on Unix they become slashes.
@@ -403,9 +420,10 @@ Namespace DevExpress.XtraRichEdit
                 Dim p = paras(pi)
                 sb.Append("\pard").Append(Choose(CInt(p.Align) + 1, "\ql", "\qr", "\qc")).Append(" ")
                 For Each r In p.Runs
-                    If Not fonts.Contains(r.Font.Name) Then fonts.Add(r.Font.Name)
+                    Dim fn = FontName(r.Font)
+                    If Not fonts.Contains(fn) Then fonts.Add(fn)
                     If Not colors.Contains(r.Color.ToArgb()) Then colors.Add(r.Color.ToArgb())
-                    sb.AppendFormat("{{\f{0}\fs{1}{2}{3}{4}\cf{5} ", fonts.IndexOf(r.Font.Name), CInt(r.Font.SizeInPoints * 2), If(r.Font.Bold, "\b", ""),
+                    sb.AppendFormat("{{\f{0}\fs{1}{2}{3}{4}\cf{5} ", fonts.IndexOf(fn), CInt(r.Font.SizeInPoints * 2), If(r.Font.Bold, "\b", ""),
                                     If(r.Font.Italic, "\i", ""), If(r.Font.Underline, "\ul", ""), colors.IndexOf(r.Color.ToArgb()) + 1)
                     Dim s = r.Text.ToString(), pos = 0
                     ' A field's result is wrapped as a field group; the rest is plain text.
@@ -564,6 +582,12 @@ Namespace DevExpress.XtraRichEdit
             sec.SetPaper(If(land, h, w), If(land, w, h), land)
             sec.MarginTw = {num("margl", sec.MarginTw(0)), num("margr", sec.MarginTw(1)), num("margt", sec.MarginTw(2)), num("margb", sec.MarginTw(3))}
             sec.DifferentFirstPage = Regex.IsMatch(rtf, "\\titlepg(?![a-z])")
+            Dim ft = Regex.Match(rtf, "\{\\fonttbl")
+            If ft.Success Then
+                For Each m As Match In Regex.Matches(rtf.Substring(ft.Index, GroupEnd(rtf, ft.Index) - ft.Index), "\\f\d+(?:\\[a-z]+-?\d* ?|\{[^{}]*\}|\s)*([^;\\{}]+);")
+                    RememberFont(m.Groups(1).Value.Trim())
+                Next
+            End If
             Dim footer As String = Nothing
             For Each word In {"footerr", "footer", "footerl", "footerf", "headerr", "header", "headerl", "headerf"}
                 rtf = ReplaceGroups(rtf, word, Function(g, hd)
@@ -623,7 +647,7 @@ Namespace DevExpress.XtraRichEdit
             Dim sb As New StringBuilder()
             Dim pic As Picture = Nothing
             For Each r In runs
-                sb.AppendFormat("<span style=""font-family:'{0}';font-size:{1};{2}{3}{4}color:#{5:X6}"">", r.Font.Name, Pt(r.Font.SizeInPoints),
+                sb.AppendFormat("<span style=""font-family:'{0}';font-size:{1};{2}{3}{4}color:#{5:X6}"">", FontName(r.Font), Pt(r.Font.SizeInPoints),
                                 If(r.Font.Bold, "font-weight:bold;", ""), If(r.Font.Italic, "font-style:italic;", ""),
                                 If(r.Font.Underline, "text-decoration:underline;", ""), r.Color.ToArgb() And &HFFFFFF)
                 For Each ch In r.Text.ToString()
@@ -779,26 +803,41 @@ Namespace DevExpress.XtraRichEdit
             Dim stack As New List(Of Sty) From {New Sty With {.Tag = ""}}
             Dim paras As New List(Of HPara)
             Dim cur As New HPara()
-            Dim tableDepth = 0, cellIndex = 0, skip = 0, pending = False, cellHas = False
-            Dim endPara = Sub(force As Boolean)
-                              If cur.Runs.Count > 0 Then cur.Runs(cur.Runs.Count - 1).Text = cur.Runs(cur.Runs.Count - 1).Text.TrimEnd(" "c)
-                              If force OrElse Not cur.Empty() Then paras.Add(cur)
-                              cur = New HPara With {.Align = stack(stack.Count - 1).Align}
+            ' A row of the outermost table: each cell a list of lines; at the row's end line k of every cell
+            ' becomes one tab-separated paragraph.
+            Dim row As List(Of List(Of HPara)) = Nothing
+            Dim tableDepth = 0, skip = 0, pending = False
+            Dim top = Function() stack(stack.Count - 1)
+            Dim trimEnd = Sub(p As HPara)
+                              If p.Runs.Count > 0 Then p.Runs(p.Runs.Count - 1).Text = p.Runs(p.Runs.Count - 1).Text.TrimEnd(" "c)
                           End Sub
-            Dim add = Sub(t As String)
-                          Dim s = stack(stack.Count - 1)
-                          cur.Runs.Add(New HRun With {.Text = t, .S = s})
-                      End Sub
-            ' Blocks inside a table cell break the line only when more content follows in the same cell;
-            ' the new line keeps the cell's column.
+            Dim endPara = Sub(force As Boolean)
+                              trimEnd(cur)
+                              If force OrElse Not cur.Empty() Then paras.Add(cur)
+                              cur = New HPara With {.Align = top().Align}
+                          End Sub
+            Dim add = Sub(t As String) cur.Runs.Add(New HRun With {.Text = t, .S = top()})
+            Dim flushRow = Sub()
+                               If row Is Nothing Then Return
+                               For k = 0 To row.Max(Function(c) c.Count) - 1
+                                   Dim p As New HPara With {.Align = If(row.Count = 1, row(0)(k).Align, HorizontalAlignment.Left)}
+                                   For c = 0 To row.Count - 1
+                                       If c > 0 Then p.Runs.Add(New HRun With {.Text = vbTab, .S = top()})
+                                       If k < row(c).Count Then trimEnd(row(c)(k)) : p.Runs.AddRange(row(c)(k).Runs)
+                                   Next
+                                   If Not p.Empty() AndAlso p.Runs.Any(Function(r) r.Text.Trim(" "c, CChar(vbTab)) <> "") Then paras.Add(p)
+                               Next
+                               row = Nothing
+                               cur = New HPara With {.Align = top().Align}
+                           End Sub
+            ' Blocks inside a cell start a new line of the cell when more content follows.
             Dim content = Sub(t As String)
-                              If pending AndAlso tableDepth > 0 AndAlso Not cur.Empty() Then
-                                  endPara(False)
-                                  If tableDepth = 1 AndAlso cellIndex > 1 Then add(New String(CChar(vbTab), cellIndex - 1))
+                              If pending AndAlso row IsNot Nothing AndAlso Not cur.Empty() Then
+                                  cur = New HPara With {.Align = top().Align}
+                                  row(row.Count - 1).Add(cur)
                               End If
                               pending = False
-                              cellHas = True
-                              If tableDepth > 0 AndAlso cellIndex <= 1 AndAlso cur.Empty() Then cur.Align = stack(stack.Count - 1).Align
+                              If cur.Empty() Then cur.Align = top().Align
                               add(t)
                           End Sub
             Dim tokens = Regex.Matches(html, "<!--[\s\S]*?-->|<!\[CDATA\[[\s\S]*?\]\]>|<!?[^>]*?>|[^<]+")
@@ -809,7 +848,7 @@ Namespace DevExpress.XtraRichEdit
                     If skip > 0 Then Continue For
                     Dim t = Net.WebUtility.HtmlDecode(Regex.Replace(v, "\s+", " "))
                     Dim lastText = String.Concat(cur.Runs.Select(Function(r) r.Text))
-                    If lastText = "" OrElse lastText.EndsWith(" ") OrElse lastText.EndsWith(vbTab) OrElse pending Then t = t.TrimStart(" "c)
+                    If lastText = "" OrElse lastText.EndsWith(" ") OrElse pending Then t = t.TrimStart(" "c)
                     If t <> "" Then content(t)
                     Continue For
                 End If
@@ -824,13 +863,14 @@ Namespace DevExpress.XtraRichEdit
                 If closing Then
                     Dim idx = stack.FindLastIndex(Function(s) s.Tag = name)
                     If idx > 0 Then stack.RemoveRange(idx, stack.Count - idx)
+                    If (name = "tr" OrElse name = "table") AndAlso tableDepth = 1 Then flushRow()
                     If name = "table" Then tableDepth = Math.Max(0, tableDepth - 1)
-                    If (name = "tr" AndAlso tableDepth = 1) OrElse (Blocks.Contains(name) AndAlso tableDepth = 0) Then endPara(False)
-                    If tableDepth > 0 AndAlso cellHas AndAlso (Blocks.Contains(name) OrElse name = "tr") Then pending = True
+                    If Blocks.Contains(name) AndAlso tableDepth = 0 Then endPara(False)
+                    If tableDepth > 0 AndAlso (Blocks.Contains(name) OrElse name = "tr") Then pending = True
                     Continue For
                 End If
                 Dim a = Attrs(m.Groups(3).Value)
-                Dim st = stack(stack.Count - 1).Copy()
+                Dim st = top().Copy()
                 st.Tag = name
                 Select Case name
                     Case "b", "strong", "th" : st.Bold = True
@@ -857,7 +897,7 @@ Namespace DevExpress.XtraRichEdit
                 If a.ContainsKey("style") Then ApplyDecls(st, Decls(a("style")))
                 Select Case name
                     Case "br"
-                        If tableDepth > 0 Then pending = cellHas Else endPara(True)
+                        If tableDepth > 0 Then pending = True Else endPara(True)
                     Case "img"
                         Dim img = LoadImage(If(a.ContainsKey("src"), a("src"), ""), baseDir)
                         If img IsNot Nothing Then
@@ -872,17 +912,18 @@ Namespace DevExpress.XtraRichEdit
                         If tableDepth = 0 Then endPara(False)
                         tableDepth += 1
                     Case "tr"
-                        If tableDepth = 1 Then endPara(False) : cellIndex = 0 : pending = False : cellHas = False
+                        If tableDepth = 1 Then flushRow()
                     Case "td", "th"
                         If tableDepth = 1 Then
-                            pending = False : cellHas = False
-                            If cellIndex > 0 Then add(vbTab)
-                            cellIndex += 1
-                        Else
+                            If row Is Nothing Then row = New List(Of List(Of HPara))
+                            cur = New HPara With {.Align = st.Align}
+                            row.Add(New List(Of HPara) From {cur})
+                            pending = False
+                        ElseIf Not cur.Empty() Then
                             add(" ")
                         End If
                 End Select
-                If Blocks.Contains(name) AndAlso tableDepth > 0 AndAlso name <> "table" AndAlso cellHas Then pending = True
+                If Blocks.Contains(name) AndAlso tableDepth > 0 AndAlso name <> "table" Then pending = True
                 If Blocks.Contains(name) AndAlso tableDepth = 0 Then
                     endPara(False)
                     cur.Align = st.Align
@@ -895,6 +936,7 @@ Namespace DevExpress.XtraRichEdit
                 End If
                 If Not Voids.Contains(name) AndAlso m.Groups(4).Value <> "/" Then stack.Add(st)
             Next
+            flushRow()
             endPara(False)
             ' RTF of the paragraphs
             Dim fonts As New List(Of String), colors As New List(Of Integer)
@@ -1084,9 +1126,20 @@ Namespace DevExpress.XtraRichEdit
                 Dim p = paras(i)
                 Dim text = p.PlainText()
                 If text.Contains(ChrW(12)) Then
+                    ' A page break: what else the paragraph holds goes on the new page.
                     newPage()
-                    i += 1
-                    Continue While
+                    Dim rest As New ParaInfo With {.Start = p.Start, .Align = p.Align, .Font = p.Font}
+                    For Each pr In p.Runs
+                        Dim nr As New RunInfo With {.Start = pr.Start, .Font = pr.Font, .Color = pr.Color}
+                        nr.Text.Append(pr.Text.ToString().Replace(ChrW(12), ""))
+                        rest.Runs.Add(nr)
+                    Next
+                    If rest.PlainText().Trim() = "" Then
+                        i += 1
+                        Continue While
+                    End If
+                    p = rest
+                    text = rest.PlainText()
                 End If
                 If Not text.Contains(vbTab) Then
                     For Each ln In LayoutRuns(doc, p.Runs, p.Font, cw, p.Align, bottom - T)
@@ -1108,7 +1161,7 @@ Namespace DevExpress.XtraRichEdit
                 Dim colW(n - 1) As Single
                 For Each row In rows
                     For c = 0 To row.Count - 1
-                        colW(c) = Math.Max(colW(c), row(c).Sum(Function(x) Measure(x.Text.ToString(), x.Font)) + 8)
+                        colW(c) = Math.Max(colW(c), row(c).Sum(Function(x) RunWidth(doc, x)) + 8)
                     Next
                 Next
                 Dim total = colW.Sum()
@@ -1169,6 +1222,16 @@ Namespace DevExpress.XtraRichEdit
                 If pg.Start < 0 Then pg.Start = If(pages.IndexOf(pg) > 0, pages(pages.IndexOf(pg) - 1).[End], 0) : pg.[End] = pg.Start
             Next
             Return pages
+        End Function
+
+        ''' Unwrapped width of a run: its text plus its pictures.
+        Private Function RunWidth(sd As SubDocument, r As RunInfo) As Single
+            Dim w As Single = 0
+            Dim t = r.Text.ToString()
+            For Each ch In t.Where(Function(x) sd.Pictures.ContainsKey(x))
+                w += sd.Pictures(ch).WidthTw / 20
+            Next
+            Return w + Measure(Regex.Replace(t, "[\uE000-\uF8FF]", ""), r.Font)
         End Function
 
         Private Function PageRun(sd As SubDocument, r As RunInfo, pageNo As Integer) As RunInfo
@@ -1388,6 +1451,7 @@ Namespace DevExpress.XtraRichEdit.API.Native
                                           Dim st = f.Style
                                           If cp.Bold.HasValue Then st = If(cp.Bold.Value, st Or FontStyle.Bold, st And Not FontStyle.Bold)
                                           If cp.Italic.HasValue Then st = If(cp.Italic.Value, st Or FontStyle.Italic, st And Not FontStyle.Italic)
+                                          If cp.FontName IsNot Nothing Then DocIO.RememberFont(cp.FontName)
                                           Return New Font(If(cp.FontName, f.Name), If(cp.FontSize.HasValue, cp.FontSize.Value * zoom, f.Size), st)
                                       End Function)
             If cp.ForeColor.HasValue Then

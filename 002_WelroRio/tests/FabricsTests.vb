@@ -1,0 +1,354 @@
+Imports System.IO
+Imports System.Reflection
+
+' The Fabrics screen (issue 6): every job as the user runs it from the Welcome screen.
+Public Class FabricsTests
+    Inherits FabNotTestBase
+
+    Private ReadOnly F As frmFabrics
+
+    Public Sub New()
+        Forms.frmWelcome.btnFabrics.PerformClick()
+        Pump()
+        F = Forms.frmFabrics
+    End Sub
+
+    ''' <summary>Types a fabric into the screen and saves it as the user does.</summary>
+    Private Sub SaveFabric(sName As String, Optional sConstruction As String = "Woven", Optional bActive As Boolean = True,
+                           Optional sFamily As String = "")
+        F.txtName.Text = sName
+        F.cboConstruction.Text = sConstruction
+        F.cboColorFamily.Text = sFamily
+        F.txtWidth.Text = "45"
+        F.chkMaterialActive.Checked = bActive
+        F.btnSave.PerformClick()
+    End Sub
+
+    Private Function Roots() As String()
+        Return F.tvMaterials.Nodes.Cast(Of TreeNode).Select(Function(n) n.Text).ToArray()
+    End Function
+
+    <Fact>
+    Public Sub TreeListsFiltersAndExpandsDetails()
+        SaveFabric("Denim", "Woven", True, "Blue")
+        SaveFabric("Jersey", "Knit", False, "Red")
+        Assert.Equal({"DENIM", "JERSEY"}, Roots())
+        Assert.Contains("Construction: Woven", F.tvMaterials.Nodes(0).Nodes.Cast(Of TreeNode).Select(Function(n) n.Text))
+        Assert.True(F.tvMaterials.Nodes(0).IsExpanded)
+
+        F.cboShowView.Text = "Show Active Only"
+        Assert.Equal({"DENIM"}, Roots())
+        F.cboShowView.Text = "Show All"
+        F.cboShowConstruction.Text = "Knit"
+        Assert.Equal({"JERSEY"}, Roots())
+        F.cboShowConstruction.Text = "All"
+        F.cboShowColorFamily.Text = "Blue"
+        Assert.Equal({"DENIM"}, Roots())
+
+        F.chkExpand.Checked = False
+        Assert.False(F.tvMaterials.Nodes(0).IsExpanded)
+    End Sub
+
+    <Fact>
+    Public Sub OpenFillsTheFormFromTheTreeAndWritesThePreview()
+        SaveFabric("Denim", "Woven", True, "Blue")
+        Using New DialogAnswerer("btn2")
+            F.btnNew.PerformClick()
+        End Using
+        ClickNode(F.tvMaterials, F.tvMaterials.Nodes(0), False)
+        F.btnOpen.PerformClick()
+        Assert.Equal("Denim", F.txtName.Text)
+        Assert.Equal("Woven", F.cboConstruction.Text)
+        Assert.Contains("Fabric Record: Denim", File.ReadAllText(sFolder & "/Fabrics/Fabric.htm"))
+
+        Using New DialogAnswerer("btn2")
+            F.btnNew.PerformClick()
+        End Using
+        ClickNode(F.tvMaterials, F.tvMaterials.Nodes(0).Nodes(1), True)
+        Assert.Equal("Blue", F.cboColorFamily.Text)
+    End Sub
+
+    <Fact>
+    Public Sub NewClearsTheScreenOnlyAfterConfirmation()
+        F.txtName.Text = "Denim"
+        Using oAnswer As New DialogAnswerer("btn1")
+            F.btnNew.PerformClick()
+            Assert.Equal("Denim", F.txtName.Text)
+        End Using
+        Using oAnswer As New DialogAnswerer("btn2")
+            F.btnNew.PerformClick()
+            Assert.Contains(oAnswer.Messages, Function(s) s.Contains("Clear the fabric record?"))
+        End Using
+        Assert.Equal("", F.txtName.Text)
+    End Sub
+
+    <Fact>
+    Public Sub SaveStoresANewRecordAndAnEditAndReloadsTheTree()
+        SaveFabric("Denim")
+        Assert.Equal({"DENIM"}, Roots())
+        F.txtDescription.Text = "Dark blue"
+        F.btnSave.PerformClick()
+        Assert.Equal(1, GetFabricRecordCount())
+        udtFabric.Name = "Denim"
+        LoadFabricRecord()
+        Assert.Equal("Dark blue", udtFabric.Description)
+    End Sub
+
+    <Fact>
+    Public Sub DeleteRemovesTheRowAndItsReportFiles()
+        SaveFabric("Denim")
+        File.WriteAllText(sFolder & "/Fabrics/Denim.rtf", "x")
+        File.WriteAllText(sFolder & "/Fabrics/Denim.htm", "x")
+        Using New DialogAnswerer("btn2")
+            F.btnDelete.PerformClick()
+        End Using
+        Assert.Equal(0, GetFabricRecordCount())
+        Assert.Empty(Roots())
+        Assert.False(File.Exists(sFolder & "/Fabrics/Denim.rtf"))
+        Assert.False(File.Exists(sFolder & "/Fabrics/Denim.htm"))
+    End Sub
+
+    <Fact>
+    Public Sub PrintRecordOpensTheReportEditor()
+        SaveFabric("Denim")
+        F.btnPrint.PerformClick()
+        Pump()
+        Assert.True(Forms.frmReport.Visible)
+        Assert.Contains("Fabric Record: Denim", Forms.frmReport.rtfEdit.Text)
+    End Sub
+
+    <Fact>
+    Public Sub PrintSelectedViewsReportsEveryRecordPassingTheFilters()
+        SaveFabric("Denim")
+        SaveFabric("Jersey", "Knit")
+        F.cboShowConstruction.Text = "Knit"
+        F.btnPrintAll.PerformClick()
+        Pump()
+        Assert.Contains("Fabric Record: Jersey", Forms.frmReport.rtfEdit.Text)
+        Assert.DoesNotContain("Denim", Forms.frmReport.rtfEdit.Text)
+    End Sub
+
+    <Fact>
+    Public Sub PrintBlankFormOpensTheReportEditor()
+        F.btnPrintBlank.PerformClick()
+        Pump()
+        Assert.True(Forms.frmReport.Visible)
+        Assert.Contains("Construction", Forms.frmReport.rtfEdit.Text)
+    End Sub
+
+    <Fact>
+    Public Sub PreviewTabWritesThePage()
+        SaveFabric("Denim")
+        F.tabMain.SelectedTabPage = F.tabSummary
+        Assert.Contains("Fabric Record: Denim", File.ReadAllText(sFolder & "/Fabrics/Fabric.htm"))
+    End Sub
+
+    <Fact>
+    Public Sub PhotoIsAddedShownFullSizeAndCleared()
+        F.txtName.Text = "Denim"
+        Using New FileDialogAnswer(MakePhoto())
+            F.btnPicOpen1.PerformClick()
+        End Using
+        Assert.Equal("Denim_1.jpg", udtFabric.Image1)
+        Assert.NotNull(F.picPhoto1.Image)
+        Assert.True(File.Exists(sFolder & "/Fabrics/Images/Original/Denim_1.jpg"))
+        Using oResized As New Bitmap(sFolder & "/Fabrics/Images/Denim_1.jpg")
+            Assert.Equal(265, oResized.Width)
+        End Using
+
+        Using New FormAction(Of frmFullSize)(Sub(oFull)
+                                                  Assert.NotNull(oFull.picPhoto.Image)
+                                                  oFull.btnDone.PerformClick()
+                                              End Sub)
+            F.btnPicZoom1.PerformClick()
+        End Using
+
+        F.btnPicClear1.PerformClick()
+        Assert.Null(F.picPhoto1.Image)
+        Assert.Equal("", udtFabric.Image1)
+        Assert.False(File.Exists(sFolder & "/Fabrics/Images/Denim_1.jpg"))
+    End Sub
+
+    <Fact>
+    Public Sub ConstructionTypesAreAddedAndDeletedAfterConfirmation()
+        F.cboConstruction.Text = "Woven"
+        F.btnAddType.PerformClick()
+        Assert.Contains("Woven", F.cboConstruction.Properties.Items.Cast(Of Object).Select(Function(o) o.ToString()))
+        Assert.Contains("Woven", F.cboShowConstruction.Properties.Items.Cast(Of Object).Select(Function(o) o.ToString()))
+        Using New DialogAnswerer("btn1")
+            F.btnDeleteType.PerformClick()
+        End Using
+        Assert.True(CheckForConstructionTypeRecord())
+        Using New DialogAnswerer("btn2")
+            F.btnDeleteType.PerformClick()
+        End Using
+        Assert.False(CheckForConstructionTypeRecord())
+        Assert.DoesNotContain("Woven", F.cboConstruction.Properties.Items.Cast(Of Object).Select(Function(o) o.ToString()))
+    End Sub
+
+    <Fact>
+    Public Sub ColourFamiliesAreAddedAndDeletedAfterConfirmation()
+        F.cboColorFamily.Text = "Teal"
+        F.btnAddColorFamily.PerformClick()
+        Assert.Contains("Teal", F.cboShowColorFamily.Properties.Items.Cast(Of Object).Select(Function(o) o.ToString()))
+        Using New DialogAnswerer("btn2")
+            F.btnDeleteColorFamily.PerformClick()
+        End Using
+        Assert.DoesNotContain("Teal", F.cboColorFamily.Properties.Items.Cast(Of Object).Select(Function(o) o.ToString()))
+    End Sub
+
+    <Fact>
+    Public Sub VendorsDialogAddsAVendorToTheList()
+        Using New FormAction(Of frmVendors)(Sub(oVendors)
+                                                 oVendors.txtVendorName.Text = "Fabric Barn"
+                                                 oVendors.btnSave.PerformClick()
+                                                 oVendors.btnDone.PerformClick()
+                                             End Sub)
+            F.btnVendors.PerformClick()
+        End Using
+        Assert.Contains("Fabric Barn", F.cboVendors.Properties.Items.Cast(Of Object).Select(Function(o) o.ToString()))
+    End Sub
+
+    <Fact>
+    Public Sub ColourPaletteDialogPaintsTheSwatches()
+        Using New FormAction(Of frmColors)(Sub(oColors)
+                                                oColors.txtName.Text = "Sea"
+                                                oColors.txtNumColors.Text = "1"
+                                                Raise(oColors.txtNumColors, "OnLeave")
+                                                oColors.cboColor0.Color = Color.Teal
+                                                oColors.txtCode0.Text = "T1"
+                                                oColors.txtName0.Text = "Teal"
+                                                oColors.btnSave.PerformClick()
+                                                oColors.btnDone.PerformClick()
+                                            End Sub)
+            F.btnColors.PerformClick()
+        End Using
+        Assert.Equal(Color.Teal.ToArgb(), F.picColor0.BackColor.ToArgb())
+        Assert.Equal("T1-Teal;", F.txtColors.Text)
+        Assert.Equal("Sea", udtFabric.ColorName)
+    End Sub
+
+    <Fact>
+    Public Sub HelpOpensTheHelpCenter()
+        F.btnHelp.PerformClick()
+        Pump()
+        Assert.True(Forms.frmHelp.Visible)
+    End Sub
+
+    <Fact>
+    Public Sub DoneReturnsToWelcome()
+        F.btnDone.PerformClick()
+        Pump()
+        Assert.True(F.IsDisposed)
+        Assert.True(Forms.frmWelcome.Visible)
+    End Sub
+
+    <Fact>
+    Public Sub EvaluationModeRefusesAFourthRecord()
+        SaveFabric("A") : SaveFabric("B") : SaveFabric("C")
+        Using oAnswer As New DialogAnswerer()
+            SaveFabric("D")
+            Assert.Contains(oAnswer.Messages, Function(s) s.Contains("evaluation mode"))
+        End Using
+        Assert.Equal(3, GetFabricRecordCount())
+    End Sub
+
+    <Fact>
+    Public Sub UpperCasedNameFindsTheStoredRecord()
+        SaveFabric("Denim")
+        SaveFabric("DENIM", "Knit")
+        Assert.Equal(1, GetFabricRecordCount())
+        udtFabric.Name = "DENIM"
+        LoadFabricRecord()
+        Assert.Equal("Knit", udtFabric.Construction)
+    End Sub
+
+End Class
+
+' Shared by the Fabrics and Notions tests: a fresh program folder with Welcome shown, and ways to
+' reach what the user clicks in the modal dialogs the screens open.
+Public MustInherit Class FabNotTestBase
+    Implements IDisposable
+
+    Protected ReadOnly sFolder As String
+
+    Protected Sub New()
+        sFolder = NewProgramFolder()
+        LoadSettings()
+        Forms.frmMain.Show()
+        Forms.frmWelcome.MdiParent = Forms.frmMain
+        Forms.frmWelcome.Show()
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        For Each oForm As Form In Application.OpenForms.Cast(Of Form).ToList()
+            If oForm IsNot Forms.frmMain AndAlso Not TypeOf oForm Is frmDialog Then oForm.Dispose()
+        Next
+    End Sub
+
+    ' A click or double-click on a tree node, raised by the tree as the mouse does.
+    Protected Shared Sub ClickNode(oTree As TreeView, oNode As TreeNode, bDouble As Boolean)
+        Raise(oTree, If(bDouble, "OnNodeMouseDoubleClick", "OnNodeMouseClick"), New TreeNodeMouseClickEventArgs(oNode, MouseButtons.Left, If(bDouble, 2, 1), 0, 0))
+    End Sub
+
+    Protected Shared Sub Raise(oControl As Control, sMethod As String, Optional e As EventArgs = Nothing)
+        oControl.GetType().GetMethod(sMethod, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(oControl, {If(e, EventArgs.Empty)})
+    End Sub
+
+    Protected Function MakePhoto() As String
+        Dim sPhoto As String = Path.Combine(sFolder, "photo.jpg")
+        Using oBitmap As New Bitmap(400, 300)
+            Using g = Graphics.FromImage(oBitmap) : g.Clear(Color.SkyBlue) : End Using
+            oBitmap.Save(sPhoto, Imaging.ImageFormat.Jpeg)
+        End Using
+        Return sPhoto
+    End Function
+
+    ' Acts once on the first visible form that matches (a dialog the program shows) and
+    ' re-raises on Dispose what failed inside it.
+    Protected Class WhenShown
+        Implements IDisposable
+        Private ReadOnly oTimer As New Timer With {.Interval = 50}
+        Private oError As Exception
+
+        Friend Sub New(fMatch As Func(Of Form, Boolean), aAct As Action(Of Form))
+            AddHandler oTimer.Tick, Sub()
+                                        Dim oForm = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(f) f.Visible AndAlso fMatch(f))
+                                        If oForm Is Nothing Then Return
+                                        oTimer.Stop()
+                                        Try
+                                            aAct(oForm)
+                                        Catch ex As Exception
+                                            oError = ex
+                                            oForm.Dispose()
+                                        End Try
+                                    End Sub
+            oTimer.Start()
+        End Sub
+
+        Public Sub Dispose() Implements IDisposable.Dispose
+            oTimer.Dispose()
+            If oError IsNot Nothing Then Throw New Exception("In the dialog: " & oError.Message, oError)
+        End Sub
+    End Class
+
+    Protected Class FormAction(Of T As Form)
+        Inherits WhenShown
+        Friend Sub New(aAct As Action(Of T))
+            MyBase.New(Function(f) TypeOf f Is T, Sub(f) aAct(CType(f, T)))
+        End Sub
+    End Class
+
+    ' Picks a file in the open-file dialog as the user does: the name typed, then Open.
+    Protected Class FileDialogAnswer
+        Inherits WhenShown
+        Friend Sub New(sFile As String)
+            MyBase.New(Function(f) f.GetType().Name = "DialogForm" AndAlso f.Text = "Open",
+                       Sub(f)
+                           Dim oControls = f.Controls.Cast(Of Control)
+                           oControls.OfType(Of ComboBox).First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = sFile
+                           oControls.OfType(Of Button).First(Function(b) b.Text = "Open").PerformClick()
+                       End Sub)
+        End Sub
+    End Class
+End Class
