@@ -85,7 +85,7 @@ Partial Public Class frmEmbroidery
 
             ' A missing image file leaves the picture blank, as set by the clear.
             If My.Computer.FileSystem.FileExists(sImagePath & udtEmbroidery.Image1) Then
-                picPhoto1.Load(sImagePath & udtEmbroidery.Image1)
+                picPhoto1.Load((sImagePath & udtEmbroidery.Image1).Replace("\", "/"))
 
                 picPhoto1.SizeMode = PictureBoxSizeMode.Zoom
             End If
@@ -97,7 +97,7 @@ Partial Public Class frmEmbroidery
             GetReportsFilePath("Embroidery", sReportPath, sImagePath)
 
             If My.Computer.FileSystem.FileExists(sImagePath & udtEmbroidery.Image2) Then
-                picPhoto2.Load(sImagePath & udtEmbroidery.Image2)
+                picPhoto2.Load((sImagePath & udtEmbroidery.Image2).Replace("\", "/"))
 
                 picPhoto2.SizeMode = PictureBoxSizeMode.Zoom
             End If
@@ -442,8 +442,8 @@ Partial Public Class frmEmbroidery
     Private Sub cboShowType_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cboShowCompany.SelectedIndexChanged
 
         If bIsLoading = True Then Exit Sub
-        ' The company filter is kept in udtShow.ShowType.
-        udtShow.ShowType = cboShowCompany.Text
+        ' The company filter is kept in udtShow.ShowCompany, which LoadEmbroideryListBox filters on.
+        udtShow.ShowCompany = cboShowCompany.Text
         LoadEmbroideryListBox()
 
     End Sub

@@ -102,7 +102,7 @@ Partial Public Class frmEquipment
             Call GetReportsFilePath("Equipment", sReportPath, sImagePath)
             ' A stored file name whose file is gone is skipped without a message.
             If My.Computer.FileSystem.FileExists(sImagePath & udtEquipment.Image1) Then
-                picPhoto1.Load(sImagePath & udtEquipment.Image1)
+                picPhoto1.Load((sImagePath & udtEquipment.Image1).Replace("\", "/"))
                 picPhoto1.SizeMode = PictureBoxSizeMode.Zoom
             End If
         End If
@@ -110,7 +110,7 @@ Partial Public Class frmEquipment
         If udtEquipment.Image2 <> "" Then
             Call GetReportsFilePath("Equipment", sReportPath, sImagePath)
             If My.Computer.FileSystem.FileExists(sImagePath & udtEquipment.Image2) Then
-                picPhoto2.Load(sImagePath & udtEquipment.Image2)
+                picPhoto2.Load((sImagePath & udtEquipment.Image2).Replace("\", "/"))
                 picPhoto2.SizeMode = PictureBoxSizeMode.Zoom
             End If
         End If

@@ -289,6 +289,8 @@ Partial Public Class frmEquipment
 
     Private Sub btnVendors_Click(sender As Object, e As EventArgs) Handles btnVendors.Click
         frmVendors.ShowDialog()
+        ' frmVendors points the shared webPrint at its own browser, which Done disposes.
+        LoadEquipmentArrays()
     End Sub
 
     Private Sub btnColors_Click(sender As Object, e As EventArgs)

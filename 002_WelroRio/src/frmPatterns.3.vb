@@ -152,7 +152,7 @@ Partial Public Class frmPatterns
             ' button stays disabled.
             Call GetReportsFilePath("Pattern", sReportPath, sImagePath)
             If My.Computer.FileSystem.FileExists(sImagePath & udtPattern.Image1) Then
-                picPhoto1.Load(sImagePath & udtPattern.Image1)
+                picPhoto1.Load((sImagePath & udtPattern.Image1).Replace("\", "/"))
                 picPhoto1.SizeMode = PictureBoxSizeMode.Zoom
                 btnPicZoom1.Enabled = True
             End If
@@ -162,7 +162,7 @@ Partial Public Class frmPatterns
         If udtPattern.Image2 <> "" Then
             Call GetReportsFilePath("Pattern", sReportPath, sImagePath)
             If My.Computer.FileSystem.FileExists(sImagePath & udtPattern.Image2) Then
-                picPhoto2.Load(sImagePath & udtPattern.Image2)
+                picPhoto2.Load((sImagePath & udtPattern.Image2).Replace("\", "/"))
                 picPhoto2.SizeMode = PictureBoxSizeMode.Zoom
                 btnPicZoom2.Enabled = True
             End If
@@ -173,7 +173,7 @@ Partial Public Class frmPatterns
         If udtPattern.Image3 <> "" Then
             Call GetReportsFilePath("Pattern", sReportPath, sImagePath)
             If My.Computer.FileSystem.FileExists(sImagePath & udtPattern.Image3) Then
-                picPhoto3.Load(sImagePath & udtPattern.Image3)
+                picPhoto3.Load((sImagePath & udtPattern.Image3).Replace("\", "/"))
                 picPhoto3.SizeMode = PictureBoxSizeMode.Zoom
                 btnPicZoom3.Enabled = True
             End If
@@ -183,7 +183,7 @@ Partial Public Class frmPatterns
         If udtPattern.Image4 <> "" Then
             Call GetReportsFilePath("Pattern", sReportPath, sImagePath)
             If My.Computer.FileSystem.FileExists(sImagePath & udtPattern.Image4) Then
-                picPhoto4.Load(sImagePath & udtPattern.Image4)
+                picPhoto4.Load((sImagePath & udtPattern.Image4).Replace("\", "/"))
                 picPhoto4.SizeMode = PictureBoxSizeMode.Zoom
                 btnPicZoom4.Enabled = True
             End If

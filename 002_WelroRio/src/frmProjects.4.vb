@@ -37,7 +37,7 @@ Partial Public Class frmProjects
             If udtProject.Image1 <> "" Then
                 Call GetReportsFilePath("Project", sReportPath, sImagePath)
                 If My.Computer.FileSystem.FileExists(sImagePath & udtProject.Image1) Then
-                    Me.picPhoto1.Load(sImagePath & udtProject.Image1)
+                    Me.picPhoto1.Load((sImagePath & udtProject.Image1).Replace("\", "/"))
                     Me.picPhoto1.SizeMode = PictureBoxSizeMode.Zoom
                     Me.btnPicZoom1.Enabled = True
                 End If
@@ -45,7 +45,7 @@ Partial Public Class frmProjects
             If udtProject.Image2 <> "" Then
                 Call GetReportsFilePath("Project", sReportPath, sImagePath)
                 If My.Computer.FileSystem.FileExists(sImagePath & udtProject.Image2) Then
-                    Me.picPhoto2.Load(sImagePath & udtProject.Image2)
+                    Me.picPhoto2.Load((sImagePath & udtProject.Image2).Replace("\", "/"))
                     Me.picPhoto2.SizeMode = PictureBoxSizeMode.Zoom
                     Me.btnPicZoom2.Enabled = True
                 End If
@@ -54,7 +54,7 @@ Partial Public Class frmProjects
             If udtProject.Image3 <> "" Then
                 Call GetReportsFilePath("Project", sReportPath, sImagePath)
                 If My.Computer.FileSystem.FileExists(sImagePath & udtProject.Image3) Then
-                    Me.picPhoto3.Load(sImagePath & udtProject.Image3)
+                    Me.picPhoto3.Load((sImagePath & udtProject.Image3).Replace("\", "/"))
                     Me.picPhoto3.SizeMode = PictureBoxSizeMode.Zoom
                     Me.btnPicZoom3.Enabled = True
                 End If
@@ -63,7 +63,7 @@ Partial Public Class frmProjects
             If udtProject.Image4 <> "" Then
                 Call GetReportsFilePath("Project", sReportPath, sImagePath)
                 If My.Computer.FileSystem.FileExists(sImagePath & udtProject.Image4) Then
-                    Me.picPhoto4.Load(sImagePath & udtProject.Image4)
+                    Me.picPhoto4.Load((sImagePath & udtProject.Image4).Replace("\", "/"))
                     Me.picPhoto4.SizeMode = PictureBoxSizeMode.Zoom
                     Me.btnPicZoom4.Enabled = True
                 End If

@@ -151,7 +151,7 @@ Partial Public Class frmPublications
                 ' zoom button disabled.
                 GetReportsFilePath("Book", sReportPath, sImagePath)
                 If My.Computer.FileSystem.FileExists(sImagePath & udtBook.Image1) Then
-                    picPhoto1.Load(sImagePath & udtBook.Image1)
+                    picPhoto1.Load((sImagePath & udtBook.Image1).Replace("\", "/"))
                     picPhoto1.SizeMode = PictureBoxSizeMode.Zoom
                     btnPicZoom1.Enabled = True
                 End If
@@ -160,7 +160,7 @@ Partial Public Class frmPublications
             If udtBook.Image2 <> "" Then
                 GetReportsFilePath("Book", sReportPath, sImagePath)
                 If My.Computer.FileSystem.FileExists(sImagePath & udtBook.Image2) Then
-                    picPhoto2.Load(sImagePath & udtBook.Image2)
+                    picPhoto2.Load((sImagePath & udtBook.Image2).Replace("\", "/"))
                     picPhoto2.SizeMode = PictureBoxSizeMode.Zoom
                     btnPicZoom2.Enabled = True
                 End If
@@ -169,7 +169,7 @@ Partial Public Class frmPublications
             If udtBook.Image3 <> "" Then
                 GetReportsFilePath("Book", sReportPath, sImagePath)
                 If My.Computer.FileSystem.FileExists(sImagePath & udtBook.Image3) Then
-                    picPhoto3.Load(sImagePath & udtBook.Image3)
+                    picPhoto3.Load((sImagePath & udtBook.Image3).Replace("\", "/"))
                     picPhoto3.SizeMode = PictureBoxSizeMode.Zoom
                     btnPicZoom3.Enabled = True
                 End If
@@ -178,7 +178,7 @@ Partial Public Class frmPublications
             If udtBook.Image4 <> "" Then
                 GetReportsFilePath("Book", sReportPath, sImagePath)
                 If My.Computer.FileSystem.FileExists(sImagePath & udtBook.Image4) Then
-                    picPhoto4.Load(sImagePath & udtBook.Image4)
+                    picPhoto4.Load((sImagePath & udtBook.Image4).Replace("\", "/"))
                     picPhoto4.SizeMode = PictureBoxSizeMode.Zoom
                     btnPicZoom4.Enabled = True
                 End If

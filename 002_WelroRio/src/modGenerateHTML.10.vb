@@ -458,7 +458,7 @@ Partial Module modGenerateHTML
                                         ' The img width and height come from the bitmap's own
                                         ' pixel size, so each image is shown at its stored
                                         ' dimensions.
-                                        Dim objImage As Bitmap = New Bitmap(sImageName)
+                                        Dim objImage As Bitmap = New Bitmap(sImageName.Replace("\", "/"))
                                         ' The image row is opened only inside this branch, so the
                                         ' back-image cells below fall inside it only when the
                                         ' front image file exists.
@@ -472,7 +472,7 @@ Partial Module modGenerateHTML
                                     ' As with the front image, an empty Image2 only yields the
                                     ' folder path, which File.Exists rejects, so nothing is added.
                                     If IO.File.Exists(sImageName) Then
-                                        Dim objImage As Bitmap = New Bitmap(sImageName)
+                                        Dim objImage As Bitmap = New Bitmap(sImageName.Replace("\", "/"))
                                         sBodyText &= "<td>" & vbNewLine
                                         sBodyText &= "<div>&nbsp;</div>" & vbNewLine
                                         sBodyText &= "</td>" & vbNewLine

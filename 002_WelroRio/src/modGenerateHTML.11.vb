@@ -468,7 +468,7 @@ Partial Module modGenerateHTML
                 ' height attributes so the image prints at its native size. For example, an 800 by
                 ' 600 file gives width="800" and height="600". A file that exists but is not a
                 ' readable image throws here, and no HTML file is written.
-                Dim img As New Bitmap(sImageName)
+                Dim img As New Bitmap(sImageName.Replace("\", "/"))
 
                 sBodyText &= "<tr>" & vbCrLf
 
@@ -487,7 +487,7 @@ Partial Module modGenerateHTML
             ' for a directory, so no second image cell is added.
             If File.Exists(sImageName) Then
 
-                Dim img As New Bitmap(sImageName)
+                Dim img As New Bitmap(sImageName.Replace("\", "/"))
 
                 sBodyText &= "<td>" & vbCrLf
                 sBodyText &= "<div>&nbsp;</div>" & vbCrLf
@@ -718,7 +718,8 @@ Partial Module modGenerateHTML
         sBodyText &= "</td>" & vbCrLf
         sBodyText &= "</tr>" & vbCrLf
 
-        sBodyText &= "</table>"
+        sBodyText &= "</table>" & vbCrLf & "</body>" & vbCrLf & "</html>" & vbCrLf
+        File.WriteAllText(sHTMLName, sBodyText)
 
     End Sub
 

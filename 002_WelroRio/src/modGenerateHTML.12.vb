@@ -377,7 +377,7 @@ Partial Module modGenerateHTML
                                 ' The image is opened only to read its pixel size, so it is shown
                                 ' at its natural size. A file that is not a readable image makes
                                 ' the constructor throw, which ends the whole report.
-                                Dim jpg As New Bitmap(sImageName)
+                                Dim jpg As New Bitmap(sImageName.Replace("\", "/"))
                                 sBodyText = sBodyText & "<tr>" & vbNewLine
                                 sBodyText = sBodyText & "<td align=""center"">" & vbNewLine
                                 sBodyText = sBodyText & "<div><img src=""" & sImageName & """class=""center"" width=""" & jpg.Width & """ height=""" & jpg.Height & """ /></div>" & vbNewLine
@@ -390,7 +390,7 @@ Partial Module modGenerateHTML
                             If File.Exists(sImageName) Then
                                 ' The spacer cell comes first so this picture lines up under the
                                 ' "Image 2" heading column.
-                                Dim jpg As New Bitmap(sImageName)
+                                Dim jpg As New Bitmap(sImageName.Replace("\", "/"))
                                 sBodyText = sBodyText & "<td>" & vbNewLine
                                 sBodyText = sBodyText & "<div>&nbsp;</div>" & vbNewLine
                                 sBodyText = sBodyText & "</td>" & vbNewLine

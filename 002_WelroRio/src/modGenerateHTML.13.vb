@@ -510,7 +510,7 @@ Partial Module modGenerateHTML
                     ' picture at actual size. For example, a 600 by 800 pixel file gives
                     ' width="600" height="800". A file that exists but cannot be read as an image
                     ' makes this constructor throw, and then no page is written.
-                    Dim oImage1 As New Bitmap(sImageName)
+                    Dim oImage1 As New Bitmap(sImageName.Replace("\", "/"))
 
                     sBodyText += "<tr>" & vbNewLine
                     sBodyText += "<td align=""center"">" & vbNewLine
@@ -523,7 +523,7 @@ Partial Module modGenerateHTML
                 sImageName = sImagePath & udtPattern.Image2
 
                 If IO.File.Exists(sImageName) = True Then
-                    Dim oImage2 As New Bitmap(sImageName)
+                    Dim oImage2 As New Bitmap(sImageName.Replace("\", "/"))
 
                     sBodyText += "<td>" & vbNewLine
                     sBodyText += "<div>&nbsp;</div>" & vbNewLine
@@ -565,7 +565,7 @@ Partial Module modGenerateHTML
                 'Get the next image file and if available, add the file to the report
                 sImageName = sImagePath & udtPattern.Image3
                 If IO.File.Exists(sImageName) = True Then
-                    Dim oImage3 As New Bitmap(sImageName)
+                    Dim oImage3 As New Bitmap(sImageName.Replace("\", "/"))
 
                     sBodyText += "<tr>" & vbNewLine
                     sBodyText += "<td align=""center"">" & vbNewLine
@@ -577,7 +577,7 @@ Partial Module modGenerateHTML
                 'Get the next image file and if available, add the file to the report
                 sImageName = sImagePath & udtPattern.Image4
                 If IO.File.Exists(sImageName) = True Then
-                    Dim oImage4 As New Bitmap(sImageName)
+                    Dim oImage4 As New Bitmap(sImageName.Replace("\", "/"))
 
                     sBodyText += "<td>" & vbNewLine
                     sBodyText += "<div>&nbsp;</div>" & vbNewLine

@@ -234,7 +234,8 @@ Partial Module modGenerateHTML
 		sBodyText += "</tr>" & vbNewLine
 
 		' main table end
-		sBodyText += "</table>" & vbNewLine
+		sBodyText += "</table>" & vbNewLine & "</body>" & vbNewLine & "</html>" & vbNewLine
+		IO.File.WriteAllText(sHTMLName, sBodyText)
 
 	End Sub
 #End Region

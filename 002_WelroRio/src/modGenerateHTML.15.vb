@@ -487,7 +487,7 @@ Partial Module modGenerateHTML
                                             ' that point, so the whole report is lost rather than
                                             ' one picture. The bitmap is read here only for its
                                             ' pixel width and height.
-                                            Dim bmp1 As Bitmap = New Bitmap(sImageName)
+                                            Dim bmp1 As Bitmap = New Bitmap(sImageName.Replace("\", "/"))
 
                                             sBodyText += "<tr>" & vbCrLf
                                             sBodyText += "<td align=" & Chr(34) & "center" & Chr(34) & ">" & vbCrLf
@@ -501,7 +501,7 @@ Partial Module modGenerateHTML
                                         ' front image.
                                         sImageName = sImagePath & udtPattern.Image2
                                         If File.Exists(sImageName) = True Then
-                                            Dim bmp2 As Bitmap = New Bitmap(sImageName)
+                                            Dim bmp2 As Bitmap = New Bitmap(sImageName.Replace("\", "/"))
 
                                             sBodyText += "<td>" & vbCrLf
                                             sBodyText += "<div>" & "&" & "nbsp;" & "</div>" & vbCrLf
@@ -546,7 +546,7 @@ Partial Module modGenerateHTML
                                         ' no cell for this image.
                                         sImageName = sImagePath & udtPattern.Image3
                                         If File.Exists(sImageName) = True Then
-                                            Dim bmp1 As Bitmap = New Bitmap(sImageName)
+                                            Dim bmp1 As Bitmap = New Bitmap(sImageName.Replace("\", "/"))
 
                                             sBodyText += "<tr>" & vbCrLf
                                             sBodyText += "<td align=" & Chr(34) & "center" & Chr(34) & ">" & vbCrLf
@@ -558,7 +558,7 @@ Partial Module modGenerateHTML
 
                                         sImageName = sImagePath & udtPattern.Image4
                                         If File.Exists(sImageName) = True Then
-                                            Dim bmp2 As Bitmap = New Bitmap(sImageName)
+                                            Dim bmp2 As Bitmap = New Bitmap(sImageName.Replace("\", "/"))
 
                                             sBodyText += "<td>" & vbCrLf
                                             sBodyText += "<div>" & "&" & "nbsp;" & "</div>" & vbCrLf

@@ -344,7 +344,7 @@ Partial Module modGenerateHTML
                 If File.Exists(sImageName) Then
 
                     ' get image dimensions
-                    Dim original As Bitmap = New Bitmap(sImageName)
+                    Dim original As Bitmap = New Bitmap(sImageName.Replace("\", "/"))
 
                     ' The row holding the first pair of photos is opened by the first photo's
                     ' cell.
@@ -366,7 +366,7 @@ Partial Module modGenerateHTML
                 If File.Exists(sImageName) Then
 
                     ' get image dimensions
-                    Dim original As Bitmap = New Bitmap(sImageName)
+                    Dim original As Bitmap = New Bitmap(sImageName.Replace("\", "/"))
 
                     ' The empty spacer cell keeps the second photo in the third column, under its
                     ' heading, with the middle column as a gap.
@@ -417,7 +417,7 @@ Partial Module modGenerateHTML
                 If File.Exists(sImageName) Then
 
                     ' get image dimensions
-                    Dim original As Bitmap = New Bitmap(sImageName)
+                    Dim original As Bitmap = New Bitmap(sImageName.Replace("\", "/"))
 
                     ' The later pair follows the same layout as the first, with the row opened by
                     ' the first photo's cell.
@@ -433,7 +433,7 @@ Partial Module modGenerateHTML
                 If File.Exists(sImageName) Then
 
                     ' get image dimensions
-                    Dim original As Bitmap = New Bitmap(sImageName)
+                    Dim original As Bitmap = New Bitmap(sImageName.Replace("\", "/"))
 
                     ' The spacer plays the same role here, putting the fourth photo in the third
                     ' column under the second Image heading.
@@ -598,7 +598,8 @@ Partial Module modGenerateHTML
         sBodyText &= "</td>" & vbNewLine
         sBodyText &= "</tr>" & vbNewLine
 
-        sBodyText &= "</table>" & vbNewLine
+        sBodyText &= "</table>" & vbNewLine & "</body>" & vbNewLine & "</html>" & vbNewLine
+        File.WriteAllText(sHTMLName, sBodyText)
 
     End Sub
 

@@ -312,7 +312,7 @@ Partial Module modGenerateHTML
                                     ' into the width and height attributes, so the page shows the
                                     ' photo at full size. A file that exists but is not a readable
                                     ' image makes this constructor throw.
-                                    Dim img As New Bitmap(sImageName)
+                                    Dim img As New Bitmap(sImageName.Replace("\", "/"))
                                     sBodyText += "<tr>" & vbCrLf
                                     sBodyText += "<td align=""center"">" & vbCrLf
                                     ' src is the local file path, so the saved page shows the
@@ -324,7 +324,7 @@ Partial Module modGenerateHTML
 
                                 sImageName = sImagePath & udtProject.Image2
                                 If File.Exists(sImageName) Then
-                                    Dim img As New Bitmap(sImageName)
+                                    Dim img As New Bitmap(sImageName.Replace("\", "/"))
 
                                     sBodyText += "<td>" & vbCrLf
                                     sBodyText += "<div>&nbsp;</div>" & vbCrLf
@@ -363,7 +363,7 @@ Partial Module modGenerateHTML
 
                                 sImageName = sImagePath & udtProject.Image3
                                 If File.Exists(sImageName) Then
-                                    Dim img As New Bitmap(sImageName)
+                                    Dim img As New Bitmap(sImageName.Replace("\", "/"))
                                     sBodyText += "<tr>" & vbCrLf
                                     sBodyText += "<td align=""center"">" & vbCrLf
                                     sBodyText += "<div><img src=""" & sImageName & """class=""center""" & " width=""" & img.Width & """ height=""" & img.Height & """ /></div>" & vbCrLf
@@ -372,7 +372,7 @@ Partial Module modGenerateHTML
 
                                 sImageName = sImagePath & udtProject.Image4
                                 If File.Exists(sImageName) Then
-                                    Dim img As New Bitmap(sImageName)
+                                    Dim img As New Bitmap(sImageName.Replace("\", "/"))
 
                                     sBodyText += "<td>" & vbCrLf
                                     sBodyText += "<div>&nbsp;</div>" & vbCrLf

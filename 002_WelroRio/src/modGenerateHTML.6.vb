@@ -104,7 +104,7 @@ Partial Module modGenerateHTML
                         ' value.
                         If CStr(NotionRow("Construction")) = udtShow.ShowConstruction Or udtShow.ShowConstruction = "All" Then
 
-                            If CStr(NotionRow("ColorFamily")) = udtShow.ShowColorFamily Or udtShow.ShowColorFamily = "All" Then
+                            If (CStr(NotionRow("ColorFamily")) = udtShow.ShowColorFamily Or udtShow.ShowColorFamily = "All") And (CStr(NotionRow("Type")) = udtShow.ShowType Or udtShow.ShowType = "All") Then
 
                                 ' LoadNotionsRecord takes no argument, so the name has to be set
                                 ' on udtNotion before the call.

@@ -330,7 +330,7 @@ Partial Module modGenerateHTML
                     ' The bitmap is opened only to read its pixel Width and Height. These are
                     ' written as img attributes so the page shows each picture at its natural
                     ' size.
-                    Dim oImage As New Bitmap(sImageName)
+                    Dim oImage As New Bitmap(sImageName.Replace("\", "/"))
                     sBodyText += "<tr>" & vbNewLine
                     sBodyText += "<td align=""center"">" & vbNewLine
                     ' src is the local file path, not embedded data. The saved page shows the
@@ -340,7 +340,7 @@ Partial Module modGenerateHTML
                 End If
                 sImageName = sImagePath & udtBook.Image2
                 If File.Exists(sImageName) Then
-                    Dim oImage As New Bitmap(sImageName)
+                    Dim oImage As New Bitmap(sImageName.Replace("\", "/"))
                     ' This spacer matches the one in the header row, keeping the back picture
                     ' under its label.
                     sBodyText += "<td>" & vbNewLine
@@ -379,7 +379,7 @@ Partial Module modGenerateHTML
                 End If
                 sImageName = sImagePath & udtBook.Image3
                 If File.Exists(sImageName) Then
-                    Dim oImage As New Bitmap(sImageName)
+                    Dim oImage As New Bitmap(sImageName.Replace("\", "/"))
                     sBodyText += "<tr>" & vbNewLine
                     sBodyText += "<td align=""center"">" & vbNewLine
                     sBodyText += "<div><img src=""" & sImageName & """class=""center"" width=""" & oImage.Width & """ height=""" & oImage.Height & """ /></div>" & vbNewLine
@@ -387,7 +387,7 @@ Partial Module modGenerateHTML
                 End If
                 sImageName = sImagePath & udtBook.Image4
                 If File.Exists(sImageName) Then
-                    Dim oImage As New Bitmap(sImageName)
+                    Dim oImage As New Bitmap(sImageName.Replace("\", "/"))
                     sBodyText += "<td>" & vbNewLine
                     sBodyText += "<div>&nbsp;</div>" & vbNewLine
                     sBodyText += "</td>" & vbNewLine

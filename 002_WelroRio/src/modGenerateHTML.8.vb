@@ -439,7 +439,7 @@ Partial Module modGenerateHTML
                                                     ' A 600 by 800 file is written as width="600"
                                                     ' height="800", so the page shows it at its stored
                                                     ' size.
-                                                    Dim myBitmap = New System.Drawing.Bitmap(sImageName)
+                                                    Dim myBitmap = New System.Drawing.Bitmap(sImageName.Replace("\", "/"))
 
                                                     ' The image row opens only when Image1's file
                                                     ' exists. Otherwise Image2's cells are added to the
@@ -457,7 +457,7 @@ Partial Module modGenerateHTML
 
                                                 sImageName = sImagePath & udtBook.Image2
                                                 If System.IO.File.Exists(sImageName) Then
-                                                    Dim myBitmap = New System.Drawing.Bitmap(sImageName)
+                                                    Dim myBitmap = New System.Drawing.Bitmap(sImageName.Replace("\", "/"))
 
                                                     sBodyText += "<td>" & vbCrLf
                                                     sBodyText += "<div>&nbsp;</div>" & vbCrLf
@@ -496,7 +496,7 @@ Partial Module modGenerateHTML
 
                                                 sImageName = sImagePath & udtBook.Image3
                                                 If System.IO.File.Exists(sImageName) Then
-                                                    Dim myBitmap = New System.Drawing.Bitmap(sImageName)
+                                                    Dim myBitmap = New System.Drawing.Bitmap(sImageName.Replace("\", "/"))
 
                                                     sBodyText += "<tr>" & vbCrLf
                                                     sBodyText += "<td align=" & """center""" & ">" & vbCrLf
@@ -507,7 +507,7 @@ Partial Module modGenerateHTML
                                                 sImageName = sImagePath & udtBook.Image4
 
                                                 If System.IO.File.Exists(sImageName) Then
-                                                    Dim myBitmap = New System.Drawing.Bitmap(sImageName)
+                                                    Dim myBitmap = New System.Drawing.Bitmap(sImageName.Replace("\", "/"))
 
                                                     sBodyText += "<td>" & vbCrLf
                                                     sBodyText += "<div>&nbsp;</div>" & vbCrLf

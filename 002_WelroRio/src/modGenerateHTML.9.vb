@@ -444,7 +444,7 @@ Partial Module modGenerateHTML
 
                 ' The bitmap is loaded only to read its Width and Height, so the image is printed
                 ' at its natural pixel size.
-                Dim bmp As New Bitmap(sImageName)
+                Dim bmp As New Bitmap(sImageName.Replace("\", "/"))
 
                 sBodyText &= "<tr>" & vbCrLf _
                              & "<td align=""center"">" & vbCrLf _
@@ -462,7 +462,7 @@ Partial Module modGenerateHTML
             ' disk is printed even when only Image1 enabled this section.
             If File.Exists(sImageName) Then
 
-                Dim bmp As New Bitmap(sImageName)
+                Dim bmp As New Bitmap(sImageName.Replace("\", "/"))
 
                 sBodyText &= "<td>" & vbCrLf _
                              & "<div>&nbsp;</div>" & vbCrLf _
@@ -658,7 +658,8 @@ Partial Module modGenerateHTML
                      & "<div class=""textLabel300"">Telephone:</div>" & vbCrLf _
                      & "</td>" & vbCrLf _
                      & "</tr>" & vbCrLf _
-                     & "</table>"
+                     & "</table>" & vbCrLf & "</body>" & vbCrLf & "</html>" & vbCrLf
+        File.WriteAllText(sHTMLName, sBodyText)
 
     End Sub
 #End Region

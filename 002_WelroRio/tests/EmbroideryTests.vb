@@ -19,6 +19,7 @@ Public Class EmbroideryTests
 
     Private Sub SaveRecord(sName As String, Optional sCompany As String = "Acme", Optional bActive As Boolean = True)
         f.txtName.Text = sName : f.cboCategory.Text = "Flowers" : f.cboCompany.Text = sCompany : f.txtArtist.Text = "Ann"
+        f.cboColorFamily.SelectedIndex = f.cboColorFamily.Properties.Items.IndexOf("Blue")
         udtEmbroidery.Active = bActive
         f.btnSave.PerformClick()
     End Sub
@@ -29,9 +30,9 @@ Public Class EmbroideryTests
 
     <Fact>
     Public Sub SaveAddsTheRecordAndAnEditUpdatesIt()
-        SaveRecord("Rose Border")
-        Assert.Equal("ROSE BORDER", NodeNames())
-        Assert.Equal(3, f.tvEmbroidery.Nodes(0).Nodes.Count)
+        SaveRecord("Rose")
+        Assert.Equal("ROSE", NodeNames())
+        Assert.Equal("Color Family: Blue", f.tvEmbroidery.Nodes(0).Nodes(2).Text)
         f.txtArtist.Text = "Bea"
         f.btnSave.PerformClick()
         udtEmbroidery.Artist = ""
@@ -53,11 +54,11 @@ Public Class EmbroideryTests
 
     <Fact>
     Public Sub DoubleClickOpensTheRecordByItsUpperCasedNameAndWritesThePreview()
-        SaveRecord("Rose Border")
-        AddPhoto(f.btnPicOpen1, "Rose Border")
+        SaveRecord("Rose")
+        AddPhoto(f.btnPicOpen1, "Rose")
         f.btnSave.PerformClick()
         ClickNode(f.tvEmbroidery, f.tvEmbroidery.Nodes(0).Nodes(1), True)
-        Assert.Equal("ROSE BORDER", f.txtName.Text)
+        Assert.Equal("ROSE", f.txtName.Text)
         Assert.Equal("Ann", f.txtArtist.Text)
         Assert.Equal("Acme", f.cboCompany.Text)
         Assert.NotNull(f.picPhoto1.Image)
@@ -66,7 +67,7 @@ Public Class EmbroideryTests
 
     <Fact>
     Public Sub OpenButtonOpensTheClickedNode()
-        SaveRecord("Rose Border")
+        SaveRecord("Rose")
         ClickNode(f.tvEmbroidery, f.tvEmbroidery.Nodes(0), False)
         f.txtArtist.Text = ""
         f.btnOpen.PerformClick()
@@ -131,28 +132,25 @@ Public Class EmbroideryTests
 
     <Fact>
     Public Sub PrintRecordOpensTheReportEditor()
-        SaveRecord("Rose Border")
-        f.btnPrint.PerformClick()
-        AssertReportShows(sDir & "/Embroidery/Embroidery.htm", "Ann")
+        SaveRecord("Rose")
+        AssertReportShows(f.btnPrint, sDir & "/Embroidery/Embroidery.htm", "Ann")
     End Sub
 
     <Fact>
     Public Sub PrintSelectedViewsListsTheRecordsThatPassTheFilters()
-        SaveRecord("Rose Border")
+        SaveRecord("Rose")
         SaveRecord("Tulip")
-        f.btnPrintAll.PerformClick()
-        AssertReportShows(sDir & "/Embroidery/Embroidery.htm", "Tulip")
+        AssertReportShows(f.btnPrintAll, sDir & "/Embroidery/Embroidery.htm", "Tulip")
     End Sub
 
     <Fact>
     Public Sub PrintBlankFormOpensTheReportEditor()
-        f.btnBlankReport.PerformClick()
-        AssertReportShows(sDir & "/Embroidery/Embroidery.htm", "Company")
+        AssertReportShows(f.btnBlankReport, sDir & "/Embroidery/Embroidery.htm", "Company")
     End Sub
 
     <Fact>
     Public Sub PreviewTabWritesThePage()
-        SaveRecord("Rose Border")
+        SaveRecord("Rose")
         f.tabMain.SelectedTabPage = f.tabSummary
         Assert.Contains("Ann", File.ReadAllText(sDir & "/Embroidery/Embroidery.htm"))
     End Sub
@@ -160,6 +158,7 @@ Public Class EmbroideryTests
     <Fact>
     Public Sub PhotoIsAddedInBothSizesShownFullSizeAndCleared()
         f.txtName.Text = "Rose"
+        f.tabAll.SelectedTabPage = f.tabBack
         AddPhoto(f.btnPicOpen2, "Rose")
         Assert.Equal("Rose_2.jpg", udtEmbroidery.Image2)
         Assert.Equal(265, WidthOf(sDir & "/Embroidery/Images/Rose_2.jpg"))
@@ -257,10 +256,13 @@ Friend Module ItemScreenTestSupport
         Return sDir
     End Function
 
+    ' Closes what a test opened; the program caught no error meanwhile.
     Friend Sub CloseScreens(f As Form)
         For Each o As Form In {f, Forms.frmReport, Forms.frmFullSize, Forms.frmHelp, Forms.frmWelcome}
             o.Dispose()
         Next
+        Dim sError As String = gsSystemPath & "/error.txt"
+        Assert.False(File.Exists(sError), If(File.Exists(sError), File.ReadAllText(sError), ""))
     End Sub
 
     ' Raises the tree's click or double-click on a node as the mouse does.
@@ -283,7 +285,7 @@ Friend Module ItemScreenTestSupport
                                End Sub))
     End Sub
 
-    Private Function Descendants(c As Control) As IEnumerable(Of Control)
+    Friend Function Descendants(c As Control) As IEnumerable(Of Control)
         Return c.Controls.Cast(Of Control).SelectMany(Function(x) {x}.Concat(Descendants(x)))
     End Function
 
@@ -311,8 +313,11 @@ Friend Module ItemScreenTestSupport
         End Using
     End Function
 
-    Friend Sub AssertReportShows(sHtml As String, sText As String)
-        Pump()
+    Friend Sub AssertReportShows(oPrint As DevExpress.XtraBars.BarItem, sHtml As String, sText As String)
+        Using New DialogAnswerer()
+            oPrint.PerformClick()
+            Pump()
+        End Using
         Assert.True(File.Exists(sHtml))
         Assert.True(Forms.frmReport.Visible)
         Assert.Same(Forms.frmMain, Forms.frmReport.MdiParent)

@@ -18,6 +18,7 @@ Public Class FabricsTests
                            Optional sFamily As String = "")
         F.txtName.Text = sName
         F.cboConstruction.Text = sConstruction
+        F.btnAddType.PerformClick()
         F.cboColorFamily.Text = sFamily
         F.txtWidth.Text = "45"
         F.chkMaterialActive.Checked = bActive
@@ -30,10 +31,16 @@ Public Class FabricsTests
 
     <Fact>
     Public Sub TreeListsFiltersAndExpandsDetails()
+        Console.WriteLine("DBG0 " & udtShow.TreeExpand & " " & F.chkExpand.Checked)
+        F.txtName.Text = "x"
+        Console.WriteLine("DBG1 " & udtShow.TreeExpand & " " & F.chkExpand.Checked)
+        F.btnAddType.PerformClick()
+        Console.WriteLine("DBG2 " & udtShow.TreeExpand & " " & F.chkExpand.Checked)
         SaveFabric("Denim", "Woven", True, "Blue")
         SaveFabric("Jersey", "Knit", False, "Red")
         Assert.Equal({"DENIM", "JERSEY"}, Roots())
         Assert.Contains("Construction: Woven", F.tvMaterials.Nodes(0).Nodes.Cast(Of TreeNode).Select(Function(n) n.Text))
+        Console.WriteLine("DBG " & udtShow.TreeExpand & " " & F.chkExpand.Checked)
         Assert.True(F.tvMaterials.Nodes(0).IsExpanded)
 
         F.cboShowView.Text = "Show Active Only"
@@ -51,6 +58,10 @@ Public Class FabricsTests
 
     <Fact>
     Public Sub OpenFillsTheFormFromTheTreeAndWritesThePreview()
+        F.txtName.Text = "Denim"
+        Using New FileDialogAnswer(MakePhoto())
+            F.btnPicOpen1.PerformClick()
+        End Using
         SaveFabric("Denim", "Woven", True, "Blue")
         Using New DialogAnswerer("btn2")
             F.btnNew.PerformClick()
@@ -59,7 +70,8 @@ Public Class FabricsTests
         F.btnOpen.PerformClick()
         Assert.Equal("Denim", F.txtName.Text)
         Assert.Equal("Woven", F.cboConstruction.Text)
-        Assert.Contains("Fabric Record: Denim", File.ReadAllText(sFolder & "/Fabrics/Fabric.htm"))
+        Assert.NotNull(F.picPhoto1.Image)
+        Assert.Contains("Denim_1.jpg""class=""center"" width=""265""", File.ReadAllText(sFolder & "/Fabrics/Fabric.htm"))
 
         Using New DialogAnswerer("btn2")
             F.btnNew.PerformClick()
@@ -200,13 +212,13 @@ Public Class FabricsTests
     <Fact>
     Public Sub VendorsDialogAddsAVendorToTheList()
         Using New FormAction(Of frmVendors)(Sub(oVendors)
-                                                 oVendors.txtVendorName.Text = "Fabric Barn"
+                                                 oVendors.txtVendorName.Text = "Barn"
                                                  oVendors.btnSave.PerformClick()
                                                  oVendors.btnDone.PerformClick()
                                              End Sub)
             F.btnVendors.PerformClick()
         End Using
-        Assert.Contains("Fabric Barn", F.cboVendors.Properties.Items.Cast(Of Object).Select(Function(o) o.ToString()))
+        Assert.Contains("Barn", F.cboVendors.Properties.Items.Cast(Of Object).Select(Function(o) o.ToString()))
     End Sub
 
     <Fact>

@@ -1,78 +1,314 @@
 Imports System.IO
 
+' The Patterns screen (issue 8), opened from the Welcome screen as a user does, in evaluation mode.
 Public Class PatternsTests
+    Implements IDisposable
 
-    <Fact>
-    Public Sub Explore()
-        Dim sDir = NewProgramFolder()
+    Private ReadOnly sDir As String = NewProgramFolder()
+    Private ReadOnly f As frmPatterns
+
+    Public Sub New()
         LoadSettings()
-        Using oAnswer As New DialogAnswerer("btn2")
-            Forms.frmMain.Show()
-            Forms.frmWelcome.MdiParent = Forms.frmMain
-            Forms.frmWelcome.Show()
-            Forms.frmWelcome.btnPatterns.PerformClick()
-            Pump(300)
-            Dim f = Forms.frmPatterns
-            Console.WriteLine("visible " & f.Visible & " nodes " & f.tvPatterns.Nodes.Count)
-            f.txtName.Text = "Blouse"
-            f.cboCompany.Text = "Simplicity"
-            f.btnAddCompany.PerformClick()
-            f.cboCategory.Text = "Tops"
-            f.btnAddCategory.PerformClick()
-            f.cboBodyType.Text = "Misses"
-            f.btnAddType.PerformClick()
-            Console.WriteLine("company items " & String.Join(",", f.cboCompany.Properties.Items.Cast(Of Object)))
-            f.btnSave.PerformClick()
-            Pump(100)
-            Console.WriteLine("nodes " & f.tvPatterns.Nodes.Count & " " & If(f.tvPatterns.Nodes.Count > 0, f.tvPatterns.Nodes(0).Text, ""))
-            udtPattern.Name = "BLOUSE"
-            f.btnOpen.PerformClick()
-            Pump(100)
-            Console.WriteLine("open: " & f.txtName.Text & "/" & f.cboCompany.Text & " htm " & File.Exists(sDir & "/Patterns/Pattern.htm"))
-            f.btnPrint.PerformClick()
-            Pump(300)
-            Console.WriteLine("report visible " & Forms.frmReport.Visible & " text " & Forms.frmReport.rtfEdit.Text.Length)
-            Forms.frmReport.Dispose()
-            f.btnPrintAll.PerformClick()
-            Pump(300)
-            Console.WriteLine("report all " & Forms.frmReport.rtfEdit.Text.Substring(0, Math.Min(200, Forms.frmReport.rtfEdit.Text.Length)))
-            Forms.frmReport.Dispose()
-            f.btnBlankReport.PerformClick()
-            Pump(300)
-            Console.WriteLine("report blank " & Forms.frmReport.rtfEdit.Text.Length)
-            Forms.frmReport.Dispose()
-            f.tabMain.SelectedTabPage = f.tabMain.TabPages(1)
-            Pump(100)
-            Console.WriteLine("htm after tab " & File.Exists(sDir & "/Patterns/Pattern.htm"))
-            Dim t As New Timer With {.Interval = 200}
-            AddHandler t.Tick, Sub()
-                                   t.Stop()
-                                   For Each fo As Form In Application.OpenForms.Cast(Of Form).ToList()
-                                       Console.WriteLine("FORM " & fo.GetType().FullName & " " & fo.Text & " " & fo.Visible)
-                                       If fo.GetType().FullName.Contains("FileDialog") Then
-                                           Dump(fo, "  ")
-                                           fo.DialogResult = DialogResult.Cancel
-                                       End If
-                                   Next
-                               End Sub
-            t.Start()
-            f.tabMain.SelectedTabPage = f.tabMain.TabPages(0)
-            Console.WriteLine("can " & f.btnPicOpen1.CanSelect)
-            f.btnPicOpen1.PerformClick()
-            Console.WriteLine("img " & udtPattern.Image1 & " " & String.Join(",", Directory.GetFiles(sDir & "/Patterns/Images", "*", SearchOption.AllDirectories)))
-            f.btnPicZoom1.PerformClick()
-            Pump(100)
-            f.btnDelete.PerformClick()
-            Pump(100)
-            Console.WriteLine("after delete nodes " & f.tvPatterns.Nodes.Count)
-            Console.WriteLine("MSGS: " & String.Join(" | ", oAnswer.Messages))
-        End Using
-        Forms.frmPatterns.Dispose()
+        Forms.frmMain.Show()
+        Forms.frmWelcome.MdiParent = Forms.frmMain
+        Forms.frmWelcome.Show()
+        Forms.frmWelcome.btnPatterns.PerformClick()
+        Pump(200)
+        f = Forms.frmPatterns
     End Sub
-    Sub Dump(c As Control, ind As String)
-        For Each x As Control In c.Controls
-            Console.WriteLine(ind & x.GetType().FullName & " '" & x.Text & "' " & x.Name)
-            Dump(x, ind & "  ")
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        For Each oForm In {Forms.frmReport, Forms.frmHelp, Forms.frmPatterns, Forms.frmWelcome}
+            oForm.Dispose()
         Next
     End Sub
+
+    Private Sub Save(sName As String, Optional sCompany As String = "Simplicity", Optional bActive As Boolean = True)
+        f.txtName.Text = sName
+        f.cboCompany.Text = sCompany
+        f.btnAddCompany.PerformClick()
+        f.cboCategory.Text = "Tops"
+        f.cboBodyType.Text = "Misses"
+        f.chkPatternActive.Checked = Not bActive
+        f.chkPatternActive.Checked = bActive
+        f.btnSave.PerformClick()
+    End Sub
+
+    Private Function NodeNames() As String()
+        Return f.tvPatterns.Nodes.Cast(Of TreeNode).Select(Function(n) n.Text).ToArray()
+    End Function
+
+    ''' <summary>Raises a tree node's click or double click as the mouse does.</summary>
+    Friend Shared Sub ClickNode(oTree As TreeView, oNode As TreeNode, iClicks As Integer)
+        Dim sEvent = If(iClicks = 2, "OnNodeMouseDoubleClick", "OnNodeMouseClick")
+        GetType(TreeView).GetMethod(sEvent, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).
+            Invoke(oTree, {New TreeNodeMouseClickEventArgs(oNode, MouseButtons.Left, iClicks, 0, 0)})
+    End Sub
+
+    ''' <summary>Runs act on the first visible form that matches while a modal dialog is up.</summary>
+    Friend Shared Function WhenShown(bMatch As Func(Of Form, Boolean), act As Action(Of Form)) As Timer
+        Dim oTimer As New Timer With {.Interval = 50}
+        AddHandler oTimer.Tick, Sub()
+                                    Dim oForm = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(x) x.Visible AndAlso bMatch(x))
+                                    If oForm Is Nothing Then Exit Sub
+                                    oTimer.Stop()
+                                    act(oForm)
+                                End Sub
+        oTimer.Start()
+        Return oTimer
+    End Function
+
+    ''' <summary>Picks sFile in the open-file dialog the program shows, as a user types it and presses Open.</summary>
+    Friend Shared Function PickFile(sFile As String) As Timer
+        Return WhenShown(Function(x) x.GetType().Name = "DialogForm",
+                         Sub(oDialog)
+                             Dim oBoxes = oDialog.Controls.OfType(Of ComboBox)()
+                             oBoxes.First(Function(c) Not c.Text.Contains("(*.")).Text = sFile
+                             oDialog.Controls.OfType(Of Button)().First(Function(b) b.Text = "Open").PerformClick()
+                         End Sub)
+    End Function
+
+    Friend Shared Function Photo() As String
+        Dim sFile = Path.Combine(Path.GetTempPath(), "patpub-photo.jpg")
+        Using oBitmap As New Bitmap(400, 300)
+            Graphics.FromImage(oBitmap).Clear(Color.SkyBlue)
+            oBitmap.Save(sFile, Imaging.ImageFormat.Jpeg)
+        End Using
+        Return sFile
+    End Function
+
+    <Fact>
+    Public Sub TreeListsDetailsFiltersByCompanyAndExpands()
+        Save("Blouse")
+        Save("Skirt", "Vogue")
+        Assert.Equal({"BLOUSE", "SKIRT"}, NodeNames())
+        Assert.Equal({"Company: Simplicity", "Category: Tops", "Body Type: Misses"},
+                     f.tvPatterns.Nodes(0).Nodes.Cast(Of TreeNode).Select(Function(n) n.Text).ToArray())
+        f.cboShowCompany.EditValue = "Vogue"
+        Assert.Equal({"SKIRT"}, NodeNames())
+        f.chkExpand.Checked = Not f.chkExpand.Checked
+        Assert.Equal(f.chkExpand.Checked, f.tvPatterns.Nodes(0).IsExpanded)
+    End Sub
+
+    <Fact>
+    Public Sub ShowActiveOnlyHidesAnInactiveRecord()
+        Save("Blouse")
+        Save("Skirt", bActive:=False)
+        f.cboShowView.EditValue = "Show Active Only"
+        Assert.Equal({"BLOUSE"}, NodeNames())
+        f.cboShowView.EditValue = "Show All"
+        Assert.Equal(2, f.tvPatterns.Nodes.Count)
+    End Sub
+
+    <Fact>
+    Public Sub ClickAndOpenOrDoubleClickFillsFormPictureAndPreview()
+        f.txtName.Text = "Blouse"
+        Using PickFile(Photo())
+            f.btnPicOpen1.PerformClick()
+        End Using
+        Save("Blouse")
+        Using New DialogAnswerer("btn2")
+            f.btnNew.PerformClick()
+        End Using
+        ClickNode(f.tvPatterns, f.tvPatterns.Nodes(0).Nodes(1), 1)
+        f.btnOpen.PerformClick()
+        Assert.Equal("Simplicity", f.cboCompany.Text)
+        Assert.NotNull(f.picPhoto1.Image)
+        Assert.True(f.btnPicZoom1.Enabled)
+        Assert.Contains("Pattern Record: BLOUSE", File.ReadAllText(sDir & "/Patterns/Pattern.htm"))
+        f.cboCompany.Text = ""
+        ClickNode(f.tvPatterns, f.tvPatterns.Nodes(0), 2)
+        Assert.Equal("Tops", f.cboCategory.Text)
+    End Sub
+
+    <Fact>
+    Public Sub NewClearsTheFormOnlyAfterYes()
+        f.txtName.Text = "Blouse"
+        Using oAnswer As New DialogAnswerer("btn1")
+            f.btnNew.PerformClick()
+            Assert.Equal("Blouse", f.txtName.Text)
+            Assert.Contains("Clear the pattern record?", oAnswer.Messages.Single())
+        End Using
+        Using New DialogAnswerer("btn2")
+            f.btnNew.PerformClick()
+        End Using
+        Assert.Equal("", f.txtName.Text)
+    End Sub
+
+    <Fact>
+    Public Sub SaveInsertsANewRecordWithAllFieldsAndReloadsTree()
+        f.txtNumber.Text = "S-101"
+        f.txtDescription.Text = "A loose blouse"
+        Save("Blouse")
+        Assert.Equal({"BLOUSE"}, NodeNames())
+        udtPattern = New NewPatternInfo With {.Name = "Blouse"}
+        LoadPatternRecord()
+        Assert.Equal({"S-101", "A loose blouse", "Tops", "Misses"}, {udtPattern.Num, udtPattern.Description, udtPattern.Category, udtPattern.BodyType})
+    End Sub
+
+    <Fact>
+    Public Sub EditOfARecordOpenedByItsUpperCasedNameUpdatesIt()
+        Save("Blouse")
+        ClickNode(f.tvPatterns, f.tvPatterns.Nodes(0), 2)
+        f.txtStorage.Text = "Box 4"
+        f.btnSave.PerformClick()
+        Assert.Equal(1, GetPatternsRecordCount())
+        udtPattern.Storage = ""
+        LoadPatternRecord()
+        Assert.Equal("Box 4", udtPattern.Storage)
+    End Sub
+
+    <Fact>
+    Public Sub EvaluationModeRefusesAFourthRecord()
+        For Each s In {"A", "B", "C"}
+            Save(s)
+        Next
+        Using oAnswer As New DialogAnswerer("btn0")
+            Save("D")
+            Assert.Contains("not save more than three pattern records", oAnswer.Messages.Single())
+        End Using
+        Assert.Equal(3, GetPatternsRecordCount())
+    End Sub
+
+    <Fact>
+    Public Sub DeleteRemovesTheRowAndItsReportFiles()
+        Save("Blouse")
+        ClickNode(f.tvPatterns, f.tvPatterns.Nodes(0), 1)
+        For Each sExt In {".rtf", ".pdf", ".htm"}
+            File.WriteAllText(sDir & "/Patterns/" & udtPattern.Name & sExt, "report")
+        Next
+        Using New DialogAnswerer("btn2")
+            f.btnDelete.PerformClick()
+        End Using
+        Assert.Equal(0, GetPatternsRecordCount())
+        Assert.Empty(f.tvPatterns.Nodes)
+        Assert.Empty(Directory.GetFiles(sDir & "/Patterns"))
+    End Sub
+
+    <Fact>
+    Public Sub PrintRecordOpensTheReportEditorWithTheRecord()
+        Save("Blouse")
+        f.btnPrint.PerformClick()
+        Pump(100)
+        Assert.True(Forms.frmReport.Visible)
+        Assert.Contains("Pattern Record: Blouse", Forms.frmReport.rtfEdit.Text)
+        Assert.Contains("Misses", Forms.frmReport.rtfEdit.Text)
+    End Sub
+
+    <Fact>
+    Public Sub PrintSelectedViewsReportsOnlyRecordsPassingTheFilters()
+        Save("Blouse")
+        Save("Skirt", "Vogue")
+        f.cboShowCompany.EditValue = "Vogue"
+        f.btnPrintAll.PerformClick()
+        Pump(100)
+        Assert.Contains("Pattern Record: Skirt", Forms.frmReport.rtfEdit.Text)
+        Assert.DoesNotContain("Blouse", Forms.frmReport.rtfEdit.Text)
+    End Sub
+
+    <Fact>
+    Public Sub PrintBlankFormWritesAnEmptySheet()
+        Save("Blouse")
+        f.btnBlankReport.PerformClick()
+        Pump(100)
+        Assert.DoesNotContain("Blouse", File.ReadAllText(sDir & "/Patterns/Pattern.htm"))
+        Assert.Contains("Body Type:", Forms.frmReport.rtfEdit.Text)
+    End Sub
+
+    <Fact>
+    Public Sub PreviewTabWritesTheRecordPage()
+        f.txtName.Text = "Blouse"
+        udtPattern.Name = "Blouse"
+        f.tabMain.SelectedTabPage = f.tabMain.TabPages(1)
+        Assert.Contains("Pattern Record: Blouse", File.ReadAllText(sDir & "/Patterns/Pattern.htm"))
+    End Sub
+
+    <Fact>
+    Public Sub AddPhotoWritesOriginalAndResizedCopyAndClearRemovesIt()
+        f.txtName.Text = "Blouse"
+        f.tabAll.SelectedTabPage = f.tabImage2
+        Using PickFile(Photo())
+            f.btnPicOpen4.PerformClick()
+        End Using
+        Assert.Equal("Blouse_4.jpg", udtPattern.Image4)
+        Assert.NotNull(f.picPhoto4.Image)
+        Assert.Equal(400, Image.FromFile(sDir & "/Patterns/Images/Original/Blouse_4.jpg").Width)
+        Assert.Equal(265, Image.FromFile(sDir & "/Patterns/Images/Blouse_4.jpg").Width)
+        f.btnPicClear4.PerformClick()
+        Assert.Null(f.picPhoto4.Image)
+        Assert.Equal("", udtPattern.Image4)
+        Assert.False(File.Exists(sDir & "/Patterns/Images/Blouse_4.jpg"))
+    End Sub
+
+    <Fact>
+    Public Sub ZoomShowsTheOriginalFullSize()
+        f.txtName.Text = "Blouse"
+        f.tabAll.SelectedTabPage = f.tabBack
+        Using PickFile(Photo())
+            f.btnPicOpen2.PerformClick()
+        End Using
+        Dim oShown As Image = Nothing
+        Using WhenShown(Function(x) TypeOf x Is frmFullSize,
+                        Sub(x)
+                            oShown = CType(x, frmFullSize).picPhoto.Image
+                            CType(x, frmFullSize).btnDone.PerformClick()
+                        End Sub)
+            f.btnPicZoom2.PerformClick()
+        End Using
+        Assert.Equal(400, oShown.Width)
+    End Sub
+
+    <Fact>
+    Public Sub LookupValuesAreAddedAndDeletedOnlyAfterYes()
+        For Each t In {(f.cboCompany, f.btnAddCompany, f.btnDeleteCompany),
+                       (f.cboCategory, f.btnAddCategory, f.btnDeleteCategory),
+                       (f.cboBodyType, f.btnAddType, f.btnDeleteType)}
+            t.Item1.Text = "Petite 2"
+            t.Item2.PerformClick()
+            Assert.Contains("Petite_2", t.Item1.Properties.Items.Cast(Of String))
+            Using New DialogAnswerer("btn1")
+                t.Item3.PerformClick()
+            End Using
+            Assert.Contains("Petite_2", t.Item1.Properties.Items.Cast(Of String))
+            Using New DialogAnswerer("btn2")
+                t.Item3.PerformClick()
+            End Using
+            Assert.DoesNotContain("Petite_2", t.Item1.Properties.Items.Cast(Of String))
+        Next
+    End Sub
+
+    <Fact>
+    Public Sub VendorsOpensAsADialogAndRefreshesTheVendorList()
+        Using WhenShown(Function(x) TypeOf x Is frmVendors,
+                        Sub(x)
+                            Dim v = CType(x, frmVendors)
+                            v.txtVendorName.Text = "Fabric Mart"
+                            v.btnSave.PerformClick()
+                            v.btnDone.PerformClick()
+                        End Sub)
+            f.btnVendors.PerformClick()
+        End Using
+        Assert.Contains("Fabric_Mart", f.cboVendors.Properties.Items.Cast(Of String))
+    End Sub
+
+    <Fact>
+    Public Sub HelpShowsTheHelpCenter()
+        f.btnHelp.PerformClick()
+        Pump(100)
+        Assert.True(Forms.frmHelp.Visible)
+    End Sub
+
+    <Fact>
+    Public Sub DoneStoresTheExpandChoiceAndReturnsToWelcome()
+        Dim bExpand = Not f.chkExpand.Checked
+        f.chkExpand.Checked = bExpand
+        f.btnDone.PerformClick()
+        Pump(100)
+        Assert.True(f.IsDisposed)
+        Assert.True(Forms.frmWelcome.Visible)
+        udtShow.TreeExpand = Not bExpand
+        LoadSettings()
+        Assert.Equal(bExpand, udtShow.TreeExpand)
+    End Sub
+
 End Class

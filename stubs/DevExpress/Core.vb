@@ -96,10 +96,6 @@ Namespace DevExpress.Utils
 
     Public Class SuperToolTip
         Public ReadOnly Property Items As New List(Of BaseToolTipItem)
-        ''' The tip's lines joined, as a plain tooltip shows them.
-        Public Overrides Function ToString() As String
-            Return String.Join(Environment.NewLine, Items.Select(Function(i) i.Text))
-        End Function
     End Class
 End Namespace
 

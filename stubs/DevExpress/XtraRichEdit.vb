@@ -213,27 +213,24 @@ Namespace DevExpress.XtraRichEdit
 
     ''' Reading and changing the RichTextBox content run by run.
     Friend Module Runs
+        Private Const BF As Reflection.BindingFlags = Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public
+
         Friend Function SameFont(a As Font, b As Font) As Boolean
             Return a.Name = b.Name AndAlso a.Size = b.Size AndAlso a.Style = b.Style
         End Function
 
+        ''' Sets the font of [start, start+len), each run changed by fn; the caret's font when len is 0.
         Friend Sub ApplyFont(box As RichTextBox, start As Integer, len As Integer, fn As Func(Of Font, Font))
             If len = 0 Then
                 box.Select(start, 0)
                 box.SelectionFont = fn(If(box.SelectionFont, box.Font))
                 Return
             End If
-            ' All fonts are read before any is set: Mono can read a stale font right after a set.
+            ' All fonts are read before any is set (Mono can read a stale font right after a set).
             Dim groups As New List(Of Tuple(Of Integer, Integer, Font))
-            For i = start To start + len - 1
-                box.Select(i, 1)
-                Dim f = If(box.SelectionFont, box.Font)
-                If groups.Count > 0 AndAlso SameFont(groups(groups.Count - 1).Item3, f) Then
-                    Dim g = groups(groups.Count - 1)
-                    groups(groups.Count - 1) = Tuple.Create(g.Item1, g.Item2 + 1, g.Item3)
-                Else
-                    groups.Add(Tuple.Create(i, 1, f))
-                End If
+            For Each r In RawParas(box).SelectMany(Function(p) p.Runs)
+                Dim s = Math.Max(start, r.Start), e = Math.Min(start + len, r.Start + r.Text.Length)
+                If e > s Then groups.Add(Tuple.Create(s, e - s, r.Font))
             Next
             For Each g In groups
                 box.Select(g.Item1, g.Item2)
@@ -243,17 +240,34 @@ Namespace DevExpress.XtraRichEdit
 
         ''' Paragraphs with their runs of equal font and colour, in document (unzoomed) sizes.
         Friend Function ReadParas(sd As SubDocument) As List(Of ParaInfo)
-            Dim box = sd.Box, t = box.Text, res As New List(Of ParaInfo)
-            Dim rc = TryCast(box, RichEditControl), zoom = If(rc Is Nothing, 1.0F, rc.Zoom)
+            Dim rc = TryCast(sd.Box, RichEditControl), zoom = If(rc Is Nothing, 1.0F, rc.Zoom)
+            Dim res = RawParas(sd.Box)
+            If zoom = 1 Then Return res
+            Dim unzoom = Function(f As Font) New Font(f.FontFamily, CSng(Math.Round(f.Size / zoom * 2) / 2), f.Style)
+            For Each p In res
+                p.Font = unzoom(p.Font)
+                For Each r In p.Runs
+                    r.Font = unzoom(r.Font)
+                Next
+            Next
+            Return res
+        End Function
+
+        ''' Paragraphs and runs as the box shows them: from Mono's line tags when they can be read, else one character at a time.
+        Private Function RawParas(box As RichTextBox) As List(Of ParaInfo)
+            Dim t = box.Text
+            Dim res = TagParas(box, t)
+            If res IsNot Nothing Then Return res
+            res = New List(Of ParaInfo)
+            Dim rc = TryCast(box, RichEditControl)
             Dim ss = box.SelectionStart, sl = box.SelectionLength
             If rc IsNot Nothing Then rc.Walking += 1
             Try
                 Dim p As ParaInfo = Nothing
-                Dim unzoom = Function(f As Font) If(zoom = 1, f, New Font(f.FontFamily, f.Size / zoom, f.Style))
                 For i = 0 To t.Length
                     If p Is Nothing Then
                         box.Select(i, 0)
-                        p = New ParaInfo With {.Start = i, .Align = box.SelectionAlignment, .Font = unzoom(If(box.SelectionFont, box.Font))}
+                        p = New ParaInfo With {.Start = i, .Align = box.SelectionAlignment, .Font = If(box.SelectionFont, box.Font)}
                         res.Add(p)
                     End If
                     If i = t.Length OrElse t(i) = vbLf Then
@@ -262,23 +276,77 @@ Namespace DevExpress.XtraRichEdit
                         Continue For
                     End If
                     box.Select(i, 1)
-                    Dim f = If(box.SelectionFont, box.Font), c = box.SelectionColor
-                    If c.IsEmpty OrElse c.IsSystemColor Then c = Color.Black
-                    Dim last = If(p.Runs.Count > 0, p.Runs(p.Runs.Count - 1), Nothing)
-                    Dim uf = unzoom(f)
-                    If last IsNot Nothing AndAlso last.Color.ToArgb() = c.ToArgb() AndAlso SameFont(last.Font, uf) Then
-                        last.Text.Append(t(i))
-                    Else
-                        Dim r As New RunInfo With {.Start = i, .Font = uf, .Color = c}
-                        r.Text.Append(t(i))
-                        p.Runs.Add(r)
-                    End If
+                    AddChar(p, i, t(i), If(box.SelectionFont, box.Font), box.SelectionColor)
                 Next
             Finally
                 box.Select(ss, sl)
                 If rc IsNot Nothing Then rc.Walking -= 1
             End Try
             Return res
+        End Function
+
+        Private Sub AddChar(p As ParaInfo, pos As Integer, ch As String, f As Font, c As Color)
+            If c.IsEmpty OrElse c.IsSystemColor Then c = Color.Black
+            Dim last = If(p.Runs.Count > 0, p.Runs(p.Runs.Count - 1), Nothing)
+            If last IsNot Nothing AndAlso last.Start + last.Text.Length = pos AndAlso last.Color.ToArgb() = c.ToArgb() AndAlso SameFont(last.Font, f) Then
+                last.Text.Append(ch)
+            Else
+                Dim r As New RunInfo With {.Start = pos, .Font = f, .Color = c}
+                r.Text.Append(ch)
+                p.Runs.Add(r)
+            End If
+        End Sub
+
+        Private Function Fld(o As Object, name As String) As Object
+            Return o.GetType().GetField(name, BF).GetValue(o)
+        End Function
+
+        ''' Reads Mono's text lines (a tree of lines, each with its tags of font and colour); Nothing when they do not
+        ''' add up to the box's text, so the slow path is taken.
+        Private Function TagParas(box As RichTextBox, t As String) As List(Of ParaInfo)
+            Try
+                Dim d = GetType(TextBoxBase).GetField("document", BF).GetValue(box)
+                Dim sentinel = Fld(d, "sentinel"), n = Fld(d, "document")
+                Dim lines As New List(Of Object), stack As New Stack(Of Object)
+                While stack.Count > 0 OrElse (n IsNot Nothing AndAlso n IsNot sentinel)
+                    If n IsNot Nothing AndAlso n IsNot sentinel Then
+                        stack.Push(n)
+                        n = Fld(n, "left")
+                    Else
+                        n = stack.Pop()
+                        lines.Add(n)
+                        n = Fld(n, "right")
+                    End If
+                End While
+                Dim res As New List(Of ParaInfo), sb As New StringBuilder()
+                Dim p As ParaInfo = Nothing
+                For Each ln In lines
+                    Dim txt = Fld(ln, "text").ToString(), body = txt.TrimEnd(ChrW(10), ChrW(13))
+                    Dim tag = Fld(ln, "tags")
+                    If p Is Nothing Then
+                        p = New ParaInfo With {.Start = sb.Length, .Align = CType(Fld(ln, "alignment"), HorizontalAlignment), .Font = CType(Fld(tag, "font"), Font)}
+                        res.Add(p)
+                    End If
+                    While tag IsNot Nothing
+                        Dim s = CInt(Fld(tag, "start")) - 1, len = CInt(tag.GetType().GetProperty("Length", BF).GetValue(tag, Nothing))
+                        For k = Math.Max(0, s) To Math.Min(body.Length, s + len) - 1
+                            AddChar(p, sb.Length + k, body(k), CType(Fld(tag, "font"), Font), CType(Fld(tag, "color"), Color))
+                        Next
+                        tag = Fld(tag, "next")
+                    End While
+                    sb.Append(body)
+                    If Fld(ln, "ending").ToString() <> "Wrap" Then
+                        p.Length = sb.Length - p.Start
+                        p = Nothing
+                        sb.Append(txt.Substring(body.Length))
+                    End If
+                Next
+                If p IsNot Nothing Then p.Length = sb.Length - p.Start
+                If t.EndsWith(vbLf) AndAlso (res.Count = 0 OrElse res(res.Count - 1).Start < t.Length) Then res.Add(New ParaInfo With {.Start = t.Length, .Font = box.Font})
+                Return If(sb.ToString() = t, res, Nothing)
+            Catch ex As Exception
+                Return Nothing
+            End Try
         End Function
 
         ''' The cells of a paragraph (runs split at tabs).
@@ -397,20 +465,30 @@ Namespace DevExpress.XtraRichEdit
                 Next
                 foot &= "}"
             End If
+            Return RtfDoc(fonts, colors, String.Format("\paperw{0}\paperh{1}\margl{2}\margr{3}\margt{4}\margb{5}{6}\sectd{7}", CInt(sec.PageWidthTw), CInt(sec.PageHeightTw),
+                            CInt(sec.MarginTw(0)), CInt(sec.MarginTw(1)), CInt(sec.MarginTw(2)), CInt(sec.MarginTw(3)),
+                            If(sec.Page.Landscape, "\landscape", ""), If(sec.DifferentFirstPage, "\titlepg", "")) & vbCrLf & foot & body)
+        End Function
+
+        ''' The font and colour tables, then the rest.
+        Friend Function RtfDoc(fonts As List(Of String), colors As List(Of Integer), rest As String) As String
             Dim sb As New StringBuilder("{\rtf1\ansi\ansicpg1252\deff0{\fonttbl")
             For i = 0 To fonts.Count - 1
                 sb.AppendFormat("{{\f{0}\fnil {1};}}", i, fonts(i))
             Next
             sb.Append("}{\colortbl;")
-            For Each c In colors
-                Dim cc = Color.FromArgb(c)
-                sb.AppendFormat("\red{0}\green{1}\blue{2};", cc.R, cc.G, cc.B)
+            For Each c In colors.Select(Function(x) Color.FromArgb(x))
+                sb.AppendFormat("\red{0}\green{1}\blue{2};", c.R, c.G, c.B)
             Next
-            sb.AppendFormat("}}\paperw{0}\paperh{1}\margl{2}\margr{3}\margt{4}\margb{5}{6}\sectd{7}", CInt(sec.PageWidthTw), CInt(sec.PageHeightTw),
-                            CInt(sec.MarginTw(0)), CInt(sec.MarginTw(1)), CInt(sec.MarginTw(2)), CInt(sec.MarginTw(3)),
-                            If(sec.Page.Landscape, "\landscape", ""), If(sec.DifferentFirstPage, "\titlepg", ""))
-            sb.Append(vbCrLf).Append(foot).Append(body).Append("}")
-            Return sb.ToString()
+            Return sb.Append("}").Append(rest).Append("}").ToString()
+        End Function
+
+        ''' The opening of a run's group, "{\f0\fs20\b\cf1 ", adding its font and colour to the tables.
+        Friend Function RunOpen(fonts As List(Of String), colors As List(Of Integer), font As String, size As Single, st As FontStyle, c As Color) As String
+            If Not fonts.Contains(font) Then fonts.Add(font)
+            If Not colors.Contains(c.ToArgb()) Then colors.Add(c.ToArgb())
+            Return String.Format("{{\f{0}\fs{1}{2}{3}{4}\cf{5} ", fonts.IndexOf(font), CInt(size * 2), If(st.HasFlag(FontStyle.Bold), "\b", ""),
+                                 If(st.HasFlag(FontStyle.Italic), "\i", ""), If(st.HasFlag(FontStyle.Underline), "\ul", ""), colors.IndexOf(c.ToArgb()) + 1)
         End Function
 
         Private Function RtfParas(sd As SubDocument, fonts As List(Of String), colors As List(Of Integer)) As String
@@ -420,11 +498,7 @@ Namespace DevExpress.XtraRichEdit
                 Dim p = paras(pi)
                 sb.Append("\pard").Append(Choose(CInt(p.Align) + 1, "\ql", "\qr", "\qc")).Append(" ")
                 For Each r In p.Runs
-                    Dim fn = FontName(r.Font)
-                    If Not fonts.Contains(fn) Then fonts.Add(fn)
-                    If Not colors.Contains(r.Color.ToArgb()) Then colors.Add(r.Color.ToArgb())
-                    sb.AppendFormat("{{\f{0}\fs{1}{2}{3}{4}\cf{5} ", fonts.IndexOf(fn), CInt(r.Font.SizeInPoints * 2), If(r.Font.Bold, "\b", ""),
-                                    If(r.Font.Italic, "\i", ""), If(r.Font.Underline, "\ul", ""), colors.IndexOf(r.Color.ToArgb()) + 1)
+                    sb.Append(RunOpen(fonts, colors, FontName(r.Font), r.Font.SizeInPoints, r.Font.Style, r.Color))
                     Dim s = r.Text.ToString(), pos = 0
                     ' A field's result is wrapped as a field group; the rest is plain text.
                     For Each f In sd.FieldList.Where(Function(x) x.Start >= r.Start AndAlso x.Start < r.Start + s.Length).OrderBy(Function(x) x.Start)
@@ -955,22 +1029,11 @@ Namespace DevExpress.XtraRichEdit
                     End If
                 Next
                 For Each r In merged
-                    If Not fonts.Contains(r.S.Font) Then fonts.Add(r.S.Font)
-                    If Not colors.Contains(r.S.Color.ToArgb()) Then colors.Add(r.S.Color.ToArgb())
-                    body.AppendFormat("{{\f{0}\fs{1}{2}{3}{4}\cf{5} {6}}}", fonts.IndexOf(r.S.Font), CInt(r.S.Size * 2), If(r.S.Bold, "\b", ""), If(r.S.Italic, "\i", ""),
-                                      If(r.S.Under, "\ul", ""), colors.IndexOf(r.S.Color.ToArgb()) + 1, DocIO.Esc(r.Text, Nothing))
+                    Dim st = If(r.S.Bold, FontStyle.Bold, 0) Or If(r.S.Italic, FontStyle.Italic, 0) Or If(r.S.Under, FontStyle.Underline, 0)
+                    body.Append(DocIO.RunOpen(fonts, colors, r.S.Font, r.S.Size, CType(st, FontStyle), r.S.Color)).Append(DocIO.Esc(r.Text, Nothing)).Append("}")
                 Next
             Next
-            Dim sb As New StringBuilder("{\rtf1\ansi\deff0{\fonttbl")
-            For i = 0 To fonts.Count - 1
-                sb.AppendFormat("{{\f{0}\fnil {1};}}", i, fonts(i))
-            Next
-            sb.Append("}{\colortbl;")
-            For Each c In colors
-                Dim cc = Color.FromArgb(c)
-                sb.AppendFormat("\red{0}\green{1}\blue{2};", cc.R, cc.G, cc.B)
-            Next
-            Return sb.Append("}").Append(body).Append("}").ToString()
+            Return DocIO.RtfDoc(fonts, colors, body.ToString())
         End Function
     End Module
 
@@ -1830,24 +1893,31 @@ Namespace DevExpress.XtraRichEdit.UI
             End If
         End Sub
 
+        Friend Sub SetControl(items As IEnumerable(Of DevExpress.XtraBars.LinkPersistInfo), c As RichEditControl)
+            For Each l In items
+                If TypeOf l.Item Is IRichEditItem Then DirectCast(l.Item, IRichEditItem).Control = c
+            Next
+        End Sub
+
         Friend Function SelFont(c As RichEditControl) As Font
             Return If(c.SelectionFont, c.Font)
         End Function
 
-        ''' Changes the selection's font (each run keeps what is not changed); the caret's font when nothing is selected.
+        ''' Changes the selection's font run by run (the caret's font when nothing is selected), as a command.
         Friend Sub ChangeFont(c As RichEditControl, fn As Func(Of Font, Font))
-            Dim ss = c.SelectionStart, sl = c.SelectionLength
-            c.Walking += 1
-            Runs.ApplyFont(c, ss, sl, fn)
-            c.Select(ss, sl)
-            c.Walking -= 1
+            c.RunCommand(Sub()
+                             Dim ss = c.SelectionStart, sl = c.SelectionLength
+                             c.Walking += 1
+                             Runs.ApplyFont(c, ss, sl, fn)
+                             c.Select(ss, sl)
+                             c.Walking -= 1
+                         End Sub, True)
         End Sub
 
         Friend Sub SetStyle(c As RichEditControl, st As FontStyle, [on] As Boolean)
-            c.RunCommand(Sub() ChangeFont(c, Function(f) New Font(f.FontFamily, f.Size, If([on], f.Style Or st, f.Style And Not st))), True)
+            ChangeFont(c, Function(f) New Font(f.FontFamily, f.Size, If([on], f.Style Or st, f.Style And Not st)))
         End Sub
 
-        ''' Sets every section's page; margins in twips (left, right, top, bottom).
         Friend Sub SetPage(c As RichEditControl, act As Action(Of Section))
             c.RunCommand(Sub()
                              For Each s In c.Document.Sections
@@ -1865,30 +1935,29 @@ Namespace DevExpress.XtraRichEdit.UI
     Public MustInherit Class RichEditCommandBarButtonItem
         Inherits DevExpress.XtraBars.BarButtonItem
         Implements IRichEditItem
-        Private ctl As RichEditControl
+        Private ReadOnly act As Action(Of RichEditControl)
+        Friend Sub New(caption As String, act As Action(Of RichEditControl))
+            Me.Caption = caption
+            Me.act = act
+        End Sub
         Public Property Control As RichEditControl Implements IRichEditItem.Control
-            Get
-                Return ctl
-            End Get
-            Set(value As RichEditControl)
-                Rewire(ctl, value, AddressOf OnState)
-                ctl = value
-            End Set
-        End Property
         Protected Overrides Sub OnClick()
-            If ctl IsNot Nothing Then Execute(ctl)
+            If Control IsNot Nothing Then act(Control)
             MyBase.OnClick()
         End Sub
-        Private Sub OnState(sender As Object, e As EventArgs)
-        End Sub
-        Friend MustOverride Sub Execute(c As RichEditControl)
     End Class
 
-    ''' A checkable bar item whose check mark follows the control's state.
+    ''' A checkable bar item: a click runs its command, and its check mark follows the control's state.
     Public MustInherit Class RichEditCommandBarCheckItem
         Inherits DevExpress.XtraBars.BarCheckItem
         Implements IRichEditItem
         Private ctl As RichEditControl
+        Private ReadOnly act As Action(Of RichEditControl, Boolean), isOn As Func(Of RichEditControl, Boolean)
+        Friend Sub New(caption As String, act As Action(Of RichEditControl, Boolean), isOn As Func(Of RichEditControl, Boolean))
+            Me.Caption = caption
+            Me.act = act
+            Me.isOn = isOn
+        End Sub
         Public Property Control As RichEditControl Implements IRichEditItem.Control
             Get
                 Return ctl
@@ -1900,13 +1969,11 @@ Namespace DevExpress.XtraRichEdit.UI
         End Property
         Protected Overrides Sub OnClick()
             MyBase.OnClick()
-            If ctl IsNot Nothing Then Execute(ctl)
+            If ctl IsNot Nothing Then act(ctl, Checked)
         End Sub
         Private Sub OnState(sender As Object, e As EventArgs)
-            If ctl.Walking = 0 Then Checked = IsOn(ctl)
+            If ctl.Walking = 0 Then Checked = isOn(ctl)
         End Sub
-        Friend MustOverride Sub Execute(c As RichEditControl)
-        Friend MustOverride Function IsOn(c As RichEditControl) As Boolean
     End Class
 
     ''' An edit item (font name, size) that shows the selection's value and applies a new one.
@@ -1947,15 +2014,16 @@ Namespace DevExpress.XtraRichEdit.UI
         Inherits DevExpress.XtraBars.BarSubItem
         Implements IRichEditItem
         Private ctl As RichEditControl
+        Friend Sub New(caption As String)
+            Me.Caption = caption
+        End Sub
         Public Property Control As RichEditControl Implements IRichEditItem.Control
             Get
                 Return ctl
             End Get
             Set(value As RichEditControl)
                 ctl = value
-                For Each l In LinksPersistInfo
-                    If TypeOf l.Item Is IRichEditItem Then DirectCast(l.Item, IRichEditItem).Control = value
-                Next
+                SetControl(LinksPersistInfo, value)
             End Set
         End Property
     End Class
@@ -1963,40 +2031,28 @@ Namespace DevExpress.XtraRichEdit.UI
     Public Class UndoItem
         Inherits RichEditCommandBarButtonItem
         Public Sub New()
-            Caption = "Undo"
-        End Sub
-        Friend Overrides Sub Execute(c As RichEditControl)
-            c.UndoLast()
+            MyBase.New("Undo", Sub(c) c.UndoLast())
         End Sub
     End Class
 
     Public Class CutItem
         Inherits RichEditCommandBarButtonItem
         Public Sub New()
-            Caption = "Cut"
-        End Sub
-        Friend Overrides Sub Execute(c As RichEditControl)
-            c.RunCommand(AddressOf c.Cut, True)
+            MyBase.New("Cut", Sub(c) c.RunCommand(AddressOf c.Cut, True))
         End Sub
     End Class
 
     Public Class CopyItem
         Inherits RichEditCommandBarButtonItem
         Public Sub New()
-            Caption = "Copy"
-        End Sub
-        Friend Overrides Sub Execute(c As RichEditControl)
-            c.RunCommand(AddressOf c.Copy, False)
+            MyBase.New("Copy", Sub(c) c.RunCommand(AddressOf c.Copy, False))
         End Sub
     End Class
 
     Public Class PasteItem
         Inherits RichEditCommandBarButtonItem
         Public Sub New()
-            Caption = "Paste"
-        End Sub
-        Friend Overrides Sub Execute(c As RichEditControl)
-            c.RunCommand(Sub() c.Paste(), True)
+            MyBase.New("Paste", Sub(c) c.RunCommand(Sub() c.Paste(), True))
         End Sub
     End Class
 
@@ -2012,13 +2068,14 @@ Namespace DevExpress.XtraRichEdit.UI
             Next
         End Sub
         Friend Overrides Sub Execute(c As RichEditControl, value As String)
-            c.RunCommand(Sub() ChangeFont(c, Function(f) New Font(value, f.Size, f.Style)), True)
+            ChangeFont(c, Function(f) New Font(value, f.Size, f.Style))
         End Sub
         Friend Overrides Function Current(c As RichEditControl) As String
             Return SelFont(c).Name
         End Function
     End Class
 
+    ''' Sizes in points as the document holds them (the shown fonts carry the zoom).
     Public Class ChangeFontSizeItem
         Inherits RichEditCommandBarEditItem
         Public Sub New()
@@ -2027,7 +2084,7 @@ Namespace DevExpress.XtraRichEdit.UI
         End Sub
         Friend Overrides Sub Execute(c As RichEditControl, value As String)
             Dim sz = CSng(Val(value))
-            If sz >= 1 AndAlso sz <= 1638 Then c.RunCommand(Sub() ChangeFont(c, Function(f) New Font(f.FontFamily, sz * c.Zoom, f.Style)), True)
+            If sz >= 1 AndAlso sz <= 1638 Then ChangeFont(c, Function(f) New Font(f.FontFamily, sz * c.Zoom, f.Style))
         End Sub
         Friend Overrides Function Current(c As RichEditControl) As String
             Return Math.Round(SelFont(c).Size / c.Zoom * 2) / 2 & ""
@@ -2037,113 +2094,84 @@ Namespace DevExpress.XtraRichEdit.UI
     Public Class ChangeFontColorItem
         Inherits RichEditCommandBarButtonItem
         Public Sub New()
-            Caption = "Font Color"
-        End Sub
-        Friend Overrides Sub Execute(c As RichEditControl)
-            Using dlg As New ColorDialog With {.Color = c.SelectionColor}
-                If dlg.ShowDialog() = DialogResult.OK Then c.RunCommand(Sub() c.SelectionColor = dlg.Color, True)
-            End Using
+            MyBase.New("Font Color", Sub(c)
+                                         Using dlg As New ColorDialog With {.Color = c.SelectionColor}
+                                             If dlg.ShowDialog() = DialogResult.OK Then c.RunCommand(Sub() c.SelectionColor = dlg.Color, True)
+                                         End Using
+                                     End Sub)
         End Sub
     End Class
 
     Public Class ToggleFontBoldItem
         Inherits RichEditCommandBarCheckItem
         Public Sub New()
-            Caption = "Bold"
+            MyBase.New("Bold", Sub(c, v) SetStyle(c, FontStyle.Bold, v), Function(c) SelFont(c).Bold)
         End Sub
-        Friend Overrides Sub Execute(c As RichEditControl)
-            SetStyle(c, FontStyle.Bold, Checked)
-        End Sub
-        Friend Overrides Function IsOn(c As RichEditControl) As Boolean
-            Return SelFont(c).Bold
-        End Function
     End Class
 
     Public Class ToggleFontItalicItem
         Inherits RichEditCommandBarCheckItem
         Public Sub New()
-            Caption = "Italic"
+            MyBase.New("Italic", Sub(c, v) SetStyle(c, FontStyle.Italic, v), Function(c) SelFont(c).Italic)
         End Sub
-        Friend Overrides Sub Execute(c As RichEditControl)
-            SetStyle(c, FontStyle.Italic, Checked)
-        End Sub
-        Friend Overrides Function IsOn(c As RichEditControl) As Boolean
-            Return SelFont(c).Italic
-        End Function
     End Class
 
     Public Class ToggleFontUnderlineItem
         Inherits RichEditCommandBarCheckItem
         Public Sub New()
-            Caption = "Underline"
+            MyBase.New("Underline", Sub(c, v) SetStyle(c, FontStyle.Underline, v), Function(c) SelFont(c).Underline)
         End Sub
-        Friend Overrides Sub Execute(c As RichEditControl)
-            SetStyle(c, FontStyle.Underline, Checked)
-        End Sub
-        Friend Overrides Function IsOn(c As RichEditControl) As Boolean
-            Return SelFont(c).Underline
-        End Function
     End Class
 
     Public Class ShowFontFormItem
         Inherits RichEditCommandBarButtonItem
         Public Sub New()
-            Caption = "Font..."
-        End Sub
-        Friend Overrides Sub Execute(c As RichEditControl)
-            Dim f = SelFont(c)
-            Using dlg As New FontDialog With {.Font = New Font(f.FontFamily, f.Size / c.Zoom, f.Style), .ShowColor = True, .Color = c.SelectionColor}
-                If dlg.ShowDialog() <> DialogResult.OK Then Return
-                c.RunCommand(Sub()
-                                 ChangeFont(c, Function(x) New Font(dlg.Font.FontFamily, dlg.Font.Size * c.Zoom, dlg.Font.Style))
-                                 c.SelectionColor = dlg.Color
-                             End Sub, True)
-            End Using
+            MyBase.New("Font...", Sub(c)
+                                      Dim f = SelFont(c)
+                                      Using dlg As New FontDialog With {.Font = New Font(f.FontFamily, f.Size / c.Zoom, f.Style), .ShowColor = True, .Color = c.SelectionColor}
+                                          If dlg.ShowDialog() <> DialogResult.OK Then Return
+                                          ChangeFont(c, Function(x) New Font(dlg.Font.FontFamily, dlg.Font.Size * c.Zoom, dlg.Font.Style))
+                                          c.SelectionColor = dlg.Color
+                                      End Using
+                                  End Sub)
         End Sub
     End Class
 
+    ''' A page break is a paragraph holding a form feed; printing and PDF start a new page there.
     Public Class InsertPageBreakItem
         Inherits RichEditCommandBarButtonItem
         Public Sub New()
-            Caption = "Page Break"
-        End Sub
-        ''' A page break is a paragraph holding a form feed; printing and PDF start a new page there.
-        Friend Overrides Sub Execute(c As RichEditControl)
-            Dim atStart = c.SelectionStart = 0 OrElse c.Text(c.SelectionStart - 1) = vbLf
-            InsertAtCaret(c, If(atStart, "", vbLf) & ChrW(12) & vbLf)
+            MyBase.New("Page Break", Sub(c) InsertAtCaret(c, If(c.SelectionStart = 0 OrElse c.Text(c.SelectionStart - 1) = vbLf, "", vbLf) & ChrW(12) & vbLf))
         End Sub
     End Class
 
+    ''' The picture is kept with the document (RTF, HTML, printing, PDF); the editor shows its placeholder character.
     Public Class InsertPictureItem
         Inherits RichEditCommandBarButtonItem
         Public Sub New()
-            Caption = "Picture"
-        End Sub
-        ''' The picture is kept with the document (RTF, HTML, printing, PDF); the editor shows its placeholder character.
-        Friend Overrides Sub Execute(c As RichEditControl)
-            Using dlg As New OpenFileDialog With {.Filter = "Pictures|*.png;*.jpg;*.jpeg;*.gif;*.bmp|All files|*.*"}
-                If dlg.ShowDialog() <> DialogResult.OK Then Return
-                Dim img As Image
-                Using src = Image.FromFile(dlg.FileName)
-                    img = New Bitmap(src)
-                End Using
-                InsertAtCaret(c, c.Document.AddPicture(New Picture(img, 0, 0)).ToString())
-            End Using
+            MyBase.New("Picture", Sub(c)
+                                      Using dlg As New OpenFileDialog With {.Filter = "Pictures|*.png;*.jpg;*.jpeg;*.gif;*.bmp|All files|*.*"}
+                                          If dlg.ShowDialog() <> DialogResult.OK Then Return
+                                          Using src = Image.FromFile(dlg.FileName)
+                                              InsertAtCaret(c, c.Document.AddPicture(New Picture(New Bitmap(src), 0, 0)).ToString())
+                                          End Using
+                                      End Using
+                                  End Sub)
         End Sub
     End Class
 
     Public Class InsertSymbolItem
         Inherits RichEditCommandBarButtonItem
         Public Sub New()
-            Caption = "Symbol"
+            MyBase.New("Symbol", AddressOf PickSymbol)
         End Sub
-        Friend Overrides Sub Execute(c As RichEditControl)
+
+        Private Shared Sub PickSymbol(c As RichEditControl)
             Dim picked As String = Nothing
             Using frm As New Form With {.Text = "Symbol", .Size = New Size(520, 420), .StartPosition = FormStartPosition.CenterParent,
                                         .MinimizeBox = False, .MaximizeBox = False, .ShowInTaskbar = False}
                 Dim flow As New FlowLayoutPanel With {.Dock = DockStyle.Fill, .AutoScroll = True}
-                Dim chars = Enumerable.Range(&HA1, &HFF - &HA1 + 1).Concat({&H2013, &H2014, &H2018, &H2019, &H201C, &H201D, &H2022, &H2026, &H20AC, &H2122, &H2190, &H2191, &H2192, &H2193, &H2605, &H2665, &H2713})
-                For Each n In chars
+                For Each n In Enumerable.Range(&HA1, &HFF - &HA1 + 1).Concat({&H2013, &H2014, &H2018, &H2019, &H201C, &H201D, &H2022, &H2026, &H20AC, &H2122, &H2190, &H2191, &H2192, &H2193, &H2605, &H2665, &H2713})
                     Dim b As New Button With {.Text = ChrW(n), .Size = New Size(32, 32), .Font = New Font(SelFont(c).FontFamily, 12)}
                     AddHandler b.Click, Sub()
                                             picked = b.Text
@@ -2161,7 +2189,7 @@ Namespace DevExpress.XtraRichEdit.UI
     Public Class ToggleTableAutoFitItem
         Inherits RichEditCommandBarSubItem
         Public Sub New()
-            Caption = "AutoFit"
+            MyBase.New("AutoFit")
         End Sub
     End Class
 
@@ -2169,157 +2197,113 @@ Namespace DevExpress.XtraRichEdit.UI
     Public Class ToggleTableAutoFitContentsItem
         Inherits RichEditCommandBarCheckItem
         Public Sub New()
-            Caption = "AutoFit Contents"
+            MyBase.New("AutoFit Contents", Sub(c, v) c.RunCommand(Sub() c.AutoFitWindow = False, False), Function(c) Not c.AutoFitWindow)
         End Sub
-        Friend Overrides Sub Execute(c As RichEditControl)
-            c.RunCommand(Sub() c.AutoFitWindow = False, False)
-        End Sub
-        Friend Overrides Function IsOn(c As RichEditControl) As Boolean
-            Return Not c.AutoFitWindow
-        End Function
     End Class
 
     ''' Tables (tab-separated rows) print spread over the page width.
     Public Class ToggleTableAutoFitWindowItem
         Inherits RichEditCommandBarCheckItem
         Public Sub New()
-            Caption = "AutoFit Window"
+            MyBase.New("AutoFit Window", Sub(c, v) c.RunCommand(Sub() c.AutoFitWindow = True, False), Function(c) c.AutoFitWindow)
         End Sub
-        Friend Overrides Sub Execute(c As RichEditControl)
-            c.RunCommand(Sub() c.AutoFitWindow = True, False)
-        End Sub
-        Friend Overrides Function IsOn(c As RichEditControl) As Boolean
-            Return c.AutoFitWindow
-        End Function
     End Class
 
     Public Class ChangeSectionPageMarginsItem
         Inherits RichEditCommandBarSubItem
         Public Sub New()
-            Caption = "Margins"
+            MyBase.New("Margins")
         End Sub
     End Class
 
     ''' Sets every section's margins (twips: left, right, top, bottom).
     Public MustInherit Class SetSectionPageMarginsItemBase
         Inherits RichEditCommandBarCheckItem
-        Private ReadOnly m As Single()
-        Friend Sub New(caption As String, left As Single, right As Single, top As Single, bottom As Single)
-            Me.Caption = caption
-            m = {left, right, top, bottom}
+        Friend Sub New(caption As String, m As Single())
+            MyBase.New(caption, Sub(c, v) SetPage(c, Sub(s) s.MarginTw = CType(m.Clone(), Single())), Function(c) c.Document.Sections(0).MarginTw.SequenceEqual(m))
         End Sub
-        Friend Overrides Sub Execute(c As RichEditControl)
-            SetPage(c, Sub(s) s.MarginTw = CType(m.Clone(), Single()))
-        End Sub
-        Friend Overrides Function IsOn(c As RichEditControl) As Boolean
-            Return c.Document.Sections(0).MarginTw.SequenceEqual(m)
-        End Function
     End Class
 
     Public Class SetNormalSectionPageMarginsItem
         Inherits SetSectionPageMarginsItemBase
         Public Sub New()
-            MyBase.New("Normal", 1440, 1440, 1440, 1440)
+            MyBase.New("Normal", {1440, 1440, 1440, 1440})
         End Sub
     End Class
 
     Public Class SetNarrowSectionPageMarginsItem
         Inherits SetSectionPageMarginsItemBase
         Public Sub New()
-            MyBase.New("Narrow", 720, 720, 720, 720)
+            MyBase.New("Narrow", {720, 720, 720, 720})
         End Sub
     End Class
 
     Public Class SetModerateSectionPageMarginsItem
         Inherits SetSectionPageMarginsItemBase
         Public Sub New()
-            MyBase.New("Moderate", 1080, 1080, 1440, 1440)
+            MyBase.New("Moderate", {1080, 1080, 1440, 1440})
         End Sub
     End Class
 
     Public Class SetWideSectionPageMarginsItem
         Inherits SetSectionPageMarginsItemBase
         Public Sub New()
-            MyBase.New("Wide", 2880, 2880, 1440, 1440)
+            MyBase.New("Wide", {2880, 2880, 1440, 1440})
         End Sub
     End Class
 
     Public Class ChangeSectionPageOrientationItem
         Inherits RichEditCommandBarSubItem
         Public Sub New()
-            Caption = "Orientation"
+            MyBase.New("Orientation")
         End Sub
     End Class
 
     Public Class SetPortraitPageOrientationItem
         Inherits RichEditCommandBarCheckItem
         Public Sub New()
-            Caption = "Portrait"
+            MyBase.New("Portrait", Sub(c, v) SetPage(c, Sub(s) s.Page.Landscape = False), Function(c) Not c.Document.Sections(0).Page.Landscape)
         End Sub
-        Friend Overrides Sub Execute(c As RichEditControl)
-            SetPage(c, Sub(s) s.Page.Landscape = False)
-        End Sub
-        Friend Overrides Function IsOn(c As RichEditControl) As Boolean
-            Return Not c.Document.Sections(0).Page.Landscape
-        End Function
     End Class
 
     Public Class SetLandscapePageOrientationItem
         Inherits RichEditCommandBarCheckItem
         Public Sub New()
-            Caption = "Landscape"
+            MyBase.New("Landscape", Sub(c, v) SetPage(c, Sub(s) s.Page.Landscape = True), Function(c) c.Document.Sections(0).Page.Landscape)
         End Sub
-        Friend Overrides Sub Execute(c As RichEditControl)
-            SetPage(c, Sub(s) s.Page.Landscape = True)
-        End Sub
-        Friend Overrides Function IsOn(c As RichEditControl) As Boolean
-            Return c.Document.Sections(0).Page.Landscape
-        End Function
     End Class
 
+    ''' A drop-down of the paper sizes.
     Public Class ChangeSectionPaperKindItem
         Inherits RichEditCommandBarSubItem
         Public Sub New()
-            Caption = "Size"
+            MyBase.New("Size")
             For Each k In SectionPage.PaperSizes.Keys
-                LinksPersistInfo.Add(New DevExpress.XtraBars.LinkPersistInfo(New SetPaperKindItem(k)))
+                Dim kind = k, sz = SectionPage.PaperSizes(k)
+                LinksPersistInfo.Add(New DevExpress.XtraBars.LinkPersistInfo(New SetPaperKindItem(String.Format("{0} ({1:0.##} x {2:0.##} in)", k, sz.Width / 1440, sz.Height / 1440),
+                    Sub(c, v) SetPage(c, Sub(s) s.Page.PaperKind = kind), Function(c) c.Document.Sections(0).Page.PaperKind = kind)))
             Next
         End Sub
     End Class
 
     Friend Class SetPaperKindItem
         Inherits RichEditCommandBarCheckItem
-        Private ReadOnly kind As DevExpress.Drawing.Printing.DXPaperKind
-        Friend Sub New(k As DevExpress.Drawing.Printing.DXPaperKind)
-            kind = k
-            Dim sz = SectionPage.PaperSizes(k)
-            Caption = String.Format("{0} ({1:0.##} x {2:0.##} in)", k, sz.Width / 1440, sz.Height / 1440)
+        Friend Sub New(caption As String, act As Action(Of RichEditControl, Boolean), isOn As Func(Of RichEditControl, Boolean))
+            MyBase.New(caption, act, isOn)
         End Sub
-        Friend Overrides Sub Execute(c As RichEditControl)
-            SetPage(c, Sub(s) s.Page.PaperKind = kind)
-        End Sub
-        Friend Overrides Function IsOn(c As RichEditControl) As Boolean
-            Return c.Document.Sections(0).Page.PaperKind = kind
-        End Function
     End Class
 
     Public Class ZoomOutItem
         Inherits RichEditCommandBarButtonItem
         Public Sub New()
-            Caption = "Zoom Out"
-        End Sub
-        Friend Overrides Sub Execute(c As RichEditControl)
-            c.RunCommand(Sub() c.SetZoom(c.Zoom / 1.25F), False)
+            MyBase.New("Zoom Out", Sub(c) c.RunCommand(Sub() c.SetZoom(c.Zoom / 1.25F), False))
         End Sub
     End Class
 
     Public Class ZoomInItem
         Inherits RichEditCommandBarButtonItem
         Public Sub New()
-            Caption = "Zoom In"
-        End Sub
-        Friend Overrides Sub Execute(c As RichEditControl)
-            c.RunCommand(Sub() c.SetZoom(c.Zoom * 1.25F), False)
+            MyBase.New("Zoom In", Sub(c) c.RunCommand(Sub() c.SetZoom(c.Zoom * 1.25F), False))
         End Sub
     End Class
 
@@ -2333,9 +2317,7 @@ Namespace DevExpress.XtraRichEdit.UI
             End Get
             Set(value As RichEditControl)
                 ctl = value
-                For Each l In LinksPersistInfo
-                    If TypeOf l.Item Is IRichEditItem Then DirectCast(l.Item, IRichEditItem).Control = value
-                Next
+                SetControl(LinksPersistInfo, value)
             End Set
         End Property
     End Class
@@ -2357,8 +2339,8 @@ Namespace DevExpress.XtraRichEdit.UI
             End Get
             Set(value As RichEditControl)
                 ctl = value
-                For Each i In BarItems
-                    If TypeOf i Is IRichEditItem Then DirectCast(i, IRichEditItem).Control = value
+                For Each i In BarItems.OfType(Of IRichEditItem)()
+                    i.Control = value
                 Next
                 If value IsNot Nothing Then value.NotifyUi()
             End Set
