@@ -82,7 +82,7 @@ Partial Public Class frmStash
                 .AppearanceCell.TextOptions.HAlignment = DevExpress.Utils.HorzAlignment.Center
                 .AppearanceHeader.TextOptions.HAlignment = DevExpress.Utils.HorzAlignment.Center
                 .AppearanceHeader.Font = New System.Drawing.Font(.AppearanceHeader.Font, Drawing.FontStyle.Regular)
-                .Visible = udtEquipmentSettings.Type
+                .Visible = True
             End With
 
             With GridView1.Columns(3)
@@ -94,7 +94,7 @@ Partial Public Class frmStash
                 .AppearanceCell.TextOptions.HAlignment = DevExpress.Utils.HorzAlignment.Center
                 .AppearanceHeader.TextOptions.HAlignment = DevExpress.Utils.HorzAlignment.Center
                 .AppearanceHeader.Font = New System.Drawing.Font(GridView1.Columns(2).AppearanceHeader.Font, Drawing.FontStyle.Regular)
-                .Visible = udtEquipmentSettings.Mfg
+                .Visible = True
             End With
 
             With GridView1.Columns(4)
@@ -106,7 +106,7 @@ Partial Public Class frmStash
                 .AppearanceCell.TextOptions.HAlignment = DevExpress.Utils.HorzAlignment.Center
                 .AppearanceHeader.TextOptions.HAlignment = DevExpress.Utils.HorzAlignment.Center
                 .AppearanceHeader.Font = New System.Drawing.Font(.AppearanceHeader.Font, Drawing.FontStyle.Regular)
-                .Visible = udtEquipmentSettings.Model
+                .Visible = True
             End With
 
             With GridView1.Columns(5)

@@ -3,6 +3,7 @@ Imports System.Reflection
 
 ' The Embroidery screen (issue 10): frmEmbroidery and modEmbroidery, opened from the Welcome screen.
 Public Class EmbroideryTests
+    Inherits ItemScreenTests
     Implements IDisposable
 
     Private sDir As String
@@ -55,14 +56,14 @@ Public Class EmbroideryTests
     <Fact>
     Public Sub DoubleClickOpensTheRecordByItsUpperCasedNameAndWritesThePreview()
         SaveRecord("Rose")
-        AddPhoto(f.btnPicOpen1, "Rose")
+        AddPhoto(f.btnPicOpen1)
         f.btnSave.PerformClick()
         ClickNode(f.tvEmbroidery, f.tvEmbroidery.Nodes(0).Nodes(1), True)
         Assert.Equal("ROSE", f.txtName.Text)
         Assert.Equal("Ann", f.txtArtist.Text)
         Assert.Equal("Acme", f.cboCompany.Text)
         Assert.NotNull(f.picPhoto1.Image)
-        Assert.Contains("Ann", File.ReadAllText(sDir & "/Embroidery/Embroidery.htm"))
+        Assert.Contains("Rose_1.jpg", File.ReadAllText(sDir & "/Embroidery/Embroidery.htm"))
     End Sub
 
     <Fact>
@@ -139,8 +140,10 @@ Public Class EmbroideryTests
     <Fact>
     Public Sub PrintSelectedViewsListsTheRecordsThatPassTheFilters()
         SaveRecord("Rose")
+        f.txtName.Text = "Tulip" : AddPhoto(f.btnPicOpen1)
         SaveRecord("Tulip")
         AssertReportShows(f.btnPrintAll, sDir & "/Embroidery/Embroidery.htm", "Tulip")
+        Assert.Contains("Tulip_1.jpg", File.ReadAllText(sDir & "/Embroidery/Embroidery.htm"))
     End Sub
 
     <Fact>
@@ -159,7 +162,7 @@ Public Class EmbroideryTests
     Public Sub PhotoIsAddedInBothSizesShownFullSizeAndCleared()
         f.txtName.Text = "Rose"
         f.tabAll.SelectedTabPage = f.tabBack
-        AddPhoto(f.btnPicOpen2, "Rose")
+        AddPhoto(f.btnPicOpen2)
         Assert.Equal("Rose_2.jpg", udtEmbroidery.Image2)
         Assert.Equal(265, WidthOf(sDir & "/Embroidery/Images/Rose_2.jpg"))
         Assert.Equal(400, WidthOf(sDir & "/Embroidery/Images/Original/Rose_2.jpg"))
@@ -243,9 +246,9 @@ End Class
 
 ' What the three item screens' tests share: opening a screen from Welcome, tree clicks, the
 ' open-file dialog, modal dialogs and the report editor.
-Friend Module ItemScreenTestSupport
+Public MustInherit Class ItemScreenTests
 
-    Friend Function OpenFromWelcome(oClick As Action) As String
+    Protected Shared Function OpenFromWelcome(oClick As Action) As String
         Dim sDir As String = NewProgramFolder()
         LoadSettings()
         Forms.frmMain.Show()
@@ -257,7 +260,7 @@ Friend Module ItemScreenTestSupport
     End Function
 
     ' Closes what a test opened; the program caught no error meanwhile.
-    Friend Sub CloseScreens(f As Form)
+    Protected Shared Sub CloseScreens(f As Form)
         For Each o As Form In {f, Forms.frmReport, Forms.frmFullSize, Forms.frmHelp, Forms.frmWelcome}
             o.Dispose()
         Next
@@ -266,13 +269,13 @@ Friend Module ItemScreenTestSupport
     End Sub
 
     ' Raises the tree's click or double-click on a node as the mouse does.
-    Friend Sub ClickNode(tv As TreeView, oNode As TreeNode, bDouble As Boolean)
+    Protected Shared Sub ClickNode(tv As TreeView, oNode As TreeNode, bDouble As Boolean)
         Dim sMethod As String = If(bDouble, "OnNodeMouseDoubleClick", "OnNodeMouseClick")
         GetType(TreeView).GetMethod(sMethod, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(tv, {New TreeNodeMouseClickEventArgs(oNode, MouseButtons.Left, If(bDouble, 2, 1), 0, 0)})
     End Sub
 
     ' Presses a picture's Open button and answers the file dialog with a 400 x 300 photo.
-    Friend Sub AddPhoto(oButton As Button, sName As String)
+    Protected Shared Sub AddPhoto(oButton As Button)
         Dim sFile As String = Path.Combine(Path.GetTempPath(), "eep-photo.jpg")
         Using oBitmap As New Bitmap(400, 300)
             oBitmap.Save(sFile, Imaging.ImageFormat.Jpeg)
@@ -285,12 +288,12 @@ Friend Module ItemScreenTestSupport
                                End Sub))
     End Sub
 
-    Friend Function Descendants(c As Control) As IEnumerable(Of Control)
+    Protected Shared Function Descendants(c As Control) As IEnumerable(Of Control)
         Return c.Controls.Cast(Of Control).SelectMany(Function(x) {x}.Concat(Descendants(x)))
     End Function
 
     ' Runs oAction, and while it runs answers the first modal form that oIs accepts with oAnswer.
-    Friend Function ShowsModal(oAction As Action, oIs As Func(Of Form, Boolean), oAnswer As Action(Of Form)) As Boolean
+    Protected Shared Function ShowsModal(oAction As Action, oIs As Func(Of Form, Boolean), oAnswer As Action(Of Form)) As Boolean
         Dim bSeen As Boolean = False
         Using oTimer As New Timer With {.Interval = 50}
             AddHandler oTimer.Tick, Sub()
@@ -307,13 +310,13 @@ Friend Module ItemScreenTestSupport
         Return bSeen
     End Function
 
-    Friend Function WidthOf(sFile As String) As Integer
+    Protected Shared Function WidthOf(sFile As String) As Integer
         Using o As Image = Image.FromFile(sFile)
             Return o.Width
         End Using
     End Function
 
-    Friend Sub AssertReportShows(oPrint As DevExpress.XtraBars.BarItem, sHtml As String, sText As String)
+    Protected Shared Sub AssertReportShows(oPrint As DevExpress.XtraBars.BarItem, sHtml As String, sText As String)
         Using New DialogAnswerer()
             oPrint.PerformClick()
             Pump()
@@ -324,4 +327,4 @@ Friend Module ItemScreenTestSupport
         Assert.Contains(sText, Forms.frmReport.rtfEdit.Text)
     End Sub
 
-End Module
+End Class

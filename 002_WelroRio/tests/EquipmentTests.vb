@@ -2,6 +2,7 @@ Imports System.IO
 
 ' The Equipment screen (issue 11): frmEquipment and modEquipment, opened from the Welcome screen.
 Public Class EquipmentTests
+    Inherits ItemScreenTests
     Implements IDisposable
 
     Private sDir As String
@@ -53,14 +54,14 @@ Public Class EquipmentTests
     <Fact>
     Public Sub DoubleClickOpensTheRecordByItsUpperCasedNameAndWritesThePreview()
         SaveRecord("Loom")
-        AddPhoto(f.btnPicOpen1, "Loom")
+        AddPhoto(f.btnPicOpen1)
         f.btnSave.PerformClick()
         ClickNode(f.tvEquipment, f.tvEquipment.Nodes(0).Nodes(0), True)
         Assert.Equal("LOOM", f.txtName.Text)
         Assert.Equal("Brother", f.txtMfg.Text)
         Assert.Equal("Sewing", f.cboType.Text)
         Assert.NotNull(f.picPhoto1.Image)
-        Assert.Contains("Brother", File.ReadAllText(sDir & "/Equipment/Equipment.htm"))
+        Assert.Contains("Loom_1.jpg", File.ReadAllText(sDir & "/Equipment/Equipment.htm"))
     End Sub
 
     <Fact>
@@ -134,8 +135,10 @@ Public Class EquipmentTests
     <Fact>
     Public Sub PrintSelectedViewsListsTheRecordsThatPassTheFilters()
         SaveRecord("Loom")
+        f.txtName.Text = "Serger" : AddPhoto(f.btnPicOpen1)
         SaveRecord("Serger")
         AssertReportShows(f.btnPrintAll, sDir & "/Equipment/Equipment.htm", "Serger")
+        Assert.Contains("Serger_1.jpg", File.ReadAllText(sDir & "/Equipment/Equipment.htm"))
     End Sub
 
     <Fact>
@@ -154,7 +157,7 @@ Public Class EquipmentTests
     Public Sub PhotoIsAddedInBothSizesShownFullSizeAndCleared()
         f.txtName.Text = "Loom"
         f.tabAll.SelectedTabPage = f.tabBack
-        AddPhoto(f.btnPicOpen2, "Loom")
+        AddPhoto(f.btnPicOpen2)
         Assert.Equal("Loom_2.jpg", udtEquipment.Image2)
         Assert.Equal(265, WidthOf(sDir & "/Equipment/Images/Loom_2.jpg"))
         Assert.Equal(400, WidthOf(sDir & "/Equipment/Images/Original/Loom_2.jpg"))

@@ -13,7 +13,7 @@ Public Class FabricsTests
         F = Forms.frmFabrics
     End Sub
 
-    ''' <summary>Types a fabric into the screen and saves it as the user does.</summary>
+    ' Types a fabric into the screen (adding its construction type) and saves it as the user does.
     Private Sub SaveFabric(sName As String, Optional sConstruction As String = "Woven", Optional bActive As Boolean = True,
                            Optional sFamily As String = "")
         F.txtName.Text = sName
@@ -31,17 +31,11 @@ Public Class FabricsTests
 
     <Fact>
     Public Sub TreeListsFiltersAndExpandsDetails()
-        Console.WriteLine("DBG0 " & udtShow.TreeExpand & " " & F.chkExpand.Checked)
-        F.txtName.Text = "x"
-        Console.WriteLine("DBG1 " & udtShow.TreeExpand & " " & F.chkExpand.Checked)
-        F.btnAddType.PerformClick()
-        Console.WriteLine("DBG2 " & udtShow.TreeExpand & " " & F.chkExpand.Checked)
         SaveFabric("Denim", "Woven", True, "Blue")
         SaveFabric("Jersey", "Knit", False, "Red")
         Assert.Equal({"DENIM", "JERSEY"}, Roots())
         Assert.Contains("Construction: Woven", F.tvMaterials.Nodes(0).Nodes.Cast(Of TreeNode).Select(Function(n) n.Text))
-        Console.WriteLine("DBG " & udtShow.TreeExpand & " " & F.chkExpand.Checked)
-        Assert.True(F.tvMaterials.Nodes(0).IsExpanded)
+        Assert.False(F.tvMaterials.Nodes(0).IsExpanded)
 
         F.cboShowView.Text = "Show Active Only"
         Assert.Equal({"DENIM"}, Roots())
@@ -52,8 +46,8 @@ Public Class FabricsTests
         F.cboShowColorFamily.Text = "Blue"
         Assert.Equal({"DENIM"}, Roots())
 
-        F.chkExpand.Checked = False
-        Assert.False(F.tvMaterials.Nodes(0).IsExpanded)
+        F.chkExpand.Checked = True
+        Assert.True(F.tvMaterials.Nodes(0).IsExpanded)
     End Sub
 
     <Fact>
@@ -83,7 +77,7 @@ Public Class FabricsTests
     <Fact>
     Public Sub NewClearsTheScreenOnlyAfterConfirmation()
         F.txtName.Text = "Denim"
-        Using oAnswer As New DialogAnswerer("btn1")
+        Using New DialogAnswerer("btn1")
             F.btnNew.PerformClick()
             Assert.Equal("Denim", F.txtName.Text)
         End Using

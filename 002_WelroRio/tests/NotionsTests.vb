@@ -35,14 +35,14 @@ Public Class NotionsTests
         SaveNotion("Zip")
         SaveNotion("Button", "Buttons", False)
         Assert.Equal({"BUTTON", "ZIP"}, Roots())
-        Assert.True(N.tvNotions.Nodes(0).IsExpanded)
+        Assert.False(N.tvNotions.Nodes(0).IsExpanded)
         N.cboShowView.Text = "Show Active Only"
         Assert.Equal({"ZIP"}, Roots())
         N.cboShowView.Text = "Show All"
         N.cboShowNType.Text = "Buttons"
         Assert.Equal({"BUTTON"}, Roots())
-        N.chkExpand.Checked = False
-        Assert.False(N.tvNotions.Nodes(0).IsExpanded)
+        N.chkExpand.Checked = True
+        Assert.True(N.tvNotions.Nodes(0).IsExpanded)
     End Sub
 
     <Fact>

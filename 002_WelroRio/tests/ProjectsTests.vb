@@ -2,6 +2,7 @@ Imports System.IO
 
 ' The Projects screen (issue 12): frmProjects and modProjects, opened from the Welcome screen.
 Public Class ProjectsTests
+    Inherits ItemScreenTests
     Implements IDisposable
 
     Private sDir As String
@@ -55,7 +56,7 @@ Public Class ProjectsTests
         f.txtName.Text = "Baby"
         For Each oPage In {f.tabFront, f.tabBack, f.tabImage1, f.tabImage2}
             f.tabAll.SelectedTabPage = oPage
-            AddPhoto(CType(Descendants(oPage).First(Function(c) c.Name.StartsWith("btnPicOpen")), Button), "Baby")
+            AddPhoto(CType(Descendants(oPage).First(Function(c) c.Name.StartsWith("btnPicOpen")), Button))
         Next
         SaveRecord("Baby")
         ClickNode(f.tvProjects, f.tvProjects.Nodes(0).Nodes(0), True)
@@ -63,8 +64,7 @@ Public Class ProjectsTests
         Assert.Equal("Indigo", f.txtColor.Text)
         Assert.Equal("Quilt", f.cboType.Text)
         Assert.All({f.picPhoto1, f.picPhoto2, f.picPhoto3, f.picPhoto4}, Sub(p) Assert.NotNull(p.Image))
-        Assert.Equal("Baby_4.jpg", udtProject.Image4)
-        Assert.Contains("Indigo", File.ReadAllText(sDir & "/Projects/Project.htm"))
+        Assert.Contains("Baby_4.jpg", File.ReadAllText(sDir & "/Projects/Project.htm"))
     End Sub
 
     <Fact>
@@ -138,8 +138,10 @@ Public Class ProjectsTests
     <Fact>
     Public Sub PrintSelectedViewsListsTheRecordsThatPassTheFilters()
         SaveRecord("Baby")
+        f.txtName.Text = "Coat" : AddPhoto(f.btnPicOpen1)
         SaveRecord("Coat")
         AssertReportShows(f.btnPrintAll, sDir & "/Projects/Project.htm", "Coat")
+        Assert.Contains("Coat_1.jpg", File.ReadAllText(sDir & "/Projects/Project.htm"))
     End Sub
 
     <Fact>
@@ -158,7 +160,7 @@ Public Class ProjectsTests
     Public Sub PhotoIsAddedInBothSizesShownFullSizeAndCleared()
         f.txtName.Text = "Baby"
         f.tabAll.SelectedTabPage = f.tabImage1
-        AddPhoto(f.btnPicOpen3, "Baby")
+        AddPhoto(f.btnPicOpen3)
         Assert.Equal(265, WidthOf(sDir & "/Projects/Images/Baby_3.jpg"))
         Assert.Equal(400, WidthOf(sDir & "/Projects/Images/Original/Baby_3.jpg"))
         Dim bShown As Boolean = False

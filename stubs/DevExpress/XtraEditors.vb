@@ -94,9 +94,13 @@ Namespace DevExpress.XtraEditors.Repository
                 Appearance.Owner = value
             End Set
         End Property
+        ''' True between the designer's BeginInit and EndInit: the owning editor raises no change events then.
+        Friend Property IsLoading As Boolean
         Public Sub BeginInit() Implements ISupportInitialize.BeginInit
+            IsLoading = True
         End Sub
         Public Sub EndInit() Implements ISupportInitialize.EndInit
+            IsLoading = False
         End Sub
     End Class
 
@@ -360,6 +364,7 @@ Namespace DevExpress.XtraEditors
             End Set
         End Property
         Protected Overrides Sub OnCheckedChanged(e As EventArgs)
+            If Properties.IsLoading Then Return
             MyBase.OnCheckedChanged(e)
             RaiseEvent EditValueChanged(Me, e)
         End Sub

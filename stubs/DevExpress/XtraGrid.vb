@@ -12,11 +12,10 @@ Namespace DevExpress.XtraGrid
         Inherits UserControl
         Implements ISupportInitialize
 
-        Public Const AutoFilterRowHandle As Integer = -2147483646
         Friend ReadOnly Grid As New DataGridView
         Friend ReadOnly FilterRow As New Panel
         Friend ReadOnly CaptionLabel As New Label
-        Private _source As Object, _member As String = "", _view As BaseView
+        Private _source As Object, _view As BaseView
 
         Public ReadOnly Property RepositoryItems As New List(Of RepositoryItem)
         Public ReadOnly Property ViewCollection As New List(Of BaseView)
@@ -59,16 +58,6 @@ Namespace DevExpress.XtraGrid
             End Get
             Set(value As Object)
                 _source = value
-                View?.Bind()
-            End Set
-        End Property
-
-        Public Property DataMember As String
-            Get
-                Return _member
-            End Get
-            Set(value As String)
-                _member = If(value, "")
                 View?.Bind()
             End Set
         End Property
@@ -188,7 +177,7 @@ Namespace DevExpress.XtraGrid.Columns
             OptionsColumn = New OptionsColumn(Me)
         End Sub
 
-        Public Property FieldName As String = ""
+        Friend FieldName As String = ""
         Public ReadOnly Property OptionsColumn As OptionsColumn
         Public ReadOnly Property AppearanceCell As New DevExpress.Utils.AppearanceObject
         Public ReadOnly Property AppearanceHeader As New DevExpress.Utils.AppearanceObject
@@ -305,12 +294,6 @@ Namespace DevExpress.XtraGrid.Columns
             _view = view
         End Sub
 
-        Default Public Overloads ReadOnly Property Item(fieldName As String) As GridColumn
-            Get
-                Return Me.FirstOrDefault(Function(c) String.Equals(c.FieldName, fieldName, StringComparison.OrdinalIgnoreCase))
-            End Get
-        End Property
-
         Protected Overrides Sub InsertItem(index As Integer, item As GridColumn)
             MyBase.InsertItem(index, item)
             item.View = _view
@@ -399,12 +382,6 @@ Namespace DevExpress.XtraGrid.Views.Base
             End Get
         End Property
 
-        Public ReadOnly Property RowCount As Integer
-            Get
-                Return If(DV Is Nothing, 0, DV.Count)
-            End Get
-        End Property
-
         Private ReadOnly Property Grid As DataGridView
             Get
                 Return GridControl?.Grid
@@ -414,10 +391,6 @@ Namespace DevExpress.XtraGrid.Views.Base
         Friend Sub Bind()
             If GridControl Is Nothing OrElse GridControl.MainView IsNot Me Then Return
             Dim src = GridControl.DataSource
-            Dim ds = TryCast(src, DataSet)
-            If ds IsNot Nothing Then
-                src = If(GridControl.DataMember = "", If(ds.Tables.Count > 0, ds.Tables(0), Nothing), ds.Tables(GridControl.DataMember))
-            End If
             DV = If(TryCast(src, DataView), If(TypeOf src Is DataTable, New DataView(CType(src, DataTable)), Nothing))
             If DV IsNot Nothing Then DV.AllowNew = False
             Grid.DataSource = Nothing
@@ -559,10 +532,6 @@ Namespace DevExpress.XtraGrid.Views.Base
             End Get
         End Property
 
-        Public Sub SelectRow(rowHandle As Integer)
-            If Grid IsNot Nothing AndAlso rowHandle >= 0 AndAlso rowHandle < Grid.Rows.Count Then Grid.Rows(rowHandle).Selected = True
-        End Sub
-
         Public Sub ClearSelection()
             Grid?.ClearSelection()
         End Sub
@@ -571,27 +540,6 @@ Namespace DevExpress.XtraGrid.Views.Base
             If DV Is Nothing OrElse rowHandle < 0 OrElse rowHandle >= DV.Count Then Return Nothing
             Return DV(rowHandle).Row
         End Function
-
-        Private Function FieldOf(column As Object) As String
-            Return If(TypeOf column Is GridColumn, CType(column, GridColumn).FieldName, CStr(column))
-        End Function
-
-        Public Function GetRowCellValue(rowHandle As Integer, column As Object) As Object
-            If rowHandle = DevExpress.XtraGrid.GridControl.AutoFilterRowHandle Then Return Columns.Item(FieldOf(column))?.FilterText
-            Return GetDataRow(rowHandle)?(FieldOf(column))
-        End Function
-
-        ''' <summary>Writes a cell into the bound row; on the auto-filter row handle it sets that column's filter text.</summary>
-        Public Sub SetRowCellValue(rowHandle As Integer, column As Object, value As Object)
-            If rowHandle = DevExpress.XtraGrid.GridControl.AutoFilterRowHandle Then
-                Dim c = Columns.Item(FieldOf(column))
-                c.FilterText = If(value Is Nothing OrElse IsDBNull(value), "", CStr(value))
-                If c.FilterBox IsNot Nothing Then c.FilterBox.Text = c.FilterText
-                ApplyFilter()
-            Else
-                GetDataRow(rowHandle)(FieldOf(column)) = If(value, DBNull.Value)
-            End If
-        End Sub
 
         ''' <summary>Commits the open cell editor's value into its row.</summary>
         Public Function PostEditor() As Boolean

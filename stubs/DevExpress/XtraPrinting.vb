@@ -191,40 +191,41 @@ Namespace DevExpress.XtraPrinting
                     Next
                 Next
             End Using
-            Dim total = widths.Sum()
-            If total > W - 2 * M Then
-                For i = 0 To widths.Length - 1
-                    widths(i) *= (W - 2 * M) / total
-                Next
-            End If
+            ' Columns keep their widths; those past the page's width go on further pages (bands of columns).
+            Dim bands As New List(Of Integer())
+            For i = 0 To widths.Length - 1
+                If bands.Count = 0 OrElse widths.Skip(bands.Last()(0)).Take(i - bands.Last()(0) + 1).Sum() > W - 2 * M Then bands.Add({i, i}) Else bands.Last()(1) = i
+            Next
             Dim rowH = font.GetHeight() + 4
             Dim perPage = Math.Max(1, CInt(Math.Floor((H - 2 * M) / rowH)) - 1)
             Dim pages As New List(Of PrintPage)
             Dim first = 0
             Do
                 Dim part = rows.Skip(first).Take(perPage).ToList()
-                pages.Add(New PrintPage With {.Width = W, .Height = H, .Draw = Sub(g)
-                                                                                  ' Drawn in points through a scale, with pixel-unit fonts: libgdiplus ignores PageUnit for text.
-                                                                                  g.PageUnit = GraphicsUnit.Pixel
-                                                                                  g.ScaleTransform(g.DpiX / 72, g.DpiY / 72)
-                                                                                  Dim sf As New StringFormat With {.Trimming = StringTrimming.EllipsisCharacter, .FormatFlags = StringFormatFlags.NoWrap}
-                                                                                  Dim y = M
-                                                                                  Dim drawRow = Sub(cells As String(), f As Font, back As Brush)
-                                                                                                    Dim x = M
-                                                                                                    For i = 0 To cells.Length - 1
-                                                                                                        Dim rect As New RectangleF(x, y, widths(i), rowH)
-                                                                                                        If back IsNot Nothing Then g.FillRectangle(back, rect)
-                                                                                                        g.DrawRectangle(Pens.Gray, rect.X, rect.Y, rect.Width, rect.Height)
-                                                                                                        g.DrawString(cells(i), f, Brushes.Black, New RectangleF(x + 3, y + 2, widths(i) - 6, rowH - 2), sf)
-                                                                                                        x += widths(i)
-                                                                                                    Next
-                                                                                                    y += rowH
-                                                                                                End Sub
-                                                                                  drawRow(header, bold, Brushes.Gainsboro)
-                                                                                  For Each r In part
-                                                                                      drawRow(r, font, Nothing)
-                                                                                  Next
-                                                                              End Sub})
+                For Each band In bands
+                    pages.Add(New PrintPage With {.Width = W, .Height = H, .Draw = Sub(g)
+                                                                                      ' Drawn in points through a scale, with pixel-unit fonts: libgdiplus ignores PageUnit for text.
+                                                                                      g.PageUnit = GraphicsUnit.Pixel
+                                                                                      g.ScaleTransform(g.DpiX / 72, g.DpiY / 72)
+                                                                                      Dim sf As New StringFormat With {.Trimming = StringTrimming.EllipsisCharacter, .FormatFlags = StringFormatFlags.NoWrap}
+                                                                                      Dim y = M
+                                                                                      Dim drawRow = Sub(cells As String(), f As Font, back As Brush)
+                                                                                                        Dim x = M
+                                                                                                        For i = band(0) To band(1)
+                                                                                                            Dim rect As New RectangleF(x, y, widths(i), rowH)
+                                                                                                            If back IsNot Nothing Then g.FillRectangle(back, rect)
+                                                                                                            g.DrawRectangle(Pens.Gray, rect.X, rect.Y, rect.Width, rect.Height)
+                                                                                                            g.DrawString(cells(i), f, Brushes.Black, New RectangleF(x + 3, y + 2, widths(i) - 6, rowH - 2), sf)
+                                                                                                            x += widths(i)
+                                                                                                        Next
+                                                                                                        y += rowH
+                                                                                                    End Sub
+                                                                                      drawRow(header, bold, Brushes.Gainsboro)
+                                                                                      For Each r In part
+                                                                                          drawRow(r, font, Nothing)
+                                                                                      Next
+                                                                                  End Sub})
+                Next
                 first += perPage
             Loop While first < rows.Count
             Return pages
