@@ -261,7 +261,7 @@ Public MustInherit Class ItemScreenTests
 
     ' Closes what a test opened; the program caught no error meanwhile.
     Protected Shared Sub CloseScreens(f As Form)
-        For Each o As Form In {f, Forms.frmReport, Forms.frmFullSize, Forms.frmHelp, Forms.frmWelcome}
+        For Each o As Form In {f, Forms.frmReport, Forms.frmFullSize, Forms.frmHelp, Forms.frmWelcome, Forms.frmMain}
             o.Dispose()
         Next
         Dim sError As String = gsSystemPath & "/error.txt"

@@ -1,17 +1,18 @@
 Imports System.IO
 
-' The report editor (issue 14): a fabric record's report viewed, saved, printed and regenerated with other settings.
+' The report editor (issue 14): a fabric record's report viewed, edited, saved, reopened, printed and regenerated.
 Public Class ReportTests
     Inherits FabNotTestBase
 
     Private R As frmReport
 
     Public Sub New()
+        Forms.frmWelcome.btnFabrics.PerformClick()
         udtFabric = New NewMaterial With {.Name = "Denim", .Active = True, .Construction = "Woven", .Description = "Dark blue twill", .Width = "45"}
         SaveFabricRecord()
     End Sub
 
-    ''' <summary>The fabric's report as frmFabrics opens it (Print).</summary>
+    ''' <summary>The fabric's report as frmFabrics' Print opens it.</summary>
     Private Sub OpenFabricReport()
         Dim sReportPath As String = "", sImagePath As String = "", sHTMLName As String = ""
         giWelcomeFlag = 0 : giReportType = 0
@@ -29,10 +30,127 @@ Public Class ReportTests
     <Fact>
     Public Sub FabricReportOpensWithTheRecordAndThePageFooter()
         OpenFabricReport()
-        Console.WriteLine(R.rtfEdit.Text)
-        Console.WriteLine(R.rtfEdit.RtfText)
         Assert.Contains("Fabric Record: Denim", R.rtfEdit.Text)
         Assert.Contains("Dark blue twill", R.rtfEdit.Text)
+        Assert.Matches("\{\\footer .*Denim \{\\field\{\\\*\\fldinst PAGE\}", R.rtfEdit.RtfText)
+        ' Inches: Letter paper, 0.5 in margins.
+        Assert.Equal(DevExpress.Drawing.Printing.DXPaperKind.Letter, R.rtfEdit.Document.Sections(0).Page.PaperKind)
+        Assert.Equal(0.5F, R.rtfEdit.Document.Sections(0).Margins.Left)
+    End Sub
+
+    <Fact>
+    Public Sub ToolbarFormatsUndoesAndSetsUpThePage()
+        OpenFabricReport()
+        Dim iStart As Integer = R.rtfEdit.Text.IndexOf("Dark blue twill")
+        R.rtfEdit.Select(iStart, 4)
+        R.ToggleFontItalicItem1.PerformClick()
+        Assert.Contains("\i\cf1 Dark}", R.rtfEdit.RtfText)
+        R.UndoItem1.PerformClick()
+        Assert.DoesNotContain("\i\cf1 Dark}", R.rtfEdit.RtfText)
+
+        R.SetLandscapePageOrientationItem1.PerformClick()
+        R.ChangeSectionPaperKindItem1.LinksPersistInfo(4).Item.PerformClick()
+        Assert.True(R.rtfEdit.Document.Sections(0).Page.Landscape)
+        Assert.Equal(DevExpress.Drawing.Printing.DXPaperKind.A4, R.rtfEdit.Document.Sections(0).Page.PaperKind)
+        R.rtfEdit.Select(0, 0)
+        R.InsertPageBreakItem1.PerformClick()
+        Assert.Equal(ChrW(12), R.rtfEdit.Text(0))
+    End Sub
+
+    <Fact>
+    Public Sub SavesWriteRtfPdfAndRptThatOpenAgain()
+        OpenFabricReport()
+        Using oAnswer As New DialogAnswerer("btn1")
+            R.btnSaveRTF.PerformClick()
+            R.btnSavePDF.PerformClick()
+            R.btnSaveRPT.PerformClick()
+            Assert.Contains(oAnswer.Messages, Function(s) s.Contains("saved as an RTF file") AndAlso s.Contains("Open Report in Word?"))
+            Assert.Contains(oAnswer.Messages, Function(s) s.Contains("saved as a PDF file"))
+        End Using
+        Assert.Matches("^\{\\rtf1.*Dark blue twill", File.ReadAllText(sFolder & "/Fabrics/Denim.rtf").Replace(vbCrLf, ""))
+        Using oPdf = PdfSharp.Pdf.IO.PdfReader.Open(sFolder & "/Fabrics/Denim.pdf", PdfSharp.Pdf.IO.PdfDocumentOpenMode.Import)
+            Assert.Equal(1, oPdf.PageCount)
+            Assert.True(PdfSharp.Pdf.Content.ContentReader.ReadContent(oPdf.Pages(0)).OfType(Of PdfSharp.Pdf.Content.Objects.COperator).Count(Function(o) o.OpCode.Name = "Tj") > 20)
+        End Using
+
+        For Each sFile In {"Denim.rtf", "Denim.rpt"}
+            R.rtfEdit.Text = ""
+            Using New FileDialogAnswer(sFolder & "/Fabrics/" & sFile)
+                R.btnOpen.PerformClick()
+            End Using
+            Assert.Contains("Dark blue twill", R.rtfEdit.Text)
+        Next
+    End Sub
+
+    <Fact>
+    Public Sub PrintShowsThePagesInThePreview()
+        OpenFabricReport()
+        Dim iPages As Integer = 0
+        Using New FormAction(Of DevExpress.XtraPrinting.PrintPreviewFormEx)(
+            Sub(oPreview)
+                Dim oPage = DirectCast(oPreview.Controls.OfType(Of FlowLayoutPanel).Single().Controls(0), PictureBox).Image
+                iPages = oPreview.Controls.OfType(Of FlowLayoutPanel).Single().Controls.Count
+                Assert.Equal(1224, oPage.Width) ' Letter, 8.5 in at 144 dpi
+                Assert.True(Enumerable.Range(0, 300).Any(Function(y) DirectCast(oPage, Bitmap).GetPixel(150 + y, 100 + y).GetBrightness() < 0.5), "text drawn")
+                oPreview.Close()
+            End Sub)
+            R.btnPrint.PerformClick()
+        End Using
+        Assert.Equal(1, iPages)
+    End Sub
+
+    <Fact>
+    Public Sub MetricUnitsPrintOnA4()
+        udtGlobal.iUnits = PrintUnit.Metric
+        OpenFabricReport()
+        Assert.Equal(DevExpress.Drawing.Printing.DXPaperKind.A4, R.rtfEdit.Document.Sections(0).Page.PaperKind)
+        Assert.Equal(13, R.rtfEdit.Document.Sections(0).Margins.Left, 3)
+    End Sub
+
+    <Fact>
+    Public Sub SettingsSaveChangesWhatTheRegeneratedReportHolds()
+        OpenFabricReport()
+        Using New FormAction(Of frmFabricSettings)(Sub(oSettings)
+                                                        oSettings.chkSet11.Checked = False
+                                                        oSettings.btnSave.PerformClick()
+                                                    End Sub)
+            R.btnSettings.PerformClick()
+        End Using
+        Assert.Contains("Fabric Record: Denim", R.rtfEdit.Text)
+        Assert.DoesNotContain("Dark blue twill", R.rtfEdit.Text)
+        udtFabricSettings.Description = True
+        LoadFabricPrintSettings()
+        Assert.False(udtFabricSettings.Description)
+    End Sub
+
+    <Fact>
+    Public Sub ShowBordersHelpAndDone()
+        OpenFabricReport()
+        R.chkBorders.PerformClick()
+        Assert.False(R.chkBorders.Checked)
+        Assert.False(udtGlobal.Borders)
+        Assert.Contains("Dark blue twill", R.rtfEdit.Text)
+        R.btnHelp.PerformClick()
+        Pump()
+        Assert.True(Forms.frmHelp.Visible)
+        R.btnDone.PerformClick()
+        Assert.True(R.IsDisposed)
+    End Sub
+
+    <Fact>
+    Public Sub WelcomeReportEditorOpensABlankEditorAndDoneReturns()
+        Forms.frmFabrics.Dispose()
+        Forms.frmWelcome.MdiParent = Forms.frmMain
+        Forms.frmWelcome.Show()
+        Forms.frmWelcome.btnEditor.PerformClick()
+        Pump()
+        R = Forms.frmReport
+        Assert.True(R.Visible)
+        Assert.Equal("", R.rtfEdit.Text)
+        Assert.False(R.btnSettings.Enabled)
+        R.btnDone.PerformClick()
+        Pump()
+        Assert.True(Forms.frmWelcome.Visible)
     End Sub
 
 End Class
