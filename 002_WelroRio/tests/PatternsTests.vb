@@ -6,6 +6,8 @@ Public Class PatternsTests
 
     Private ReadOnly sDir As String = NewProgramFolder()
     Private ReadOnly f As frmPatterns
+    Private ReadOnly oErrors As New List(Of String)
+    Private ReadOnly oCatcher As Timer = CatchErrors(oErrors)
 
     Public Sub New()
         LoadSettings()
@@ -21,6 +23,8 @@ Public Class PatternsTests
         For Each oForm In {Forms.frmReport, Forms.frmHelp, Forms.frmPatterns, Forms.frmWelcome}
             oForm.Dispose()
         Next
+        oCatcher.Dispose()
+        Assert.Empty(oErrors)
     End Sub
 
     Private Sub Save(sName As String, Optional sCompany As String = "Simplicity", Optional bActive As Boolean = True)
@@ -53,6 +57,19 @@ Public Class PatternsTests
                                     If oForm Is Nothing Then Exit Sub
                                     oTimer.Stop()
                                     act(oForm)
+                                End Sub
+        oTimer.Start()
+        Return oTimer
+    End Function
+
+    ''' <summary>Closes every error box the program shows (GeneralError) and keeps its text.</summary>
+    Friend Shared Function CatchErrors(oErrors As List(Of String)) As Timer
+        Dim oTimer As New Timer With {.Interval = 30}
+        AddHandler oTimer.Tick, Sub()
+                                    For Each oDialog In Application.OpenForms.OfType(Of frmDialog).Where(Function(x) x.Visible AndAlso x.lblInfo.Text.Contains("technical support")).ToList()
+                                        oErrors.Add(oDialog.lblInfo.Text)
+                                        oDialog.btn0.PerformClick()
+                                    Next
                                 End Sub
         oTimer.Start()
         Return oTimer

@@ -310,6 +310,12 @@ Namespace DevExpress.XtraEditors
             MyBase.OnTextChanged(e)
             ImageOptions.Apply()
         End Sub
+        ' Art that is not in this repository shows as a blank placeholder square, so a button
+        ' that has only an image can still be seen.
+        Protected Overrides Sub OnPaint(e As PaintEventArgs)
+            MyBase.OnPaint(e)
+            If Image Is Nothing AndAlso Text = "" Then e.Graphics.DrawRectangle(SystemPens.ControlDark, 2, 2, Width - 5, Height - 5)
+        End Sub
         Public ReadOnly Property Appearance As AppearanceObject
         Public ReadOnly Property AppearanceHovered As New AppearanceObject
         Public ReadOnly Property AppearancePressed As New AppearanceObject
