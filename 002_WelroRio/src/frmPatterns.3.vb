@@ -230,6 +230,7 @@ Partial Public Class frmPatterns
         udtPattern.Category = ""
         udtPattern.BodyType = ""
         udtPattern.Storage = ""
+        udtPattern.SizeRange = ""
         udtPattern.Source = ""
         udtPattern.Fabrics = ""
         udtPattern.Width1 = "0"

@@ -358,3 +358,29 @@ Public MustInherit Class FabNotTestBase
         End Sub
     End Class
 End Class
+
+Public Class ZzFabNotProbe
+    Inherits FabNotTestBase
+    <Fact>
+    Public Sub HelpThenNew()
+        Forms.frmWelcome.btnFabrics.PerformClick()
+        Pump()
+        Forms.frmFabrics.btnHelp.PerformClick()
+        Pump(300)
+        Forms.frmFabrics.txtName.Text = "x"
+        Using New DialogAnswerer("btn2")
+            Forms.frmFabrics.btnNew.PerformClick()
+        End Using
+    End Sub
+    <Fact>
+    Public Sub SummaryThenNew()
+        Forms.frmWelcome.btnFabrics.PerformClick()
+        Pump()
+        Forms.frmFabrics.tabMain.SelectedTabPage = Forms.frmFabrics.tabSummary
+        Pump(300)
+        Forms.frmFabrics.tabMain.SelectedTabPage = Forms.frmFabrics.tabDetails
+        Using New DialogAnswerer("btn2")
+            Forms.frmFabrics.btnNew.PerformClick()
+        End Using
+    End Sub
+End Class

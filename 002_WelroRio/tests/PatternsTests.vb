@@ -164,6 +164,20 @@ Public Class PatternsTests
     End Sub
 
     <Fact>
+    Public Sub ARecordSavedAfterNewKeepsNothingOfTheOpenedOne()
+        f.txtSizeRange.Text = "8-16"
+        Save("Blouse")
+        ClickNode(f.tvPatterns, f.tvPatterns.Nodes(0), 2)
+        Using New DialogAnswerer("btn2")
+            f.btnNew.PerformClick()
+        End Using
+        Save("Skirt")
+        udtPattern = New NewPatternInfo With {.Name = "Skirt"}
+        LoadPatternRecord()
+        Assert.Equal("", udtPattern.SizeRange)
+    End Sub
+
+    <Fact>
     Public Sub EditOfARecordOpenedByItsUpperCasedNameUpdatesIt()
         Save("Blouse")
         ClickNode(f.tvPatterns, f.tvPatterns.Nodes(0), 2)

@@ -49,7 +49,7 @@ Public Class ReportTests
         Assert.DoesNotContain("\i\cf1 Dark}", R.rtfEdit.RtfText)
 
         R.SetLandscapePageOrientationItem1.PerformClick()
-        R.ChangeSectionPaperKindItem1.LinksPersistInfo(4).Item.PerformClick()
+        R.ChangeSectionPaperKindItem1.LinksPersistInfo.First(Function(l) l.Item.Caption.StartsWith("A4")).Item.PerformClick()
         Assert.True(R.rtfEdit.Document.Sections(0).Page.Landscape)
         Assert.Equal(DevExpress.Drawing.Printing.DXPaperKind.A4, R.rtfEdit.Document.Sections(0).Page.PaperKind)
         R.rtfEdit.Select(0, 0)
@@ -102,9 +102,13 @@ Public Class ReportTests
     <Fact>
     Public Sub MetricUnitsPrintOnA4()
         udtGlobal.iUnits = PrintUnit.Metric
-        OpenFabricReport()
-        Assert.Equal(DevExpress.Drawing.Printing.DXPaperKind.A4, R.rtfEdit.Document.Sections(0).Page.PaperKind)
-        Assert.Equal(13, R.rtfEdit.Document.Sections(0).Margins.Left, 3)
+        Try
+            OpenFabricReport()
+            Assert.Equal(DevExpress.Drawing.Printing.DXPaperKind.A4, R.rtfEdit.Document.Sections(0).Page.PaperKind)
+            Assert.Equal(13, R.rtfEdit.Document.Sections(0).Margins.Left, 3)
+        Finally
+            udtGlobal.iUnits = PrintUnit.Inches
+        End Try
     End Sub
 
     <Fact>

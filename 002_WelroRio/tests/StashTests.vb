@@ -47,10 +47,9 @@ Public Class StashTests
 
     ' Closes the screens; the program caught no error meanwhile.
     Private Shared Sub CloseStash()
-        For Each o As Form In {Forms.frmStash, Forms.frmHelp, Forms.frmWelcome}
+        For Each o As Form In {Forms.frmStash, Forms.frmHelp, Forms.frmWelcome, Forms.frmMain}
             o.Dispose()
         Next
-        Forms.frmMain.Hide()
         Dim sError As String = gsSystemPath & "/error.txt"
         Assert.False(IO.File.Exists(sError), If(IO.File.Exists(sError), IO.File.ReadAllText(sError), ""))
     End Sub

@@ -2068,6 +2068,7 @@ Namespace DevExpress.XtraRichEdit.UI
             Next
         End Sub
         Friend Overrides Sub Execute(c As RichEditControl, value As String)
+            DocIO.RememberFont(value)
             ChangeFont(c, Function(f) New Font(value, f.Size, f.Style))
         End Sub
         Friend Overrides Function Current(c As RichEditControl) As String
