@@ -8,6 +8,7 @@ Public Class FabricsTests
     Private ReadOnly F As frmFabrics
 
     Public Sub New()
+        Forms.frmFabrics.Dispose() ' an instance another test left behind is not the screen Welcome opens
         Forms.frmWelcome.btnFabrics.PerformClick()
         Pump()
         F = Forms.frmFabrics
@@ -357,30 +358,4 @@ Public MustInherit Class FabNotTestBase
                        End Sub)
         End Sub
     End Class
-End Class
-
-Public Class ZzFabNotProbe
-    Inherits FabNotTestBase
-    <Fact>
-    Public Sub HelpThenNew()
-        Forms.frmWelcome.btnFabrics.PerformClick()
-        Pump()
-        Forms.frmFabrics.btnHelp.PerformClick()
-        Pump(300)
-        Forms.frmFabrics.txtName.Text = "x"
-        Using New DialogAnswerer("btn2")
-            Forms.frmFabrics.btnNew.PerformClick()
-        End Using
-    End Sub
-    <Fact>
-    Public Sub SummaryThenNew()
-        Forms.frmWelcome.btnFabrics.PerformClick()
-        Pump()
-        Forms.frmFabrics.tabMain.SelectedTabPage = Forms.frmFabrics.tabSummary
-        Pump(300)
-        Forms.frmFabrics.tabMain.SelectedTabPage = Forms.frmFabrics.tabDetails
-        Using New DialogAnswerer("btn2")
-            Forms.frmFabrics.btnNew.PerformClick()
-        End Using
-    End Sub
 End Class

@@ -8,6 +8,7 @@ Public Class NotionsTests
     Private ReadOnly N As frmNotions
 
     Public Sub New()
+        Forms.frmNotions.Dispose()
         Forms.frmWelcome.btnNotions.PerformClick()
         Pump()
         N = Forms.frmNotions

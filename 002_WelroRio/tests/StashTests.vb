@@ -63,6 +63,7 @@ Public Class StashTests
         Using oAnswer As New DialogAnswerer("btn0")
             Assert.Equal({"Cotton", "Linen", "Silk"}, RowNames(oGrid))
             ' Type, shown columns (fields hidden by the code or turned off in the settings left out), the field turned off.
+            ' Sources has no settings: all its fields show whatever the equipment settings say.
             For Each t In {Tuple.Create("Fabrics", 24, "Construction"), Tuple.Create("Notions", 21, "Type"),
                            Tuple.Create("Patterns", 25, "Company"), Tuple.Create("Embroidery", 15, "Artist"),
                            Tuple.Create("Equipment", 18, "Mfg"), Tuple.Create("Publications", 19, "Authors"),
@@ -147,7 +148,7 @@ Public Class StashTests
     End Sub
 
     <Fact>
-    Public Sub ColumnSettingsDialogRelaysTheGrid()
+    Public Sub ColumnSettingsDialogReshapesTheGrid()
         Dim oGrid As DataGridView = OpenStash()
         Assert.Contains("Construction", Shown(oGrid))
         Using oTimer As New Timer With {.Interval = 50}
