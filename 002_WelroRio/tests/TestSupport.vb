@@ -18,6 +18,15 @@ Friend Module TestSupport
     ''' the item folders, Contents, Help) into a new temporary folder and points the program at it.
     ''' </summary>
     Friend Function NewProgramFolder() As String
+        ' Each test starts with no screen left open by the one before.
+        For Each oForm As Form In Application.OpenForms.Cast(Of Form).ToList()
+            oForm.Dispose()
+        Next
+        If oWatchdog Is Nothing Then
+            oWatchdog = New Timer With {.Interval = 1000}
+            AddHandler oWatchdog.Tick, AddressOf CloseForgottenDialogs
+            oWatchdog.Start()
+        End If
         Dim sSource As String = Path.GetDirectoryName(GetType(WelroRio.frmMain).Assembly.Location)
         Dim sTarget As String = Path.Combine(Path.GetTempPath(), "sns-" & Guid.NewGuid().ToString("N"))
         For Each sDir As String In Directory.GetDirectories(sSource)
@@ -28,6 +37,25 @@ Friend Module TestSupport
         WelroRio.gsHelpHTML = sTarget & "\Contents\HTML\Help.htm"
         Return sTarget
     End Function
+
+    Private oWatchdog As Timer
+    Private ReadOnly oModalSeen As New Dictionary(Of Form, Date)
+
+    ''' <summary>
+    ''' A modal window that no test answers would stop the whole run; after ten seconds it is
+    ''' cancelled, so the test goes on and fails on what it checks instead.
+    ''' </summary>
+    Private Sub CloseForgottenDialogs(sender As Object, e As EventArgs)
+        For Each oForm As Form In Application.OpenForms.Cast(Of Form).ToList()
+            If Not (oForm.Visible AndAlso oForm.Modal) Then Continue For
+            If Not oModalSeen.ContainsKey(oForm) Then oModalSeen(oForm) = Now
+            If Now.Subtract(oModalSeen(oForm)).TotalSeconds > 10 Then
+                oModalSeen.Remove(oForm)
+                Console.WriteLine("Closing a forgotten dialog: " & oForm.Text & " " & If(TryCast(oForm, WelroRio.frmDialog)?.lblInfo.Text, ""))
+                oForm.DialogResult = DialogResult.Cancel
+            End If
+        Next
+    End Sub
 
     ''' <summary>Runs the program's message loop briefly so timers and posted events run.</summary>
     Friend Sub Pump(Optional ByVal iMilliseconds As Integer = 100)
