@@ -56,6 +56,24 @@ Public Class SettingsHelpLicenceTests
         Assert.False(gbShowHelp)
     End Sub
 
+    <Fact>
+    Public Sub AScreenStillAsksAfterHelpIsClosed()
+        NewProgramFolder()
+        LoadSettings()
+        Forms.frmMain.Show()
+        Forms.frmFabrics.MdiParent = Forms.frmMain
+        Forms.frmFabrics.Show()
+        Forms.frmFabrics.btnHelp.PerformClick()
+        Pump()
+        Forms.frmHelp.tbDone.PerformClick()
+        Using oAnswer As New DialogAnswerer("btn1")
+            Forms.frmFabrics.btnNew.PerformClick()
+            Pump()
+            Assert.Contains(oAnswer.Messages, Function(s) s.Contains("Clear the fabric record?"))
+        End Using
+        Assert.False(File.Exists(gsSystemPath & "\error.txt"))
+    End Sub
+
     Private Shared Sub StartInEvaluation()
         NewProgramFolder()
         LoadSettings()

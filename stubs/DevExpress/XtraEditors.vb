@@ -227,6 +227,15 @@ Namespace DevExpress.XtraEditors
             If oParent IsNot Nothing AndAlso oParent.ActiveMdiChild IsNot Nothing Then oParent.ActiveMdiChild.WindowState = FormWindowState.Maximized
         End Sub
 
+        ' Mono's WebBrowser, which has no engine here, can fail to refresh when its window is
+        ' disabled or enabled around a modal dialog; the window's own state is set by then.
+        Protected Overrides Sub OnEnabledChanged(e As EventArgs)
+            Try
+                MyBase.OnEnabledChanged(e)
+            Catch ex As NullReferenceException When ex.TargetSite?.DeclaringType Is GetType(WebBrowser)
+            End Try
+        End Sub
+
         Public Shadows Function ShowDialog() As DialogResult
             Dim result As DialogResult = MyBase.ShowDialog()
             If mDisposeAfterDialog Then Dispose()
