@@ -83,6 +83,34 @@ Public Class ReportTests
     End Sub
 
     <Fact>
+    Public Sub PhotoAndBorderPicturesReachTheRtfAndThePdf()
+        Dim F As frmFabrics = Forms.frmFabrics
+        F.txtName.Text = "Silk"
+        Using New FileDialogAnswer(MakePhoto())
+            F.btnPicOpen1.PerformClick()
+        End Using
+        F.cboConstruction.Text = "Woven"
+        F.btnAddType.PerformClick()
+        F.txtWidth.Text = "45"
+        F.btnSave.PerformClick()
+        F.btnPrint.PerformClick()
+        Pump()
+        R = Forms.frmReport
+        Using New DialogAnswerer("btn1")
+            R.btnSaveRTF.PerformClick()
+            R.btnSavePDF.PerformClick()
+        End Using
+        ' The photo (its path joined with backslashes, 265 x 199 px) and the section borders (600 x 4 px).
+        Dim sRtf As String = File.ReadAllText(sFolder & "/Fabrics/Silk.rtf")
+        Assert.Contains("{\pict\pngblip\picw265\pich199", sRtf)
+        Assert.Contains("{\pict\pngblip\picw600\pich4", sRtf)
+        Using oPdf = PdfSharp.Pdf.IO.PdfReader.Open(sFolder & "/Fabrics/Silk.pdf", PdfSharp.Pdf.IO.PdfDocumentOpenMode.Import)
+            Dim oImages = oPdf.Internals.GetAllObjects().OfType(Of PdfSharp.Pdf.PdfDictionary).Where(Function(d) d.Elements.GetName("/Subtype") = "/Image")
+            Assert.Contains(265, oImages.Select(Function(d) d.Elements.GetInteger("/Width")))
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub PrintShowsThePagesInThePreview()
         OpenFabricReport()
         Dim iPages As Integer = 0

@@ -222,7 +222,7 @@ Namespace DevExpress.XtraEditors
             End If
             ' Mono restores the other MDI children when one opens maximized; as in Windows, the
             ' child left active when a maximized one goes away is maximized again.
-            Dim oParent As Form = If(disposing AndAlso IsMdiChild AndAlso WindowState = FormWindowState.Maximized, MdiParent, Nothing)
+            Dim oParent As Form = If(disposing AndAlso IsMdiChild AndAlso WindowState = FormWindowState.Maximized AndAlso Not MdiParent.Disposing, MdiParent, Nothing)
             MyBase.Dispose(disposing)
             If oParent IsNot Nothing AndAlso oParent.ActiveMdiChild IsNot Nothing Then oParent.ActiveMdiChild.WindowState = FormWindowState.Maximized
         End Sub
