@@ -1,9 +1,7 @@
 Imports System.IO
-Imports System.Reflection
 
 ' The Embroidery screen (issue 10): frmEmbroidery and modEmbroidery, opened from the Welcome screen.
 Public Class EmbroideryTests
-    Inherits ItemScreenTests
     Implements IDisposable
 
     Private sDir As String
@@ -15,7 +13,7 @@ Public Class EmbroideryTests
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
-        CloseScreens(f)
+        CloseScreens()
     End Sub
 
     Private Sub SaveRecord(sName As String, Optional sCompany As String = "Acme", Optional bActive As Boolean = True)
@@ -215,17 +213,21 @@ Public Class EmbroideryTests
 
     <Fact>
     Public Sub VendorsOpenAsADialog()
-        Assert.True(ShowsModal(Sub() f.btnVendors.PerformClick(), Function(o) TypeOf o Is frmVendors, Sub(o) CType(o, frmVendors).btnDone.PerformClick()))
+        Using New WhenShown(Function(o) TypeOf o Is frmVendors, Sub(o) CType(o, frmVendors).btnDone.PerformClick())
+            f.btnVendors.PerformClick()
+        End Using
     End Sub
 
     <Fact>
     Public Sub ColourPaletteIsAppliedToTheRecord()
-        Assert.True(ShowsModal(Sub() f.btnColors.PerformClick(), Function(o) TypeOf o Is frmColors,
-                               Sub(o)
-                                   udtColor.Name = "Spring" : udtColor.NumColors = 1 : udtColor.Color(0) = Color.Teal
-                                   udtColor.ColorCode(0) = "7" : udtColor.ColorName(0) = "Teal"
-                                   CType(o, frmColors).btnDone.PerformClick()
-                               End Sub))
+        Using New WhenShown(Function(o) TypeOf o Is frmColors,
+                            Sub(o)
+                                udtColor.Name = "Spring" : udtColor.NumColors = 1 : udtColor.Color(0) = Color.Teal
+                                udtColor.ColorCode(0) = "7" : udtColor.ColorName(0) = "Teal"
+                                CType(o, frmColors).btnDone.PerformClick()
+                            End Sub)
+            f.btnColors.PerformClick()
+        End Using
         Assert.Equal(Color.Teal.ToArgb, f.picColor0.BackColor.ToArgb)
         Assert.Equal("7-Teal;", f.txtColors.Text)
         Assert.Equal("Spring", udtEmbroidery.ColorName)
@@ -244,87 +246,3 @@ Public Class EmbroideryTests
 
 End Class
 
-' What the three item screens' tests share: opening a screen from Welcome, tree clicks, the
-' open-file dialog, modal dialogs and the report editor.
-Public MustInherit Class ItemScreenTests
-
-    Protected Shared Function OpenFromWelcome(oClick As Action) As String
-        Dim sDir As String = NewProgramFolder()
-        LoadSettings()
-        Forms.frmMain.Show()
-        Forms.frmWelcome.MdiParent = Forms.frmMain
-        Forms.frmWelcome.Show()
-        oClick()
-        Pump()
-        Return sDir
-    End Function
-
-    ' Closes what a test opened; the program caught no error meanwhile.
-    Protected Shared Sub CloseScreens(f As Form)
-        For Each o As Form In {f, Forms.frmReport, Forms.frmFullSize, Forms.frmHelp, Forms.frmWelcome, Forms.frmMain}
-            o.Dispose()
-        Next
-        Dim sError As String = gsSystemPath & "/error.txt"
-        Assert.False(File.Exists(sError), If(File.Exists(sError), File.ReadAllText(sError), ""))
-    End Sub
-
-    ' Raises the tree's click or double-click on a node as the mouse does.
-    Protected Shared Sub ClickNode(tv As TreeView, oNode As TreeNode, bDouble As Boolean)
-        Dim sMethod As String = If(bDouble, "OnNodeMouseDoubleClick", "OnNodeMouseClick")
-        GetType(TreeView).GetMethod(sMethod, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(tv, {New TreeNodeMouseClickEventArgs(oNode, MouseButtons.Left, If(bDouble, 2, 1), 0, 0)})
-    End Sub
-
-    ' Presses a picture's Open button and answers the file dialog with a 400 x 300 photo.
-    Protected Shared Sub AddPhoto(oButton As Button)
-        Dim sFile As String = Path.Combine(Path.GetTempPath(), "eep-photo.jpg")
-        Using oBitmap As New Bitmap(400, 300)
-            oBitmap.Save(sFile, Imaging.ImageFormat.Jpeg)
-        End Using
-        Assert.True(ShowsModal(Sub() oButton.PerformClick(), Function(o) o.GetType().Name = "DialogForm",
-                               Sub(o)
-                                   Dim oBox = Descendants(o).OfType(Of ComboBox).First(Function(c) c.Visible AndAlso c.DropDownStyle = ComboBoxStyle.DropDown)
-                                   oBox.Text = sFile
-                                   Descendants(o).OfType(Of Button).First(Function(b) b.Text.Replace("&", "") = "Open").PerformClick()
-                               End Sub))
-    End Sub
-
-    Protected Shared Function Descendants(c As Control) As IEnumerable(Of Control)
-        Return c.Controls.Cast(Of Control).SelectMany(Function(x) {x}.Concat(Descendants(x)))
-    End Function
-
-    ' Runs oAction, and while it runs answers the first modal form that oIs accepts with oAnswer.
-    Protected Shared Function ShowsModal(oAction As Action, oIs As Func(Of Form, Boolean), oAnswer As Action(Of Form)) As Boolean
-        Dim bSeen As Boolean = False
-        Using oTimer As New Timer With {.Interval = 50}
-            AddHandler oTimer.Tick, Sub()
-                                        For Each o As Form In Application.OpenForms.Cast(Of Form).ToList()
-                                            If Not bSeen AndAlso o.Visible AndAlso o.Modal AndAlso oIs(o) Then
-                                                bSeen = True
-                                                oAnswer(o)
-                                            End If
-                                        Next
-                                    End Sub
-            oTimer.Start()
-            oAction()
-        End Using
-        Return bSeen
-    End Function
-
-    Protected Shared Function WidthOf(sFile As String) As Integer
-        Using o As Image = Image.FromFile(sFile)
-            Return o.Width
-        End Using
-    End Function
-
-    Protected Shared Sub AssertReportShows(oPrint As DevExpress.XtraBars.BarItem, sHtml As String, sText As String)
-        Using New DialogAnswerer()
-            oPrint.PerformClick()
-            Pump()
-        End Using
-        Assert.True(File.Exists(sHtml))
-        Assert.True(Forms.frmReport.Visible)
-        Assert.Same(Forms.frmMain, Forms.frmReport.MdiParent)
-        Assert.Contains(sText, Forms.frmReport.rtfEdit.Text)
-    End Sub
-
-End Class

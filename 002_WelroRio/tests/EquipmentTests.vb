@@ -2,7 +2,6 @@ Imports System.IO
 
 ' The Equipment screen (issue 11): frmEquipment and modEquipment, opened from the Welcome screen.
 Public Class EquipmentTests
-    Inherits ItemScreenTests
     Implements IDisposable
 
     Private sDir As String
@@ -14,7 +13,7 @@ Public Class EquipmentTests
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
-        CloseScreens(f)
+        CloseScreens()
     End Sub
 
     Private Sub SaveRecord(sName As String, Optional sType As String = "Sewing", Optional bActive As Boolean = True)
@@ -189,7 +188,9 @@ Public Class EquipmentTests
     <Fact>
     Public Sub VendorsOpenAsADialogAndTheScreenStillOpensRecords()
         SaveRecord("Loom")
-        Assert.True(ShowsModal(Sub() f.btnVendors.PerformClick(), Function(o) TypeOf o Is frmVendors, Sub(o) CType(o, frmVendors).btnDone.PerformClick()))
+        Using New WhenShown(Function(o) TypeOf o Is frmVendors, Sub(o) CType(o, frmVendors).btnDone.PerformClick())
+            f.btnVendors.PerformClick()
+        End Using
         ClickNode(f.tvEquipment, f.tvEquipment.Nodes(0), True)
         Assert.Equal("Brother", f.txtMfg.Text)
     End Sub

@@ -1,9 +1,10 @@
 Imports System.IO
-Imports System.Reflection
 
 ' The Fabrics screen (issue 6): every job as the user runs it from the Welcome screen.
 Public Class FabricsTests
-    Inherits FabNotTestBase
+    Implements IDisposable
+
+    Private ReadOnly sFolder As String = OpenFromWelcome()
 
     Private ReadOnly F As frmFabrics
 
@@ -12,6 +13,10 @@ Public Class FabricsTests
         Forms.frmWelcome.btnFabrics.PerformClick()
         Pump()
         F = Forms.frmFabrics
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        CloseScreens()
     End Sub
 
     ' Types a fabric into the screen (adding its construction type) and saves it as the user does.
@@ -54,9 +59,7 @@ Public Class FabricsTests
     <Fact>
     Public Sub OpenFillsTheFormFromTheTreeAndWritesThePreview()
         F.txtName.Text = "Denim"
-        Using New FileDialogAnswer(MakePhoto())
-            F.btnPicOpen1.PerformClick()
-        End Using
+        AddPhoto(F.btnPicOpen1)
         SaveFabric("Denim", "Woven", True, "Blue")
         Using New DialogAnswerer("btn2")
             F.btnNew.PerformClick()
@@ -153,9 +156,7 @@ Public Class FabricsTests
     <Fact>
     Public Sub PhotoIsAddedShownFullSizeAndCleared()
         F.txtName.Text = "Denim"
-        Using New FileDialogAnswer(MakePhoto())
-            F.btnPicOpen1.PerformClick()
-        End Using
+        AddPhoto(F.btnPicOpen1)
         Assert.Equal("Denim_1.jpg", udtFabric.Image1)
         Assert.NotNull(F.picPhoto1.Image)
         Assert.True(File.Exists(sFolder & "/Fabrics/Images/Original/Denim_1.jpg"))
@@ -272,90 +273,3 @@ Public Class FabricsTests
 
 End Class
 
-' Shared by the Fabrics and Notions tests: a fresh program folder with Welcome shown, and ways to
-' reach what the user clicks in the modal dialogs the screens open.
-Public MustInherit Class FabNotTestBase
-    Implements IDisposable
-
-    Protected ReadOnly sFolder As String
-
-    Protected Sub New()
-        sFolder = NewProgramFolder()
-        LoadSettings()
-        Forms.frmMain.Show()
-        Forms.frmWelcome.MdiParent = Forms.frmMain
-        Forms.frmWelcome.Show()
-    End Sub
-
-    Public Sub Dispose() Implements IDisposable.Dispose
-        For Each oForm As Form In Application.OpenForms.Cast(Of Form).ToList()
-            If oForm IsNot Forms.frmMain AndAlso Not TypeOf oForm Is frmDialog Then oForm.Dispose()
-        Next
-    End Sub
-
-    ' A click or double-click on a tree node, raised by the tree as the mouse does.
-    Protected Shared Sub ClickNode(oTree As TreeView, oNode As TreeNode, bDouble As Boolean)
-        Raise(oTree, If(bDouble, "OnNodeMouseDoubleClick", "OnNodeMouseClick"), New TreeNodeMouseClickEventArgs(oNode, MouseButtons.Left, If(bDouble, 2, 1), 0, 0))
-    End Sub
-
-    Protected Shared Sub Raise(oControl As Control, sMethod As String, Optional e As EventArgs = Nothing)
-        oControl.GetType().GetMethod(sMethod, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(oControl, {If(e, EventArgs.Empty)})
-    End Sub
-
-    Protected Function MakePhoto() As String
-        Dim sPhoto As String = Path.Combine(sFolder, "photo.jpg")
-        Using oBitmap As New Bitmap(400, 300)
-            Using g = Graphics.FromImage(oBitmap) : g.Clear(Color.SkyBlue) : End Using
-            oBitmap.Save(sPhoto, Imaging.ImageFormat.Jpeg)
-        End Using
-        Return sPhoto
-    End Function
-
-    ' Acts once on the first visible form that matches (a dialog the program shows) and
-    ' re-raises on Dispose what failed inside it.
-    Protected Class WhenShown
-        Implements IDisposable
-        Private ReadOnly oTimer As New Timer With {.Interval = 50}
-        Private oError As Exception
-
-        Friend Sub New(fMatch As Func(Of Form, Boolean), aAct As Action(Of Form))
-            AddHandler oTimer.Tick, Sub()
-                                        Dim oForm = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(f) f.Visible AndAlso fMatch(f))
-                                        If oForm Is Nothing Then Return
-                                        oTimer.Stop()
-                                        Try
-                                            aAct(oForm)
-                                        Catch ex As Exception
-                                            oError = ex
-                                            oForm.Dispose()
-                                        End Try
-                                    End Sub
-            oTimer.Start()
-        End Sub
-
-        Public Sub Dispose() Implements IDisposable.Dispose
-            oTimer.Dispose()
-            If oError IsNot Nothing Then Throw New Exception("In the dialog: " & oError.Message, oError)
-        End Sub
-    End Class
-
-    Protected Class FormAction(Of T As Form)
-        Inherits WhenShown
-        Friend Sub New(aAct As Action(Of T))
-            MyBase.New(Function(f) TypeOf f Is T, Sub(f) aAct(CType(f, T)))
-        End Sub
-    End Class
-
-    ' Picks a file in the open-file dialog as the user does: the name typed, then Open.
-    Protected Class FileDialogAnswer
-        Inherits WhenShown
-        Friend Sub New(sFile As String)
-            MyBase.New(Function(f) f.GetType().Name = "DialogForm" AndAlso f.Text = "Open",
-                       Sub(f)
-                           Dim oControls = f.Controls.Cast(Of Control)
-                           oControls.OfType(Of ComboBox).First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = sFile
-                           oControls.OfType(Of Button).First(Function(b) b.Text = "Open").PerformClick()
-                       End Sub)
-        End Sub
-    End Class
-End Class

@@ -3,7 +3,9 @@ Imports System.IO
 ' The Notions screen (issue 7): every job as the user runs it from the Welcome screen. The shapes
 ' are those of Fabrics (FabricsTests), so each test here is kept to its job's own steps.
 Public Class NotionsTests
-    Inherits FabNotTestBase
+    Implements IDisposable
+
+    Private ReadOnly sFolder As String = OpenFromWelcome()
 
     Private ReadOnly N As frmNotions
 
@@ -12,6 +14,10 @@ Public Class NotionsTests
         Forms.frmWelcome.btnNotions.PerformClick()
         Pump()
         N = Forms.frmNotions
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        CloseScreens()
     End Sub
 
     Private Sub SaveNotion(sName As String, Optional sType As String = "Zipper", Optional bActive As Boolean = True)
@@ -49,9 +55,7 @@ Public Class NotionsTests
     <Fact>
     Public Sub OpenFillsTheFormFromTheTreeAndWritesThePreview()
         N.txtName.Text = "Zip"
-        Using New FileDialogAnswer(MakePhoto())
-            N.btnPicOpen1.PerformClick()
-        End Using
+        AddPhoto(N.btnPicOpen1)
         SaveNotion("Zip")
         Using New DialogAnswerer("btn2")
             N.btnNew.PerformClick()
@@ -130,9 +134,7 @@ Public Class NotionsTests
     Public Sub PhotoIsAddedShownFullSizeAndCleared()
         N.txtName.Text = "Zip"
         N.tabAll.SelectedTabPage = N.tabBack
-        Using New FileDialogAnswer(MakePhoto())
-            N.btnPicOpen2.PerformClick()
-        End Using
+        AddPhoto(N.btnPicOpen2)
         Assert.True(File.Exists(sFolder & "/Notions/Images/Original/Zip_2.jpg"))
         Assert.True(File.Exists(sFolder & "/Notions/Images/Zip_2.jpg"))
         N.btnPicZoom2.PerformClick()

@@ -4,27 +4,15 @@ Imports System.IO
 Public Class PatternsTests
     Implements IDisposable
 
-    Private ReadOnly sDir As String = NewProgramFolder()
+    Private ReadOnly sDir As String = OpenFromWelcome(Sub() Forms.frmWelcome.btnPatterns.PerformClick(), 200)
     Private ReadOnly f As frmPatterns
-    Private ReadOnly oErrors As New List(Of String)
-    Private ReadOnly oCatcher As Timer = CatchErrors(oErrors)
 
     Public Sub New()
-        LoadSettings()
-        Forms.frmMain.Show()
-        Forms.frmWelcome.MdiParent = Forms.frmMain
-        Forms.frmWelcome.Show()
-        Forms.frmWelcome.btnPatterns.PerformClick()
-        Pump(200)
         f = Forms.frmPatterns
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
-        For Each oForm In {Forms.frmReport, Forms.frmHelp, Forms.frmPatterns, Forms.frmWelcome}
-            oForm.Dispose()
-        Next
-        oCatcher.Dispose()
-        Assert.Empty(oErrors)
+        CloseScreens()
     End Sub
 
     Private Sub Save(sName As String, Optional sCompany As String = "Simplicity", Optional bActive As Boolean = True)
@@ -40,58 +28,6 @@ Public Class PatternsTests
 
     Private Function NodeNames() As String()
         Return f.tvPatterns.Nodes.Cast(Of TreeNode).Select(Function(n) n.Text).ToArray()
-    End Function
-
-    ''' <summary>Raises a tree node's click or double click as the mouse does.</summary>
-    Friend Shared Sub ClickNode(oTree As TreeView, oNode As TreeNode, iClicks As Integer)
-        Dim sEvent = If(iClicks = 2, "OnNodeMouseDoubleClick", "OnNodeMouseClick")
-        GetType(TreeView).GetMethod(sEvent, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).
-            Invoke(oTree, {New TreeNodeMouseClickEventArgs(oNode, MouseButtons.Left, iClicks, 0, 0)})
-    End Sub
-
-    ''' <summary>Runs act on the first visible form that matches while a modal dialog is up.</summary>
-    Friend Shared Function WhenShown(bMatch As Func(Of Form, Boolean), act As Action(Of Form)) As Timer
-        Dim oTimer As New Timer With {.Interval = 50}
-        AddHandler oTimer.Tick, Sub()
-                                    Dim oForm = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(x) x.Visible AndAlso bMatch(x))
-                                    If oForm Is Nothing Then Exit Sub
-                                    oTimer.Stop()
-                                    act(oForm)
-                                End Sub
-        oTimer.Start()
-        Return oTimer
-    End Function
-
-    ''' <summary>Closes every error box the program shows (GeneralError) and keeps its text.</summary>
-    Friend Shared Function CatchErrors(oErrors As List(Of String)) As Timer
-        Dim oTimer As New Timer With {.Interval = 30}
-        AddHandler oTimer.Tick, Sub()
-                                    For Each oDialog In Application.OpenForms.OfType(Of frmDialog).Where(Function(x) x.Visible AndAlso x.lblInfo.Text.Contains("technical support")).ToList()
-                                        oErrors.Add(oDialog.lblInfo.Text)
-                                        oDialog.btn0.PerformClick()
-                                    Next
-                                End Sub
-        oTimer.Start()
-        Return oTimer
-    End Function
-
-    ''' <summary>Picks sFile in the open-file dialog the program shows, as a user types it and presses Open.</summary>
-    Friend Shared Function PickFile(sFile As String) As Timer
-        Return WhenShown(Function(x) x.GetType().Name = "DialogForm",
-                         Sub(oDialog)
-                             Dim oBoxes = oDialog.Controls.OfType(Of ComboBox)()
-                             oBoxes.First(Function(c) Not c.Text.Contains("(*.")).Text = sFile
-                             oDialog.Controls.OfType(Of Button)().First(Function(b) b.Text = "Open").PerformClick()
-                         End Sub)
-    End Function
-
-    Friend Shared Function Photo() As String
-        Dim sFile = Path.Combine(Path.GetTempPath(), "patpub-photo.jpg")
-        Using oBitmap As New Bitmap(400, 300)
-            Graphics.FromImage(oBitmap).Clear(Color.SkyBlue)
-            oBitmap.Save(sFile, Imaging.ImageFormat.Jpeg)
-        End Using
-        Return sFile
     End Function
 
     <Fact>
@@ -120,21 +56,19 @@ Public Class PatternsTests
     <Fact>
     Public Sub ClickAndOpenOrDoubleClickFillsFormPictureAndPreview()
         f.txtName.Text = "Blouse"
-        Using PickFile(Photo())
-            f.btnPicOpen1.PerformClick()
-        End Using
+        AddPhoto(f.btnPicOpen1)
         Save("Blouse")
         Using New DialogAnswerer("btn2")
             f.btnNew.PerformClick()
         End Using
-        ClickNode(f.tvPatterns, f.tvPatterns.Nodes(0).Nodes(1), 1)
+        ClickNode(f.tvPatterns, f.tvPatterns.Nodes(0).Nodes(1), False)
         f.btnOpen.PerformClick()
         Assert.Equal("Simplicity", f.cboCompany.Text)
         Assert.NotNull(f.picPhoto1.Image)
         Assert.True(f.btnPicZoom1.Enabled)
         Assert.Contains("Pattern Record: BLOUSE", File.ReadAllText(sDir & "/Patterns/Pattern.htm"))
         f.cboCompany.Text = ""
-        ClickNode(f.tvPatterns, f.tvPatterns.Nodes(0), 2)
+        ClickNode(f.tvPatterns, f.tvPatterns.Nodes(0), True)
         Assert.Equal("Tops", f.cboCategory.Text)
     End Sub
 
@@ -167,7 +101,7 @@ Public Class PatternsTests
     Public Sub ARecordSavedAfterNewKeepsNothingOfTheOpenedOne()
         f.txtSizeRange.Text = "8-16"
         Save("Blouse")
-        ClickNode(f.tvPatterns, f.tvPatterns.Nodes(0), 2)
+        ClickNode(f.tvPatterns, f.tvPatterns.Nodes(0), True)
         Using New DialogAnswerer("btn2")
             f.btnNew.PerformClick()
         End Using
@@ -180,7 +114,7 @@ Public Class PatternsTests
     <Fact>
     Public Sub EditOfARecordOpenedByItsUpperCasedNameUpdatesIt()
         Save("Blouse")
-        ClickNode(f.tvPatterns, f.tvPatterns.Nodes(0), 2)
+        ClickNode(f.tvPatterns, f.tvPatterns.Nodes(0), True)
         f.txtStorage.Text = "Box 4"
         f.btnSave.PerformClick()
         Assert.Equal(1, GetPatternsRecordCount())
@@ -204,7 +138,7 @@ Public Class PatternsTests
     <Fact>
     Public Sub DeleteRemovesTheRowAndItsReportFiles()
         Save("Blouse")
-        ClickNode(f.tvPatterns, f.tvPatterns.Nodes(0), 1)
+        ClickNode(f.tvPatterns, f.tvPatterns.Nodes(0), False)
         For Each sExt In {".rtf", ".pdf", ".htm"}
             File.WriteAllText(sDir & "/Patterns/" & udtPattern.Name & sExt, "report")
         Next
@@ -258,9 +192,7 @@ Public Class PatternsTests
     Public Sub AddPhotoWritesOriginalAndResizedCopyAndClearRemovesIt()
         f.txtName.Text = "Blouse"
         f.tabAll.SelectedTabPage = f.tabImage2
-        Using PickFile(Photo())
-            f.btnPicOpen4.PerformClick()
-        End Using
+        AddPhoto(f.btnPicOpen4)
         Assert.Equal("Blouse_4.jpg", udtPattern.Image4)
         Assert.NotNull(f.picPhoto4.Image)
         Assert.Equal(400, Image.FromFile(sDir & "/Patterns/Images/Original/Blouse_4.jpg").Width)
@@ -275,15 +207,13 @@ Public Class PatternsTests
     Public Sub ZoomShowsTheOriginalFullSize()
         f.txtName.Text = "Blouse"
         f.tabAll.SelectedTabPage = f.tabBack
-        Using PickFile(Photo())
-            f.btnPicOpen2.PerformClick()
-        End Using
+        AddPhoto(f.btnPicOpen2)
         Dim oShown As Image = Nothing
-        Using WhenShown(Function(x) TypeOf x Is frmFullSize,
-                        Sub(x)
-                            oShown = CType(x, frmFullSize).picPhoto.Image
-                            CType(x, frmFullSize).btnDone.PerformClick()
-                        End Sub)
+        Using New WhenShown(Function(x) TypeOf x Is frmFullSize,
+                            Sub(x)
+                                oShown = CType(x, frmFullSize).picPhoto.Image
+                                CType(x, frmFullSize).btnDone.PerformClick()
+                            End Sub)
             f.btnPicZoom2.PerformClick()
         End Using
         Assert.Equal(400, oShown.Width)
@@ -310,13 +240,13 @@ Public Class PatternsTests
 
     <Fact>
     Public Sub VendorsOpensAsADialogAndRefreshesTheVendorList()
-        Using WhenShown(Function(x) TypeOf x Is frmVendors,
-                        Sub(x)
-                            Dim v = CType(x, frmVendors)
-                            v.txtVendorName.Text = "Fabric Mart"
-                            v.btnSave.PerformClick()
-                            v.btnDone.PerformClick()
-                        End Sub)
+        Using New WhenShown(Function(x) TypeOf x Is frmVendors,
+                            Sub(x)
+                                Dim v = CType(x, frmVendors)
+                                v.txtVendorName.Text = "Fabric Mart"
+                                v.btnSave.PerformClick()
+                                v.btnDone.PerformClick()
+                            End Sub)
             f.btnVendors.PerformClick()
         End Using
         Assert.Contains("Fabric_Mart", f.cboVendors.Properties.Items.Cast(Of String))

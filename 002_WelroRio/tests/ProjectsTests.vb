@@ -2,7 +2,6 @@ Imports System.IO
 
 ' The Projects screen (issue 12): frmProjects and modProjects, opened from the Welcome screen.
 Public Class ProjectsTests
-    Inherits ItemScreenTests
     Implements IDisposable
 
     Private sDir As String
@@ -14,7 +13,7 @@ Public Class ProjectsTests
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
-        CloseScreens(f)
+        CloseScreens()
     End Sub
 
     Private Sub SaveRecord(sName As String, Optional sType As String = "Quilt", Optional bActive As Boolean = True)
@@ -164,11 +163,13 @@ Public Class ProjectsTests
         Assert.Equal(265, WidthOf(sDir & "/Projects/Images/Baby_3.jpg"))
         Assert.Equal(400, WidthOf(sDir & "/Projects/Images/Original/Baby_3.jpg"))
         Dim bShown As Boolean = False
-        Assert.True(ShowsModal(Sub() f.btnPicZoom3.PerformClick(), Function(o) TypeOf o Is frmFullSize,
-                               Sub(o)
-                                   bShown = CType(o, frmFullSize).picPhoto.Image IsNot Nothing
-                                   o.Dispose()
-                               End Sub))
+        Using New WhenShown(Function(o) TypeOf o Is frmFullSize,
+                            Sub(o)
+                                bShown = CType(o, frmFullSize).picPhoto.Image IsNot Nothing
+                                o.Dispose()
+                            End Sub)
+            f.btnPicZoom3.PerformClick()
+        End Using
         Assert.True(bShown)
         f.btnPicClear3.PerformClick()
         Assert.Null(f.picPhoto3.Image)

@@ -1,31 +1,18 @@
 Imports System.IO
 
 ' The Publications screen (issue 9), opened from the Welcome screen as a user does, in evaluation mode.
-' The shared helpers (node clicks, file dialog, modal forms, error boxes) are in PatternsTests.
 Public Class PublicationsTests
     Implements IDisposable
 
-    Private ReadOnly sDir As String = NewProgramFolder()
+    Private ReadOnly sDir As String = OpenFromWelcome(Sub() Forms.frmWelcome.btnPublications.PerformClick(), 200)
     Private ReadOnly f As frmPublications
-    Private ReadOnly oErrors As New List(Of String)
-    Private ReadOnly oCatcher As Timer = PatternsTests.CatchErrors(oErrors)
 
     Public Sub New()
-        LoadSettings()
-        Forms.frmMain.Show()
-        Forms.frmWelcome.MdiParent = Forms.frmMain
-        Forms.frmWelcome.Show()
-        Forms.frmWelcome.btnPublications.PerformClick()
-        Pump(200)
         f = Forms.frmPublications
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
-        For Each oForm In {Forms.frmReport, Forms.frmHelp, Forms.frmPublications, Forms.frmWelcome}
-            oForm.Dispose()
-        Next
-        oCatcher.Dispose()
-        Assert.Empty(oErrors)
+        CloseScreens()
     End Sub
 
     Private Sub Save(sTitle As String, Optional sAuthor As String = "Ann Smith", Optional bActive As Boolean = True)
@@ -71,21 +58,19 @@ Public Class PublicationsTests
     <Fact>
     Public Sub ClickAndOpenOrDoubleClickFillsFormPictureAndPreview()
         f.txtTitle1.Text = "Quilts"
-        Using PatternsTests.PickFile(PatternsTests.Photo())
-            f.btnPicOpen1.PerformClick()
-        End Using
+        AddPhoto(f.btnPicOpen1)
         Save("Quilts")
         Using New DialogAnswerer("btn2")
             f.btnNew.PerformClick()
         End Using
-        PatternsTests.ClickNode(f.tvPublications, f.tvPublications.Nodes(0).Nodes(2), 1)
+        ClickNode(f.tvPublications, f.tvPublications.Nodes(0).Nodes(2), False)
         f.btnOpen.PerformClick()
         Assert.Equal("Dover", f.cboPublisher.Text)
         Assert.NotNull(f.picPhoto1.Image)
         Assert.True(f.btnPicZoom1.Enabled)
         Assert.Contains("Publication Record: QUILTS", File.ReadAllText(sDir & "/Publications/Publication.htm"))
         f.cboPublisher.Text = ""
-        PatternsTests.ClickNode(f.tvPublications, f.tvPublications.Nodes(0), 2)
+        ClickNode(f.tvPublications, f.tvPublications.Nodes(0), True)
         Assert.Equal("Paperback", f.cboFormat.Text)
     End Sub
 
@@ -117,7 +102,7 @@ Public Class PublicationsTests
     <Fact>
     Public Sub EditOfARecordOpenedByItsUpperCasedNameUpdatesIt()
         Save("Quilts")
-        PatternsTests.ClickNode(f.tvPublications, f.tvPublications.Nodes(0), 2)
+        ClickNode(f.tvPublications, f.tvPublications.Nodes(0), True)
         f.txtStorage.Text = "Shelf 2"
         f.btnSave.PerformClick()
         Assert.Equal(1, GetBookRecordCount())
@@ -141,7 +126,7 @@ Public Class PublicationsTests
     <Fact>
     Public Sub DeleteRemovesTheRowAndItsReportFiles()
         Save("Quilts")
-        PatternsTests.ClickNode(f.tvPublications, f.tvPublications.Nodes(0), 1)
+        ClickNode(f.tvPublications, f.tvPublications.Nodes(0), False)
         For Each sExt In {".rtf", ".pdf", ".htm"}
             File.WriteAllText(sDir & "/Publications/" & udtBook.Name & sExt, "report")
         Next
@@ -194,9 +179,7 @@ Public Class PublicationsTests
     Public Sub AddPhotoWritesOriginalAndResizedCopyAndClearRemovesIt()
         f.txtTitle1.Text = "Quilts"
         f.tabAll.SelectedTabPage = f.tabImage2
-        Using PatternsTests.PickFile(PatternsTests.Photo())
-            f.btnPicOpen4.PerformClick()
-        End Using
+        AddPhoto(f.btnPicOpen4)
         Assert.Equal("Quilts_4.jpg", udtBook.Image4)
         Assert.NotNull(f.picPhoto4.Image)
         Assert.Equal(400, Image.FromFile(sDir & "/Publications/Images/Original/Quilts_4.jpg").Width)
@@ -211,15 +194,13 @@ Public Class PublicationsTests
     Public Sub ZoomShowsTheOriginalFullSize()
         f.txtTitle1.Text = "Quilts"
         f.tabAll.SelectedTabPage = f.tabBack
-        Using PatternsTests.PickFile(PatternsTests.Photo())
-            f.btnPicOpen2.PerformClick()
-        End Using
+        AddPhoto(f.btnPicOpen2)
         Dim oShown As Image = Nothing
-        Using PatternsTests.WhenShown(Function(x) TypeOf x Is frmFullSize,
-                        Sub(x)
-                            oShown = CType(x, frmFullSize).picPhoto.Image
-                            CType(x, frmFullSize).btnDone.PerformClick()
-                        End Sub)
+        Using New WhenShown(Function(x) TypeOf x Is frmFullSize,
+                            Sub(x)
+                                oShown = CType(x, frmFullSize).picPhoto.Image
+                                CType(x, frmFullSize).btnDone.PerformClick()
+                            End Sub)
             f.btnPicZoom2.PerformClick()
         End Using
         Assert.Equal(400, oShown.Width)
@@ -248,13 +229,13 @@ Public Class PublicationsTests
 
     <Fact>
     Public Sub VendorsOpensAsADialogAndRefreshesTheVendorList()
-        Using PatternsTests.WhenShown(Function(x) TypeOf x Is frmVendors,
-                        Sub(x)
-                            Dim v = CType(x, frmVendors)
-                            v.txtVendorName.Text = "Book Barn"
-                            v.btnSave.PerformClick()
-                            v.btnDone.PerformClick()
-                        End Sub)
+        Using New WhenShown(Function(x) TypeOf x Is frmVendors,
+                            Sub(x)
+                                Dim v = CType(x, frmVendors)
+                                v.txtVendorName.Text = "Book Barn"
+                                v.btnSave.PerformClick()
+                                v.btnDone.PerformClick()
+                            End Sub)
             f.btnVendors.PerformClick()
         End Using
         Assert.Contains("Book_Barn", f.cboVendors.Properties.Items.Cast(Of String))

@@ -2,7 +2,9 @@ Imports System.IO
 
 ' The report editor (issue 14): a fabric record's report viewed, edited, saved, reopened, printed and regenerated.
 Public Class ReportTests
-    Inherits FabNotTestBase
+    Implements IDisposable
+
+    Private ReadOnly sFolder As String = OpenFromWelcome()
 
     Private R As frmReport
 
@@ -10,6 +12,10 @@ Public Class ReportTests
         Forms.frmWelcome.btnFabrics.PerformClick()
         udtFabric = New NewMaterial With {.Name = "Denim", .Active = True, .Construction = "Woven", .Description = "Dark blue twill", .Width = "45"}
         SaveFabricRecord()
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        CloseScreens()
     End Sub
 
     ''' <summary>The fabric's report as frmFabrics' Print opens it.</summary>
@@ -86,9 +92,7 @@ Public Class ReportTests
     Public Sub PhotoAndBorderPicturesReachTheRtfAndThePdf()
         Dim F As frmFabrics = Forms.frmFabrics
         F.txtName.Text = "Silk"
-        Using New FileDialogAnswer(MakePhoto())
-            F.btnPicOpen1.PerformClick()
-        End Using
+        AddPhoto(F.btnPicOpen1)
         F.cboConstruction.Text = "Woven"
         F.btnAddType.PerformClick()
         F.txtWidth.Text = "45"

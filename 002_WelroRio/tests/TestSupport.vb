@@ -66,6 +66,75 @@ Friend Module TestSupport
         Loop While Now < dEnd
     End Sub
 
+    ''' <summary>A fresh program folder with frmMain and Welcome shown; oClick then opens a screen from Welcome.</summary>
+    Friend Function OpenFromWelcome(Optional oClick As Action = Nothing, Optional iWait As Integer = 100) As String
+        Dim sFolder As String = NewProgramFolder()
+        WelroRio.LoadSettings()
+        Forms.frmMain.Show()
+        Forms.frmWelcome.MdiParent = Forms.frmMain
+        Forms.frmWelcome.Show()
+        If oClick IsNot Nothing Then oClick() : Pump(iWait)
+        Return sFolder
+    End Function
+
+    ''' <summary>Closes every screen a test opened (frmMain stays) and checks the program logged no error.</summary>
+    Friend Sub CloseScreens()
+        For Each oForm As Form In Application.OpenForms.Cast(Of Form).ToList()
+            If oForm IsNot Forms.frmMain AndAlso Not TypeOf oForm Is WelroRio.frmDialog Then oForm.Dispose()
+        Next
+        Dim sError As String = WelroRio.gsSystemPath & "/error.txt"
+        Assert.False(File.Exists(sError), If(File.Exists(sError), File.ReadAllText(sError), ""))
+    End Sub
+
+    ''' <summary>Raises a tree node's click or double-click as the mouse does.</summary>
+    Friend Sub ClickNode(oTree As TreeView, oNode As TreeNode, bDouble As Boolean)
+        Raise(oTree, If(bDouble, "OnNodeMouseDoubleClick", "OnNodeMouseClick"), New TreeNodeMouseClickEventArgs(oNode, MouseButtons.Left, If(bDouble, 2, 1), 0, 0))
+    End Sub
+
+    ''' <summary>Calls a control's protected On... method, as the control does on a user's action.</summary>
+    Friend Sub Raise(oControl As Control, sMethod As String, Optional e As EventArgs = Nothing)
+        oControl.GetType().GetMethod(sMethod, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(oControl, {If(e, EventArgs.Empty)})
+    End Sub
+
+    Friend Function Descendants(oControl As Control) As IEnumerable(Of Control)
+        Return oControl.Controls.Cast(Of Control).SelectMany(Function(x) {x}.Concat(Descendants(x)))
+    End Function
+
+    ''' <summary>A 400 x 300 photo in the program folder.</summary>
+    Friend Function MakePhoto() As String
+        Dim sPhoto As String = Path.Combine(WelroRio.gsSystemPath, "photo.jpg")
+        Using oBitmap As New Bitmap(400, 300)
+            Using g = Graphics.FromImage(oBitmap) : g.Clear(Color.SkyBlue) : End Using
+            oBitmap.Save(sPhoto, Imaging.ImageFormat.Jpeg)
+        End Using
+        Return sPhoto
+    End Function
+
+    ''' <summary>Presses a picture's Open button and picks a new photo in the open-file dialog.</summary>
+    Friend Sub AddPhoto(oButton As Button)
+        Using New FileDialogAnswer(MakePhoto())
+            oButton.PerformClick()
+        End Using
+    End Sub
+
+    Friend Function WidthOf(sFile As String) As Integer
+        Using oImage As Image = Image.FromFile(sFile)
+            Return oImage.Width
+        End Using
+    End Function
+
+    ''' <summary>Presses a Print button and checks the report editor shows sText from the written page sHtml.</summary>
+    Friend Sub AssertReportShows(oPrint As DevExpress.XtraBars.BarItem, sHtml As String, sText As String)
+        Using New DialogAnswerer()
+            oPrint.PerformClick()
+            Pump()
+        End Using
+        Assert.True(File.Exists(sHtml))
+        Assert.True(Forms.frmReport.Visible)
+        Assert.Same(Forms.frmMain, Forms.frmReport.MdiParent)
+        Assert.Contains(sText, Forms.frmReport.rtfEdit.Text)
+    End Sub
+
 End Module
 
 ''' <summary>
@@ -98,5 +167,57 @@ Friend NotInheritable Class DialogAnswerer
 
     Public Sub Dispose() Implements IDisposable.Dispose
         oTimer.Dispose()
+    End Sub
+End Class
+
+''' <summary>
+''' While in use, acts once on the first visible form that matches (a dialog the program shows); on
+''' Dispose, fails if none was shown and re-raises what failed inside it.
+''' </summary>
+Friend Class WhenShown
+    Implements IDisposable
+    Private ReadOnly oTimer As New Timer With {.Interval = 50}
+    Private bShown As Boolean
+    Private oError As Exception
+
+    Friend Sub New(fMatch As Func(Of Form, Boolean), aAct As Action(Of Form))
+        AddHandler oTimer.Tick, Sub()
+                                    Dim oForm = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(f) f.Visible AndAlso fMatch(f))
+                                    If oForm Is Nothing Then Return
+                                    oTimer.Stop()
+                                    bShown = True
+                                    Try
+                                        aAct(oForm)
+                                    Catch ex As Exception
+                                        oError = ex
+                                        oForm.Dispose()
+                                    End Try
+                                End Sub
+        oTimer.Start()
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        oTimer.Dispose()
+        If oError IsNot Nothing Then Throw New Exception("In the dialog: " & oError.Message, oError)
+        Assert.True(bShown, "The expected dialog was not shown.")
+    End Sub
+End Class
+
+Friend Class FormAction(Of T As Form)
+    Inherits WhenShown
+    Friend Sub New(aAct As Action(Of T))
+        MyBase.New(Function(f) TypeOf f Is T, Sub(f) aAct(CType(f, T)))
+    End Sub
+End Class
+
+''' <summary>Picks a file in Mono's open-file dialog as the user does: the name typed, then Open.</summary>
+Friend Class FileDialogAnswer
+    Inherits WhenShown
+    Friend Sub New(sFile As String)
+        MyBase.New(Function(f) f.GetType().Name = "DialogForm",
+                   Sub(f)
+                       Descendants(f).OfType(Of ComboBox).First(Function(c) c.Visible AndAlso c.DropDownStyle = ComboBoxStyle.DropDown).Text = sFile
+                       Descendants(f).OfType(Of Button).First(Function(b) b.Text.Replace("&", "") = "Open").PerformClick()
+                   End Sub)
     End Sub
 End Class
