@@ -149,17 +149,24 @@ Public Class WizardTests
         cnn.Open()
         For Each stmt In {
             "CREATE TABLE Settings (ID INT, Name NVARCHAR(100), Skin NVARCHAR(100))",
-            "INSERT INTO Settings VALUES (0, '', 'Metropolis')",
             "CREATE TABLE Fabrics (Name NVARCHAR(100) PRIMARY KEY, Construction NVARCHAR(100), Active BIT)",
             "CREATE TABLE Notions (Name NVARCHAR(100) PRIMARY KEY, Type NVARCHAR(100), Active BIT)",
             "CREATE TABLE Embroidery (Name NVARCHAR(100) PRIMARY KEY, Category NVARCHAR(100), Active BIT)",
-            "INSERT INTO Fabrics VALUES ('Blue Lawn', 'Woven', 'True')", "INSERT INTO Fabrics VALUES ('Red Knit', 'Knit', 'True')",
-            "INSERT INTO Notions VALUES ('Zip', 'Zippers', 'True')", "INSERT INTO Notions VALUES ('Snap', 'Snaps', 'False')",
-            "INSERT INTO Embroidery VALUES ('Rose', 'Flowers', 'True')", "INSERT INTO Embroidery VALUES ('Owl', 'Birds', 'True')",
             "CREATE TABLE FabricPrintSettings (ID INT, Name BIT, Construction BIT)",
             "CREATE TABLE NotionsPrintSettings (ID INT, Name BIT, Type BIT)",
             "CREATE TABLE EmbroideryPrintSettings (ID INT, Name NVARCHAR(100), Category BIT)"}
             Dim cmd As New SqlServerCe.SqlCeCommand(stmt, cnn)
+            cmd.ExecuteNonQuery()
+        Next
+        For Each row As Object() In {
+            New Object() {"Settings", 0, "", "Metropolis"},
+            New Object() {"Fabrics", "Blue Lawn", "Woven", "True"}, New Object() {"Fabrics", "Red Knit", "Knit", "True"},
+            New Object() {"Notions", "Zip", "Zippers", "True"}, New Object() {"Notions", "Snap", "Snaps", "False"},
+            New Object() {"Embroidery", "Rose", "Flowers", "True"}, New Object() {"Embroidery", "Owl", "Birds", "True"}}
+            Dim cmd As New SqlServerCe.SqlCeCommand("INSERT INTO " & row(0) & " VALUES (@p1, @p2, @p3)", cnn)
+            For i As Integer = 1 To 3
+                cmd.Parameters.AddWithValue("@p" & i, row(i))
+            Next
             cmd.ExecuteNonQuery()
         Next
         cnn.Close()

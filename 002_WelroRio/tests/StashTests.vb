@@ -25,7 +25,7 @@ Public Class StashTests
             Exec("INSERT INTO Sources (Name) VALUES (@p0)", s)
         Next
         For Each s As String In setup
-            Exec(s)
+            Exec(s, False, 0)
         Next
         LoadSettings()
         Forms.frmStash.Dispose()
@@ -56,10 +56,10 @@ Public Class StashTests
 
     <Fact>
     Public Sub EachTableBindsWithTheColumnsItsSettingsShow()
-        Dim oGrid As DataGridView = OpenStash("UPDATE FabricPrintSettings SET Construction = 0 WHERE ID = 0",
-            "UPDATE NotionsPrintSettings SET Type = 0 WHERE ID = 0", "UPDATE PatternsPrintSettings SET Company = 0 WHERE ID = 0",
-            "UPDATE EmbroideryPrintSettings SET Artist = 0 WHERE ID = 0", "UPDATE EquipmentPrintSettings SET Mfg = 0 WHERE ID = 0",
-            "UPDATE BookPrintSettings SET Authors = 0 WHERE ID = 0", "UPDATE ProjectsPrintSettings SET Pattern = 0 WHERE ID = 0")
+        Dim oGrid As DataGridView = OpenStash("UPDATE FabricPrintSettings SET Construction = @p0 WHERE ID = @p1",
+            "UPDATE NotionsPrintSettings SET Type = @p0 WHERE ID = @p1", "UPDATE PatternsPrintSettings SET Company = @p0 WHERE ID = @p1",
+            "UPDATE EmbroideryPrintSettings SET Artist = @p0 WHERE ID = @p1", "UPDATE EquipmentPrintSettings SET Mfg = @p0 WHERE ID = @p1",
+            "UPDATE BookPrintSettings SET Authors = @p0 WHERE ID = @p1", "UPDATE ProjectsPrintSettings SET Pattern = @p0 WHERE ID = @p1")
         Using oAnswer As New DialogAnswerer("btn0")
             Assert.Equal({"Cotton", "Linen", "Silk"}, RowNames(oGrid))
             ' Type, shown columns (fields hidden by the code or turned off in the settings left out), the field turned off.
