@@ -620,18 +620,11 @@ Namespace DevExpress.XtraEditors
         End Sub
     End Class
 
+    ''' A panel control that scrolls its content.
     Public Class XtraScrollableControl
-        Inherits Panel
-        Implements ISupportInitialize
+        Inherits PanelControl
         Public Sub New()
-            Appearance = New AppearanceObject(Me)
             AutoScroll = True
-        End Sub
-        Public ReadOnly Property Appearance As AppearanceObject
-        Public ReadOnly Property LookAndFeel As New UserLookAndFeel
-        Public Sub BeginInit() Implements ISupportInitialize.BeginInit
-        End Sub
-        Public Sub EndInit() Implements ISupportInitialize.EndInit
         End Sub
     End Class
 
