@@ -23,14 +23,10 @@ Public Class EmbroideryTests
         f.btnSave.PerformClick()
     End Sub
 
-    Private Function NodeNames() As String
-        Return String.Join(",", f.tvEmbroidery.Nodes.Cast(Of TreeNode).Select(Function(n) n.Text))
-    End Function
-
     <Fact>
     Public Sub SaveAddsTheRecordAndAnEditUpdatesIt()
         SaveRecord("Rose")
-        Assert.Equal("ROSE", NodeNames())
+        Assert.Equal("ROSE", String.Join(",", NodeNames(f.tvEmbroidery)))
         Assert.Equal("Color Family: Blue", f.tvEmbroidery.Nodes(0).Nodes(2).Text)
         f.txtArtist.Text = "Bea"
         f.btnSave.PerformClick()
@@ -48,7 +44,7 @@ Public Class EmbroideryTests
                 Assert.Equal(s = "D", oAnswer.Messages.Any(Function(m) m.Contains("evaluation mode")))
             End Using
         Next
-        Assert.Equal("A,B,C", NodeNames())
+        Assert.Equal("A,B,C", String.Join(",", NodeNames(f.tvEmbroidery)))
     End Sub
 
     <Fact>
@@ -77,9 +73,9 @@ Public Class EmbroideryTests
     Public Sub ShowActiveOnlyHidesAnInactiveRecord()
         SaveRecord("Kept")
         SaveRecord("Retired", bActive:=False)
-        Assert.Equal("KEPT,RETIRED", NodeNames())
+        Assert.Equal("KEPT,RETIRED", String.Join(",", NodeNames(f.tvEmbroidery)))
         f.cboShowView.SelectedIndex = 1
-        Assert.Equal("KEPT", NodeNames())
+        Assert.Equal("KEPT", String.Join(",", NodeNames(f.tvEmbroidery)))
     End Sub
 
     <Fact>
@@ -88,10 +84,10 @@ Public Class EmbroideryTests
         SaveRecord("Two", "Bolt")
         f.cboCompany.Text = "Bolt" : f.btnAddCompany.PerformClick()
         f.cboShowCompany.SelectedIndex = f.cboShowCompany.Properties.Items.IndexOf("Bolt")
-        Assert.Equal("TWO", NodeNames())
+        Assert.Equal("TWO", String.Join(",", NodeNames(f.tvEmbroidery)))
         f.cboShowCompany.SelectedIndex = 0
         f.cboShowCategory.SelectedIndex = 0
-        Assert.Equal("ONE,TWO", NodeNames())
+        Assert.Equal("ONE,TWO", String.Join(",", NodeNames(f.tvEmbroidery)))
     End Sub
 
     <Fact>
@@ -124,7 +120,7 @@ Public Class EmbroideryTests
         Using New DialogAnswerer("btn2")
             f.btnDelete.PerformClick()
         End Using
-        Assert.Equal("", NodeNames())
+        Assert.Equal("", String.Join(",", NodeNames(f.tvEmbroidery)))
         Assert.Equal(0, GetEmbroideryRecordCount())
         Assert.False(File.Exists(sDir & "/Embroidery/ONE.rtf"))
     End Sub

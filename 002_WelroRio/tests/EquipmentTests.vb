@@ -22,14 +22,10 @@ Public Class EquipmentTests
         f.btnSave.PerformClick()
     End Sub
 
-    Private Function NodeNames() As String
-        Return String.Join(",", f.tvEquipment.Nodes.Cast(Of TreeNode).Select(Function(n) n.Text))
-    End Function
-
     <Fact>
     Public Sub SaveAddsTheRecordAndAnEditUpdatesIt()
         SaveRecord("Loom")
-        Assert.Equal("LOOM", NodeNames())
+        Assert.Equal("LOOM", String.Join(",", NodeNames(f.tvEquipment)))
         Assert.Equal("Type: Sewing", f.tvEquipment.Nodes(0).Nodes(0).Text)
         f.txtMfg.Text = "Singer"
         f.btnSave.PerformClick()
@@ -47,7 +43,7 @@ Public Class EquipmentTests
                 Assert.Equal(s = "D", oAnswer.Messages.Any(Function(m) m.Contains("evaluation mode")))
             End Using
         Next
-        Assert.Equal("A,B,C", NodeNames())
+        Assert.Equal("A,B,C", String.Join(",", NodeNames(f.tvEquipment)))
     End Sub
 
     <Fact>
@@ -76,9 +72,9 @@ Public Class EquipmentTests
     Public Sub ShowActiveOnlyHidesAnInactiveRecord()
         SaveRecord("Kept")
         SaveRecord("Retired", bActive:=False)
-        Assert.Equal("KEPT,RETIRED", NodeNames())
+        Assert.Equal("KEPT,RETIRED", String.Join(",", NodeNames(f.tvEquipment)))
         f.cboShowView.SelectedIndex = 1
-        Assert.Equal("KEPT", NodeNames())
+        Assert.Equal("KEPT", String.Join(",", NodeNames(f.tvEquipment)))
     End Sub
 
     <Fact>
@@ -87,7 +83,7 @@ Public Class EquipmentTests
         SaveRecord("Serger")
         f.cboType.Text = "Weaving" : f.btnAddType.PerformClick()
         f.cboShowType.SelectedIndex = f.cboShowType.Properties.Items.IndexOf("Weaving")
-        Assert.Equal("LOOM", NodeNames())
+        Assert.Equal("LOOM", String.Join(",", NodeNames(f.tvEquipment)))
     End Sub
 
     <Fact>
@@ -120,7 +116,7 @@ Public Class EquipmentTests
         Using New DialogAnswerer("btn2")
             f.btnDelete.PerformClick()
         End Using
-        Assert.Equal("", NodeNames())
+        Assert.Equal("", String.Join(",", NodeNames(f.tvEquipment)))
         Assert.Equal(0, GetEquipmentRecordCount())
         Assert.False(File.Exists(sDir & "/Equipment/LOOM.pdf"))
     End Sub

@@ -31,26 +31,22 @@ Public Class FabricsTests
         F.btnSave.PerformClick()
     End Sub
 
-    Private Function Roots() As String()
-        Return F.tvMaterials.Nodes.Cast(Of TreeNode).Select(Function(n) n.Text).ToArray()
-    End Function
-
     <Fact>
     Public Sub TreeListsFiltersAndExpandsDetails()
         SaveFabric("Denim", "Woven", True, "Blue")
         SaveFabric("Jersey", "Knit", False, "Red")
-        Assert.Equal({"DENIM", "JERSEY"}, Roots())
+        Assert.Equal({"DENIM", "JERSEY"}, NodeNames(F.tvMaterials))
         Assert.Contains("Construction: Woven", F.tvMaterials.Nodes(0).Nodes.Cast(Of TreeNode).Select(Function(n) n.Text))
         Assert.False(F.tvMaterials.Nodes(0).IsExpanded)
 
         F.cboShowView.Text = "Show Active Only"
-        Assert.Equal({"DENIM"}, Roots())
+        Assert.Equal({"DENIM"}, NodeNames(F.tvMaterials))
         F.cboShowView.Text = "Show All"
         F.cboShowConstruction.Text = "Knit"
-        Assert.Equal({"JERSEY"}, Roots())
+        Assert.Equal({"JERSEY"}, NodeNames(F.tvMaterials))
         F.cboShowConstruction.Text = "All"
         F.cboShowColorFamily.Text = "Blue"
-        Assert.Equal({"DENIM"}, Roots())
+        Assert.Equal({"DENIM"}, NodeNames(F.tvMaterials))
 
         F.chkExpand.Checked = True
         Assert.True(F.tvMaterials.Nodes(0).IsExpanded)
@@ -95,7 +91,7 @@ Public Class FabricsTests
     <Fact>
     Public Sub SaveStoresANewRecordAndAnEditAndReloadsTheTree()
         SaveFabric("Denim")
-        Assert.Equal({"DENIM"}, Roots())
+        Assert.Equal({"DENIM"}, NodeNames(F.tvMaterials))
         F.txtDescription.Text = "Dark blue"
         F.btnSave.PerformClick()
         Assert.Equal(1, GetFabricRecordCount())
@@ -113,7 +109,7 @@ Public Class FabricsTests
             F.btnDelete.PerformClick()
         End Using
         Assert.Equal(0, GetFabricRecordCount())
-        Assert.Empty(Roots())
+        Assert.Empty(NodeNames(F.tvMaterials))
         Assert.False(File.Exists(sFolder & "/Fabrics/Denim.rtf"))
         Assert.False(File.Exists(sFolder & "/Fabrics/Denim.htm"))
     End Sub

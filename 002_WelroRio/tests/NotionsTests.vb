@@ -29,10 +29,6 @@ Public Class NotionsTests
         N.btnSave.PerformClick()
     End Sub
 
-    Private Function Roots() As String()
-        Return N.tvNotions.Nodes.Cast(Of TreeNode).Select(Function(n) n.Text).ToArray()
-    End Function
-
     Private Function Items(oCombo As DevExpress.XtraEditors.ComboBoxEdit) As IEnumerable(Of String)
         Return oCombo.Properties.Items.Cast(Of Object).Select(Function(o) o.ToString())
     End Function
@@ -41,13 +37,13 @@ Public Class NotionsTests
     Public Sub TreeListsFiltersAndExpandsDetails()
         SaveNotion("Zip")
         SaveNotion("Button", "Buttons", False)
-        Assert.Equal({"BUTTON", "ZIP"}, Roots())
+        Assert.Equal({"BUTTON", "ZIP"}, NodeNames(N.tvNotions))
         Assert.False(N.tvNotions.Nodes(0).IsExpanded)
         N.cboShowView.Text = "Show Active Only"
-        Assert.Equal({"ZIP"}, Roots())
+        Assert.Equal({"ZIP"}, NodeNames(N.tvNotions))
         N.cboShowView.Text = "Show All"
         N.cboShowNType.Text = "Buttons"
-        Assert.Equal({"BUTTON"}, Roots())
+        Assert.Equal({"BUTTON"}, NodeNames(N.tvNotions))
         N.chkExpand.Checked = True
         Assert.True(N.tvNotions.Nodes(0).IsExpanded)
     End Sub
@@ -80,7 +76,7 @@ Public Class NotionsTests
         SaveNotion("Zip")
         N.txtDescription.Text = "Brass"
         N.btnSave.PerformClick()
-        Assert.Equal({"ZIP"}, Roots())
+        Assert.Equal({"ZIP"}, NodeNames(N.tvNotions))
         udtNotion.Name = "Zip"
         LoadNotionsRecord()
         Assert.Equal("Brass", udtNotion.Description)

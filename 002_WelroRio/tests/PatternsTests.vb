@@ -26,19 +26,15 @@ Public Class PatternsTests
         f.btnSave.PerformClick()
     End Sub
 
-    Private Function NodeNames() As String()
-        Return f.tvPatterns.Nodes.Cast(Of TreeNode).Select(Function(n) n.Text).ToArray()
-    End Function
-
     <Fact>
     Public Sub TreeListsDetailsFiltersByCompanyAndExpands()
         Save("Blouse")
         Save("Skirt", "Vogue")
-        Assert.Equal({"BLOUSE", "SKIRT"}, NodeNames())
+        Assert.Equal({"BLOUSE", "SKIRT"}, NodeNames(f.tvPatterns))
         Assert.Equal({"Company: Simplicity", "Category: Tops", "Body Type: Misses"},
                      f.tvPatterns.Nodes(0).Nodes.Cast(Of TreeNode).Select(Function(n) n.Text).ToArray())
         f.cboShowCompany.EditValue = "Vogue"
-        Assert.Equal({"SKIRT"}, NodeNames())
+        Assert.Equal({"SKIRT"}, NodeNames(f.tvPatterns))
         f.chkExpand.Checked = Not f.chkExpand.Checked
         Assert.Equal(f.chkExpand.Checked, f.tvPatterns.Nodes(0).IsExpanded)
     End Sub
@@ -48,7 +44,7 @@ Public Class PatternsTests
         Save("Blouse")
         Save("Skirt", bActive:=False)
         f.cboShowView.EditValue = "Show Active Only"
-        Assert.Equal({"BLOUSE"}, NodeNames())
+        Assert.Equal({"BLOUSE"}, NodeNames(f.tvPatterns))
         f.cboShowView.EditValue = "Show All"
         Assert.Equal(2, f.tvPatterns.Nodes.Count)
     End Sub
@@ -91,7 +87,7 @@ Public Class PatternsTests
         f.txtNumber.Text = "S-101"
         f.txtDescription.Text = "A loose blouse"
         Save("Blouse")
-        Assert.Equal({"BLOUSE"}, NodeNames())
+        Assert.Equal({"BLOUSE"}, NodeNames(f.tvPatterns))
         udtPattern = New NewPatternInfo With {.Name = "Blouse"}
         LoadPatternRecord()
         Assert.Equal({"S-101", "A loose blouse", "Tops", "Misses"}, {udtPattern.Num, udtPattern.Description, udtPattern.Category, udtPattern.BodyType})

@@ -22,14 +22,10 @@ Public Class ProjectsTests
         f.btnSave.PerformClick()
     End Sub
 
-    Private Function NodeNames() As String
-        Return String.Join(",", f.tvProjects.Nodes.Cast(Of TreeNode).Select(Function(n) n.Text))
-    End Function
-
     <Fact>
     Public Sub SaveAddsTheRecordAndAnEditUpdatesIt()
         SaveRecord("Baby")
-        Assert.Equal("BABY", NodeNames())
+        Assert.Equal("BABY", String.Join(",", NodeNames(f.tvProjects)))
         Assert.Equal("Type: Quilt", f.tvProjects.Nodes(0).Nodes(0).Text)
         f.txtColor.Text = "Rust"
         f.btnSave.PerformClick()
@@ -47,7 +43,7 @@ Public Class ProjectsTests
                 Assert.Equal(s = "D", oAnswer.Messages.Any(Function(m) m.Contains("evaluation mode")))
             End Using
         Next
-        Assert.Equal("A,B,C", NodeNames())
+        Assert.Equal("A,B,C", String.Join(",", NodeNames(f.tvProjects)))
     End Sub
 
     <Fact>
@@ -79,9 +75,9 @@ Public Class ProjectsTests
     Public Sub ShowActiveOnlyHidesAnInactiveRecord()
         SaveRecord("Kept")
         SaveRecord("Retired", bActive:=False)
-        Assert.Equal("KEPT,RETIRED", NodeNames())
+        Assert.Equal("KEPT,RETIRED", String.Join(",", NodeNames(f.tvProjects)))
         f.cboShowView.SelectedIndex = 1
-        Assert.Equal("KEPT", NodeNames())
+        Assert.Equal("KEPT", String.Join(",", NodeNames(f.tvProjects)))
     End Sub
 
     <Fact>
@@ -90,7 +86,7 @@ Public Class ProjectsTests
         SaveRecord("Coat")
         f.cboType.Text = "Bag" : f.btnAddType.PerformClick()
         f.cboShowType.SelectedIndex = f.cboShowType.Properties.Items.IndexOf("Bag")
-        Assert.Equal("BABY", NodeNames())
+        Assert.Equal("BABY", String.Join(",", NodeNames(f.tvProjects)))
     End Sub
 
     <Fact>
@@ -123,7 +119,7 @@ Public Class ProjectsTests
         Using New DialogAnswerer("btn2")
             f.btnDelete.PerformClick()
         End Using
-        Assert.Equal("", NodeNames())
+        Assert.Equal("", String.Join(",", NodeNames(f.tvProjects)))
         Assert.Equal(0, GetProjectsRecordCount())
         Assert.False(File.Exists(sDir & "/Projects/BABY.htm"))
     End Sub

@@ -28,19 +28,15 @@ Public Class PublicationsTests
         f.btnSave.PerformClick()
     End Sub
 
-    Private Function NodeNames() As String()
-        Return f.tvPublications.Nodes.Cast(Of TreeNode).Select(Function(n) n.Text).ToArray()
-    End Function
-
     <Fact>
     Public Sub TreeListsDetailsFiltersByAuthorAndExpands()
         Save("Quilts")
         Save("Knits", "Bo Lee")
-        Assert.Equal({"KNITS", "QUILTS"}, NodeNames())
+        Assert.Equal({"KNITS", "QUILTS"}, NodeNames(f.tvPublications))
         Assert.Equal({"Category: Book", "Author: Ann_Smith", "Publisher: Dover", "Subject: Quilting", "Format: Paperback"},
                      f.tvPublications.Nodes(1).Nodes.Cast(Of TreeNode).Select(Function(n) n.Text).ToArray())
         f.cboShowAuthors.EditValue = "Bo_Lee"
-        Assert.Equal({"KNITS"}, NodeNames())
+        Assert.Equal({"KNITS"}, NodeNames(f.tvPublications))
         f.chkExpand.Checked = Not f.chkExpand.Checked
         Assert.Equal(f.chkExpand.Checked, f.tvPublications.Nodes(0).IsExpanded)
     End Sub
@@ -50,7 +46,7 @@ Public Class PublicationsTests
         Save("Quilts")
         Save("Knits", bActive:=False)
         f.cboShowView.EditValue = "Show Active Only"
-        Assert.Equal({"QUILTS"}, NodeNames())
+        Assert.Equal({"QUILTS"}, NodeNames(f.tvPublications))
         f.cboShowView.EditValue = "Show All"
         Assert.Equal(2, f.tvPublications.Nodes.Count)
     End Sub
@@ -93,7 +89,7 @@ Public Class PublicationsTests
         f.txtISBN.Text = "978-0"
         f.rtfNotes.Text = "Signed copy"
         Save("Quilts")
-        Assert.Equal({"QUILTS"}, NodeNames())
+        Assert.Equal({"QUILTS"}, NodeNames(f.tvPublications))
         udtBook = New NewBook With {.Name = "Quilts"}
         LoadBookRecord()
         Assert.Equal({"978-0", "Signed copy", "Dover", "Quilting", "Paperback"}, {udtBook.ISBN, udtBook.Notes, udtBook.Publisher, udtBook.Subject, udtBook.Format})

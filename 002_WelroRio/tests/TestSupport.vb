@@ -57,6 +57,11 @@ Friend Module TestSupport
         Next
     End Sub
 
+    ''' <summary>The texts of a catalogue tree's top nodes, one a record.</summary>
+    Friend Function NodeNames(oTree As TreeView) As String()
+        Return oTree.Nodes.Cast(Of TreeNode).Select(Function(n) n.Text).ToArray()
+    End Function
+
     ''' <summary>Runs the program's message loop briefly so timers and posted events run.</summary>
     Friend Sub Pump(Optional ByVal iMilliseconds As Integer = 100)
         Dim dEnd As Date = Now.AddMilliseconds(iMilliseconds)
