@@ -214,7 +214,6 @@ Module modImageGallery
                                     sBodyText += "</tr>" & vbCrLf
                                 End If
                             End If
-                        End If
 
                         ' Image2 repeats the Image1 steps and shares iImageCount, so a record's
                         ' second picture can land at the start of the next row.
@@ -255,6 +254,7 @@ Module modImageGallery
                             If IsEvenNum(iImageCount) Then
                                 sBodyText += "</tr>" & vbCrLf
                             End If
+                        End If
                         End If
                     End If
                 End If
@@ -366,7 +366,6 @@ Module modImageGallery
                                         sBodyText += "</tr>" & vbCrLf
                                     End If
                                 End If
-                            End If
 
                             ' Second picture of the record, counted in the same odd/even pairing
                             ' as the first.
@@ -407,6 +406,7 @@ Module modImageGallery
                                 If IsEvenNum(iImageCount) Then
                                     sBodyText += "</tr>" & vbCrLf
                                 End If
+                            End If
                             End If
                         End If
                     End If
@@ -509,9 +509,6 @@ Module modImageGallery
                                         sBodyText += "</tr>" & vbCrLf
                                     End If
                                 End If
-                            End If
-                        End If
-                    End If
 
                     ' Image2 is handled with the same steps and the same pair counter as Image1.
                     If IsDBNull(dr.Item("Image2")) Or CStr(dr.Item("Image2")) = "" Then
@@ -550,6 +547,9 @@ Module modImageGallery
                         sBodyText += "</td>" & vbCrLf
                         If IsEvenNum(iImageCount) Then
                             sBodyText += "</tr>" & vbCrLf
+                        End If
+                    End If
+                            End If
                         End If
                     End If
                 End If
@@ -644,7 +644,6 @@ Module modImageGallery
                                 sBodyText += "</tr>" & vbCrLf
                             End If
                         End If
-                    End If
 
                     ' Image2 follows the same steps and shares the pair counter with Image1.
                     If IsDBNull(dr.Item("Image2")) Or CStr(dr.Item("Image2")) = "" Then
@@ -684,6 +683,7 @@ Module modImageGallery
                         If IsEvenNum(iImageCount) Then
                             sBodyText += "</tr>" & vbCrLf
                         End If
+                    End If
                     End If
                 End If
                 iRecCount += 1
@@ -737,6 +737,8 @@ Module modImageGallery
                 udtPattern.Active = dr.Item("Active")
                 ' bTwo marks a record whose Image3 has a name, and bFour one whose Image4 has a
                 ' name.
+                bTwo = False
+                bFour = False
                 If Not IsDBNull(dr.Item("Image3")) And CStr(dr.Item("Image3")) <> "" Then bTwo = True
                 If Not IsDBNull(dr.Item("Image4")) And CStr(dr.Item("Image4")) <> "" Then bFour = True
                 If sView = "Show All" Or (sView = "Show Active Only" And udtPattern.Active = True) Then
@@ -793,7 +795,6 @@ Module modImageGallery
                                         sBodyText += "</tr>" & vbCrLf
                                     End If
                                 End If
-                            End If
 
                             If IsDBNull(dr.Item("Image2")) Or CStr(dr.Item("Image2")) = "" Then
                                 sImageData = "Blank_256.png"
@@ -833,7 +834,6 @@ Module modImageGallery
                                     sBodyText += "</tr>" & vbCrLf
                                 End If
                             End If
-                        End If
                         ' When Image4 has a name but Image3 does not, the Image3 slot shows the
                         ' blank placeholder.
                         If bTwo = False And bFour = True Then
@@ -916,6 +916,8 @@ Module modImageGallery
                                 sBodyText += "</tr>" & vbCrLf
                             End If
                         End If
+                            End If
+                        End If
                     End If
                 End If
                 iRecCount += 1
@@ -968,6 +970,8 @@ Module modImageGallery
                 dr = dt.Rows(iRecCount)
                 udtBook.Active = dr.Item("Active")
                 ' bTwo marks a non-empty Image3 and bFour a non-empty Image4.
+                bTwo = False
+                bFour = False
                 If Not IsDBNull(dr.Item("Image3")) And CStr(dr.Item("Image3")) <> "" Then bTwo = True
                 If Not IsDBNull(dr.Item("Image4")) And CStr(dr.Item("Image4")) <> "" Then bFour = True
                 If sView = "Show All" Or (sView = "Show Active Only" And udtBook.Active = True) Then
@@ -1025,7 +1029,6 @@ Module modImageGallery
                                                 sBodyText += "</tr>" & vbCrLf
                                             End If
                                         End If
-                                    End If
 
                                     If IsDBNull(dr.Item("Image2")) Or CStr(dr.Item("Image2")) = "" Then
                                         sImageData = "Blank_256.png"
@@ -1065,7 +1068,6 @@ Module modImageGallery
                                             sBodyText += "</tr>" & vbCrLf
                                         End If
                                     End If
-                                End If
                                 ' When Image4 has a name but Image3 does not, the Image3 slot
                                 ' shows the blank placeholder.
                                 If bTwo = False And bFour = True Then
@@ -1106,7 +1108,6 @@ Module modImageGallery
                                         sBodyText += "</tr>" & vbCrLf
                                     End If
                                 End If
-                            End If
                             ' When Image3 has a name but Image4 does not, the Image4 slot shows
                             ' the blank placeholder.
                             If bTwo = True And bFour = False Then
@@ -1145,6 +1146,9 @@ Module modImageGallery
                                 sBodyText += "</td>" & vbCrLf
                                 If IsEvenNum(iImageCount) Then
                                     sBodyText += "</tr>" & vbCrLf
+                                End If
+                            End If
+                                    End If
                                 End If
                             End If
                         End If
@@ -1199,6 +1203,8 @@ Module modImageGallery
                 dr = dt.Rows(iRecCount)
                 udtProject.Active = dr.Item("Active")
                 ' bTwo marks a non-empty Image3 and bFour a non-empty Image4.
+                bTwo = False
+                bFour = False
                 If Not IsDBNull(dr.Item("Image3")) And CStr(dr.Item("Image3")) <> "" Then bTwo = True
                 If Not IsDBNull(dr.Item("Image4")) And CStr(dr.Item("Image4")) <> "" Then bFour = True
                 If sView = "Show All" Or (sView = "Show Active Only" And udtProject.Active = True) Then
@@ -1245,7 +1251,6 @@ Module modImageGallery
                                 sBodyText += "</tr>" & vbCrLf
                             End If
                         End If
-                    End If
 
                     If IsDBNull(dr.Item("Image2")) Or CStr(dr.Item("Image2")) = "" Then
                         sImageData = "Blank_256.png"
@@ -1285,7 +1290,6 @@ Module modImageGallery
                             sBodyText += "</tr>" & vbCrLf
                         End If
                     End If
-                End If
                 ' When Image4 has a name but Image3 does not, the Image3 slot shows the blank
                 ' placeholder.
                 If bTwo = False And bFour = True Then
@@ -1364,6 +1368,8 @@ Module modImageGallery
                     sBodyText += "</td>" & vbCrLf
                     If IsEvenNum(iImageCount) Then
                         sBodyText += "</tr>" & vbCrLf
+                    End If
+                End If
                     End If
                 End If
                 ' This stays at the very end of the loop body so the index tracks the For Each

@@ -91,6 +91,34 @@ Public Class GalleryTests
         Forms.frmMain.Dispose()
     End Sub
 
+    ' A saved project and its pictures in Projects\Images; an empty name leaves that slot empty.
+    Private Shared Sub AddProject(sName As String, sType As String, bActive As Boolean, ParamArray sImages() As String)
+        udtProject = New NewProjectInfo With {.Name = sName, .Type = sType, .Active = bActive, .Image1 = sImages(0), .Image2 = sImages(1), .Image3 = sImages(2)}
+        SaveProjectRecord()
+        For Each sImage In sImages.Where(Function(s) s <> "")
+            Using bm As New Bitmap(300, 200)
+                bm.Save(Path.Combine(gsSystemPath, "Projects", "Images", sImage))
+            End Using
+        Next
+    End Sub
+
+    <Fact>
+    Public Sub FilterKeepsEveryPictureOfAFailingItemOffThePage()
+        NewProgramFolder()
+        LoadSettings()
+        AddProject("Quilt A", "Quilt", True, "qa1.png", "qa2.png", "qa3.png")
+        AddProject("Garment", "Garment", False, "ga1.png", "ga2.png", "ga3.png")
+        AddProject("Quilt B", "Quilt", True, "qb1.png", "qb2.png", "")
+        udtShow.ShowType = "Quilt"
+        GenerateCatalogHTML("Projects", "Show Active Only", "Medium", "Wide")
+        udtShow.ShowType = "All"
+        Dim sPage = File.ReadAllText(gsSystemPath & "\Contents\HTML\gallery.htm")
+        Assert.Equal({"qa1.png", "qa2.png", "qa3.png", "qb1.png", "qb2.png"}, Pictures())
+        Assert.DoesNotContain("Garment", sPage)
+        ' Quilt A's empty 4th slot keeps its one blank cell; Quilt B, with no 3rd picture, adds none.
+        Assert.Equal(6, Regex.Matches(sPage, "<td ""colspan=1"">").Count)
+    End Sub
+
     <Fact>
     Public Sub FullSizeShowsTheOriginalOfTheClickedPicture()
         NewProgramFolder()
