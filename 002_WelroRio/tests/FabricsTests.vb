@@ -258,6 +258,39 @@ Public Class FabricsTests
     End Sub
 
     <Fact>
+    Public Sub DatePurchasedPickedFromTheCalendarIsSaved()
+        Descendants(F.dtPicker1).OfType(Of Button).Single().PerformClick()
+        Pump()
+        Dim oCalendar As MonthCalendar = ShownCalendar()
+        Dim oDay As New Point(oCalendar.Width \ 2, oCalendar.Height \ 2)
+        Assert.Equal(MonthCalendar.HitArea.Date, oCalendar.HitTest(oDay).HitArea)
+        Dim dDay As Date = oCalendar.HitTest(oDay).Time
+        oDay = oCalendar.PointToScreen(oDay)
+        Dim oName As Point = F.txtName.PointToScreen(New Point(5, 5))
+        ' The user's own mouse and keyboard (xdotool): the day, then another field and a key, taken by
+        ' the program's message loop (Application.Run) as in the running program.
+        Using oXdotool = Process.Start("xdotool", String.Format("mousemove {0} {1} click 1 mousemove {2} {3} click 1 key Tab", oDay.X, oDay.Y, oName.X, oName.Y))
+            oXdotool.WaitForExit()
+        End Using
+        Using oLoop As New ApplicationContext(), oEnd As New Timer With {.Interval = 500}
+            AddHandler oEnd.Tick, Sub() oLoop.ExitThread()
+            oEnd.Start()
+            Application.Run(oLoop)
+        End Using
+        Assert.Equal(dDay, F.dtPicker1.EditValue)
+        SaveFabric("Denim")
+        udtFabric.Name = "Denim"
+        LoadFabricRecord()
+        Assert.Equal(dDay, CDate(udtFabric.DatePurchased))
+    End Sub
+
+    ' The calendar in the open drop-down, which Mono keeps as Application.KeyboardCapture.
+    Private Shared Function ShownCalendar() As MonthCalendar
+        Dim oDrop = CType(GetType(Application).GetProperty("KeyboardCapture", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static).GetValue(Nothing), ToolStrip)
+        Return CType(CType(oDrop.Items(0), ToolStripControlHost).Control, MonthCalendar)
+    End Function
+
+    <Fact>
     Public Sub UpperCasedNameFindsTheStoredRecord()
         SaveFabric("Denim")
         SaveFabric("DENIM", "Knit")

@@ -584,7 +584,8 @@ Namespace DevExpress.XtraEditors
             drop.Items.Add(host)
             AddHandler cal.DateSelected, Sub(s, e)
                                              DateTime = e.Start
-                                             drop.Close()
+                                             ' Dismissed as Escape does it: Mono keeps the keyboard on a drop-down with no owner item that is only closed.
+                                             GetType(ToolStripDropDown).GetMethod("Dismiss", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance, Nothing, {GetType(ToolStripDropDownCloseReason)}, Nothing).Invoke(drop, {ToolStripDropDownCloseReason.ItemClicked})
                                          End Sub
             AddHandler drop.Closed, Sub() drop.Dispose()
             drop.Show(Me, New Point(0, Height))
