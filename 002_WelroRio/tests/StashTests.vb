@@ -45,6 +45,14 @@ Public Class StashTests
         Return oGrid.Rows.Cast(Of DataGridViewRow)().Select(Function(r) CStr(r.Cells("Name").Value)).ToArray()
     End Function
 
+    ' Presses Save; the program tells the table has been saved.
+    Private Shared Sub SaveStash()
+        Using oAnswer As New DialogAnswerer("btn0")
+            Forms.frmStash.btnSave.PerformClick()
+            Assert.Equal({"The table has been saved."}, oAnswer.Messages)
+        End Using
+    End Sub
+
     ' Closes the screens; the program caught no error meanwhile.
     Private Shared Sub CloseStash()
         For Each o As Form In {Forms.frmStash, Forms.frmHelp, Forms.frmWelcome, Forms.frmMain}
@@ -112,14 +120,49 @@ Public Class StashTests
         oGrid.CurrentCell = oRow.Cells("Source")
         oGrid.BeginEdit(True)
         DirectCast(oGrid.EditingControl, ComboBox).SelectedItem = "Vendor B"
-        Using oAnswer As New DialogAnswerer("btn0")
-            Forms.frmStash.btnSave.PerformClick()
-            Assert.Equal({"The table has been saved."}, oAnswer.Messages)
-        End Using
+        SaveStash()
         udtFabric.Name = "Linen"
         LoadFabricRecord()
         Assert.Equal("Shelf 2", udtFabric.Storage)
         Assert.Equal("Vendor B", udtFabric.Source)
+        CloseStash()
+    End Sub
+
+    ' Types sValue into the cell's editor and moves on to the next cell, as Tab does.
+    Private Shared Sub TypeAndTab(ByVal oGrid As DataGridView, ByVal oCell As DataGridViewCell, ByVal sValue As String)
+        oGrid.CurrentCell = oCell
+        oGrid.BeginEdit(True)
+        oGrid.EditingControl.Text = sValue
+        oGrid.CurrentCell = oGrid.CurrentRow.Cells(oCell.ColumnIndex + 1)
+    End Sub
+
+    <Fact>
+    Public Sub EditsInASortedAndAFilteredGridAreSaved()
+        ' Weights: Cotton 6, Linen 5, Silk 4.
+        Dim oGrid As DataGridView = OpenStash("UPDATE Fabrics SET Weight = LENGTH(Name) WHERE Active <> @p0")
+        Dim oWeight As Integer = oGrid.Columns("Weight").Index
+        For i As Integer = 1 To 2
+            Raise(oGrid, "OnColumnHeaderMouseClick", New DataGridViewCellMouseEventArgs(oWeight, -1, 0, 0, New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0)))
+        Next
+        Assert.Equal({"Cotton", "Linen", "Silk"}, RowNames(oGrid))
+        ' Linen becomes the heaviest: it moves to the top and keeps the current cell.
+        TypeAndTab(oGrid, oGrid.Rows(1).Cells(oWeight), "9")
+        Assert.Equal({"Linen", "Cotton", "Silk"}, RowNames(oGrid))
+        Assert.Equal("Linen", oGrid.CurrentRow.Cells("Name").Value)
+        ' The Storage filter leaves Silk alone; its new Storage no longer matches, so it leaves the grid.
+        Dim oStorageBox As TextBox = Forms.frmStash.tblStash.Controls.OfType(Of Panel)().SelectMany(Function(p) p.Controls.OfType(Of TextBox)()).
+            First(Function(tb) tb.Visible AndAlso tb.Left = oGrid.GetColumnDisplayRectangle(oGrid.Columns("Storage").Index, False).X)
+        oStorageBox.Text = "Bin S"
+        Assert.Equal({"Silk"}, RowNames(oGrid))
+        TypeAndTab(oGrid, oGrid.Rows(0).Cells("Storage"), "Shelf 1")
+        Assert.Empty(RowNames(oGrid))
+        SaveStash()
+        udtFabric.Name = "Linen"
+        LoadFabricRecord()
+        Assert.Equal("9", udtFabric.Weight)
+        udtFabric.Name = "Silk"
+        LoadFabricRecord()
+        Assert.Equal("Shelf 1", udtFabric.Storage)
         CloseStash()
     End Sub
 

@@ -12,7 +12,7 @@ Namespace DevExpress.XtraGrid
         Inherits UserControl
         Implements ISupportInitialize
 
-        Friend ReadOnly Grid As New DataGridView
+        Friend ReadOnly Grid As New EditGrid
         Friend ReadOnly FilterRow As New Panel
         Friend ReadOnly CaptionLabel As New Label
         Private _source As Object, _view As BaseView
@@ -42,6 +42,8 @@ Namespace DevExpress.XtraGrid
             Controls.Add(CaptionLabel)
             AddHandler Grid.DataError, Sub(s, e) e.ThrowException = False
             AddHandler Grid.CellClick, AddressOf Grid_CellClick
+            ' An edited value waits in its row's edit, so the view does not re-sort or re-filter the row while the grid commits the cell.
+            AddHandler Grid.CellBeginEdit, Sub(s, e) TryCast(Grid.Rows(e.RowIndex).DataBoundItem, DataRowView)?.BeginEdit()
             ' The filter boxes follow the grid's columns as it scrolls, resizes and repaints.
             AddHandler Grid.Paint, Sub(s, e) LayoutFilterRow()
             AddHandler Grid.Scroll, Sub(s, e) LayoutFilterRow()
@@ -161,6 +163,26 @@ Namespace DevExpress.XtraGrid
 
     Public Class GridControlNavigator
         Public Property Margin As Padding
+    End Class
+
+    ''' <summary>The DataGridView: before the current cell moves on, the edited row is committed and takes its sorted and filtered place.</summary>
+    Friend Class EditGrid
+        Inherits DataGridView
+
+        Protected Overrides Function SetCurrentCellAddressCore(columnIndex As Integer, rowIndex As Integer, setAnchorCellAddress As Boolean, validateCurrentCell As Boolean, throughMouseClick As Boolean) As Boolean
+            Dim edited = TryCast(CurrentRow?.DataBoundItem, DataRowView)
+            If edited IsNot Nothing AndAlso edited.IsEdit AndAlso rowIndex >= 0 Then
+                ' The cell moved to is found again by its record once the edited row has moved.
+                Dim target = TryCast(Rows(rowIndex).DataBoundItem, DataRowView)?.Row
+                If Not EndEdit() Then Return False
+                edited.EndEdit()
+                rowIndex = If(Rows.Cast(Of DataGridViewRow).FirstOrDefault(Function(r) TryCast(r.DataBoundItem, DataRowView)?.Row Is target)?.Index, -1)
+                If rowIndex < 0 Then Return False
+                ' The caller selects the row by its old place; the selection goes to the current row instead.
+                BeginInvoke(New MethodInvoker(Sub() If CurrentRow IsNot Nothing Then ClearSelection() : CurrentRow.Selected = True))
+            End If
+            Return MyBase.SetCurrentCellAddressCore(columnIndex, rowIndex, setAnchorCellAddress, validateCurrentCell, throughMouseClick)
+        End Function
     End Class
 
 End Namespace
