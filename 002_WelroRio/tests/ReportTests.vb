@@ -174,6 +174,26 @@ Public Class ReportTests
     End Sub
 
     <Fact>
+    Public Sub EquipmentRowsAfterATableOpenedBetweenRowsStayOnTheirOwnLines()
+        Dim sDir As String = OpenFromWelcome(Sub() Forms.frmWelcome.btnEquipment.PerformClick())
+        udtVendor = New NewVendor With {.Name = "Acme", .City = "Paris", .Telephone = "555-0101", .VendorActive = True}
+        SaveVendorRecord()
+        LoadVendorsComboBox()
+        Dim F As frmEquipment = Forms.frmEquipment
+        F.txtName.Text = "Loom" : F.cboType.Text = "Sewing" : F.txtMfg.Text = "Brother"
+        F.cboVendors.SelectedIndex = F.cboVendors.Properties.Items.IndexOf("Acme")
+        F.txtQtyBought.Text = "2" : F.txtQtyLeft.Text = "1" : F.txtPrice.Text = "120"
+        F.btnSave.PerformClick()
+        AssertReportShows(F.btnPrint, sDir & "/Equipment/Equipment.htm", "Vendor Details")
+        Dim sLines = Forms.frmReport.rtfEdit.Text.Split({vbCr, vbLf}, StringSplitOptions.RemoveEmptyEntries).Select(Function(s) s.Trim()).ToList()
+        Assert.Contains("Vendor Details", sLines)
+        Assert.Contains("Name:" & vbTab & "Acme", sLines)
+        Assert.Contains("Telephone:" & vbTab & "555-0101", sLines)
+        Assert.Contains("Quantity:" & vbTab & "2", sLines)
+        Assert.Contains("Price:" & vbTab & "120", sLines)
+    End Sub
+
+    <Fact>
     Public Sub WelcomeReportEditorOpensABlankEditorAndDoneReturns()
         Forms.frmFabrics.Dispose()
         Forms.frmWelcome.MdiParent = Forms.frmMain

@@ -914,6 +914,14 @@ Namespace DevExpress.XtraRichEdit
                               If cur.Empty() Then cur.Align = top().Align
                               add(t)
                           End Sub
+            Dim closeTag = Sub(name As String)
+                               Dim idx = stack.FindLastIndex(Function(s) s.Tag = name)
+                               If idx > 0 Then stack.RemoveRange(idx, stack.Count - idx)
+                               If (name = "tr" OrElse name = "table") AndAlso tableDepth = 1 Then flushRow()
+                               If name = "table" Then tableDepth = Math.Max(0, tableDepth - 1)
+                               If Blocks.Contains(name) AndAlso tableDepth = 0 Then endPara(False)
+                               If tableDepth > 0 AndAlso (Blocks.Contains(name) OrElse name = "tr") Then pending = True
+                           End Sub
             Dim tokens = Regex.Matches(html, "<!--[\s\S]*?-->|<!\[CDATA\[[\s\S]*?\]\]>|<!?[^>]*?>|[^<]+")
             For Each tk As Match In tokens
                 Dim v = tk.Value
@@ -935,14 +943,11 @@ Namespace DevExpress.XtraRichEdit
                 End If
                 If skip > 0 Then Continue For
                 If closing Then
-                    Dim idx = stack.FindLastIndex(Function(s) s.Tag = name)
-                    If idx > 0 Then stack.RemoveRange(idx, stack.Count - idx)
-                    If (name = "tr" OrElse name = "table") AndAlso tableDepth = 1 Then flushRow()
-                    If name = "table" Then tableDepth = Math.Max(0, tableDepth - 1)
-                    If Blocks.Contains(name) AndAlso tableDepth = 0 Then endPara(False)
-                    If tableDepth > 0 AndAlso (Blocks.Contains(name) OrElse name = "tr") Then pending = True
+                    closeTag(name)
                     Continue For
                 End If
+                ' A table opened outside a cell of the open table ends that table first, as a browser does.
+                If name = "table" AndAlso tableDepth > 0 AndAlso stack.FindLastIndex(Function(s) s.Tag = "table") > stack.FindLastIndex(Function(s) s.Tag = "td" OrElse s.Tag = "th") Then closeTag("table")
                 Dim a = Attrs(m.Groups(3).Value)
                 Dim st = top().Copy()
                 st.Tag = name
