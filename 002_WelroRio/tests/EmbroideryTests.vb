@@ -227,6 +227,12 @@ Public Class EmbroideryTests
         Assert.Equal(Color.Teal.ToArgb, f.picColor0.BackColor.ToArgb)
         Assert.Equal("7-Teal;", f.txtColors.Text)
         Assert.Equal("Spring", udtEmbroidery.ColorName)
+        ' The record's report shows the palette's heading on its own line and its swatch (issue 22).
+        SaveRecord("Rose")
+        AssertReportShows(f.btnPrint, sDir & "/Embroidery/Embroidery.htm", "7 Teal")
+        Dim sLines = Forms.frmReport.rtfEdit.Text.Split({vbCr, vbLf}, StringSplitOptions.RemoveEmptyEntries).Select(Function(s) s.Trim()).ToList()
+        Assert.Contains("Color Palette", sLines)
+        Assert.Contains("\pict", Forms.frmReport.rtfEdit.RtfText)
     End Sub
 
     <Fact>

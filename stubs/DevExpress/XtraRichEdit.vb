@@ -998,6 +998,12 @@ Namespace DevExpress.XtraRichEdit
                             cur = New HPara With {.Align = st.Align}
                             row.Add(New List(Of HPara) From {cur})
                             pending = False
+                            ' A cell's background colour (a palette's swatch) shows as a 40 x 20 picture of that colour.
+                            If a.ContainsKey("bgcolor") AndAlso ParseColor(a("bgcolor")).HasValue Then
+                                Dim sw As New Bitmap(40, 20)
+                                Using g = Graphics.FromImage(sw) : g.Clear(ParseColor(a("bgcolor")).Value) : End Using
+                                content(doc.AddPicture(New Picture(sw, 0, 0)).ToString())
+                            End If
                         ElseIf Not cur.Empty() Then
                             add(" ")
                         End If
