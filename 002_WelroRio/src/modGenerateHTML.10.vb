@@ -15,6 +15,7 @@ Partial Module modGenerateHTML
         Dim iIndex As Integer = 0
         Dim iRow As Integer = 0
         Dim iColorFamilyCount As Integer = 0
+        Dim udtOpenEmbroidery As NewEmbroidery = udtEmbroidery
 
         ' sBodyText is module state, so it is cleared here. Otherwise a second call would append
         ' to the previous report.
@@ -493,6 +494,7 @@ Partial Module modGenerateHTML
             ' index used at the top of the loop.
             iRow += 1
         Next
+        udtEmbroidery = udtOpenEmbroidery
 
         sBodyText &= "</table>" & vbNewLine
         sBodyText &= "</body>" & vbNewLine

@@ -16,6 +16,7 @@ Partial Module modGenerateHTML
         Dim i As Integer = 0
         Dim j As Integer = 0
         Dim e As Integer = 0
+        Dim udtOpenEquipment As NewEquipInfo = udtEquipment
 
         ' Clear the shared buffer so text from an earlier report never ends up at the top of this
         ' page.
@@ -408,6 +409,7 @@ Partial Module modGenerateHTML
             ' depends on that.
             i += 1
         Next row
+        udtEquipment = udtOpenEquipment
 
         sBodyText = sBodyText & "</body>" & vbNewLine
         sBodyText = sBodyText & "</html>" & vbNewLine

@@ -17,6 +17,7 @@ Partial Module modGenerateHTML
         Dim iCount As Integer = 0
         Dim i As Integer = 0
         Dim c As Integer = 0
+        Dim udtOpenPattern As NewPatternInfo = udtPattern
 
         ' sBodyText is module-level, so it must be cleared here. Otherwise a second call would
         ' write the previous report in front of this one.
@@ -585,6 +586,7 @@ Partial Module modGenerateHTML
             ' stays in step with the For Each so that dt.Rows(i) is the same row.
             i = i + 1
         Next
+        udtPattern = udtOpenPattern
 
         sBodyText += "</table>" & vbCrLf
 

@@ -18,6 +18,7 @@ Partial Module modGenerateHTML
         Dim lRowCount As Integer = 0
         Dim lStartRow As Integer = 0
         Dim lEndRow As Integer = 0
+        Dim udtOpenProject As NewProjectInfo = udtProject
         ' sBodyText is module-level, so it is cleared here. Otherwise the previous report's text
         ' would be appended to.
         sBodyText = ""
@@ -394,6 +395,7 @@ Partial Module modGenerateHTML
             ' Each position. That is why the row fetched at the top of the loop is the same row.
             lStartRow += 1
         Next
+        udtProject = udtOpenProject
         sBodyText += "</table>" & vbCrLf
         sBodyText += "</body>" & vbCrLf
         sBodyText += "</html>" & vbCrLf

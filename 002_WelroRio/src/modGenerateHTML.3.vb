@@ -21,6 +21,7 @@ Partial Friend Module modGenerateHTML
         Dim sYear As String = ""
         Dim iNumColors As Integer = 0
         Dim dPageRatio As Double = 1
+        Dim udtOpenFabric As NewMaterial = udtFabric
 
         Try
             ' sBodyText is module-level. It is reset on each call so an earlier report's text is
@@ -574,6 +575,7 @@ Partial Friend Module modGenerateHTML
             ' connection.
             A_DT.Dispose()
         End Try
+        udtFabric = udtOpenFabric
 
         ' The file is written after the Try block, so it is also written when a SqlException was
         ' handled. The content is then whatever sBodyText held at that point, possibly without the

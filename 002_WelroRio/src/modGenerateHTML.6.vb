@@ -30,6 +30,7 @@ Partial Module modGenerateHTML
         Dim sHTML As String = ""
         Dim iNumColors As Integer = 0
         Dim dSizer As Double = 1.0
+        Dim udtOpenNotion As NewNotion = udtNotion
 
         sBodyText = ""
 
@@ -604,6 +605,7 @@ Partial Module modGenerateHTML
 
         Catch
         End Try
+        udtNotion = udtOpenNotion
 
         ' Write HTML file
         Using sw As New StreamWriter(sHTMLName, False)

@@ -15,6 +15,7 @@ Partial Module modGenerateHTML
         Dim iStartPage As Integer
         Dim iRowCount As Integer
         Dim iCount As Integer
+        Dim udtOpenBook As NewBook = udtBook
 
         ' The connection is never opened here. DataAdapter.Fill opens a closed connection for the
         ' duration of the fill and closes it again.
@@ -535,6 +536,7 @@ Partial Module modGenerateHTML
             ' leading separator.
             iRowCount = iRowCount + 1
         Next
+        udtBook = udtOpenBook
 
         sBodyText += "</body>" & vbCrLf
         sBodyText += "</html>" & vbCrLf
