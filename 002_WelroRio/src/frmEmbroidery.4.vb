@@ -255,15 +255,11 @@ Partial Public Class frmEmbroidery
         If iResponse <> 2 Then Exit Sub
 
         'delete record from library
+        LoadEmbroideryRecord()
         DeleteEmbroideryRecord()
-
-        'clear entry form
-        ClearEmbroideryRecord()
 
         'get the art path - it has been revised for the user selection in a dialog
         GetReportsFilePath("Embroidery", sReportPath, sImagePath)
-        ' ClearEmbroideryRecord leaves udtEmbroidery.Name set, so the report files can still be
-        ' found by name after the record is gone.
         If File.Exists(sReportPath & udtEmbroidery.Name & ".rtf") Then
             Kill(sReportPath & udtEmbroidery.Name & ".rtf")
         End If
@@ -279,6 +275,9 @@ Partial Public Class frmEmbroidery
         If File.Exists(sImagePath & udtEmbroidery.Image2) Then
             Kill(sImagePath & udtEmbroidery.Image2)
         End If
+
+        'clear entry form
+        ClearEmbroideryRecord()
 
         'clear the web browser
         webPrint.Navigate("about:blank")

@@ -172,6 +172,7 @@ Partial Public Class frmEquipment
         End If
 
         'Proceed
+        LoadEquipmentRecord()
         DeleteEquipmentRecord()
 
         'keep image names, clearing the record blanks them

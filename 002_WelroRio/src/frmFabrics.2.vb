@@ -352,13 +352,9 @@ Partial Public Class frmFabrics
         iResponse = CustomBox(sMsg, 2)
         If iResponse = 2 Then
             ' Delete fabric record from database 
+            LoadFabricRecord()
             DeleteFabricRecord()
 
-            ' Clear fabric fields in screen
-            ClearFabricRecord()
-
-            ' ClearFabricRecord leaves udtFabric.Name intact, so the report file names below still
-            ' resolve to the record just deleted.
             GetReportsFilePath("Fabric", sReportPath, sImagePath)
 
             ' Delete rtf file
@@ -383,6 +379,9 @@ Partial Public Class frmFabrics
             If File.Exists(sImagePath & udtFabric.Image2) Then
                 Kill(sImagePath & udtFabric.Image2)
             End If
+
+            ' Clear fabric fields in screen
+            ClearFabricRecord()
 
             webPrint.Navigate("about:blank")
 

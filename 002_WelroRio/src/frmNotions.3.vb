@@ -129,10 +129,8 @@ Partial Public Class frmNotions
 
         If iResponse = 2 Then
 
+            Call LoadNotionsRecord()
             Call DeleteNotionsRecord()
-            ' ClearNotionRecord leaves udtNotion.Name set, so the report file names below are
-            ' still built from the deleted record's name.
-            Call ClearNotionRecord()
             Call GetReportsFilePath("Notion", sReportPath, sImagePath)
 
             If File.Exists(sReportPath & udtNotion.Name & ".rtf") Then
@@ -154,6 +152,7 @@ Partial Public Class frmNotions
             If File.Exists(sImagePath & udtNotion.Image2) Then
                 Kill(sImagePath & udtNotion.Image2)
             End If
+            Call ClearNotionRecord()
             webPrint.Navigate("about:blank")
         End If
 

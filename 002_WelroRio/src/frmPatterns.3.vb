@@ -342,12 +342,11 @@ Partial Public Class frmPatterns
         If iResponse <> 2 Then Exit Sub
 
         ' The database row goes first, then the form is cleared.
+        Call LoadPatternRecord()
         Call DeletePatternRecord()
-        Call ClearPatternRecord()
 
         ' Delete report, PDF, HTML, RTF and image files
         Call GetReportsFilePath("Pattern", sReportPath, sImagePath)
-        ' Report files are named after udtPattern.Name, which ClearPatternRecord does not blank.
         If IO.File.Exists(sReportPath & udtPattern.Name & ".rtf") Then Kill(sReportPath & udtPattern.Name & ".rtf")
         If IO.File.Exists(sReportPath & udtPattern.Name & ".pdf") Then Kill(sReportPath & udtPattern.Name & ".pdf")
         If IO.File.Exists(sReportPath & udtPattern.Name & ".htm") Then Kill(sReportPath & udtPattern.Name & ".htm")
@@ -355,6 +354,7 @@ Partial Public Class frmPatterns
         If IO.File.Exists(sImagePath & udtPattern.Image2) Then Kill(sImagePath & udtPattern.Image2)
         If IO.File.Exists(sImagePath & udtPattern.Image3) Then Kill(sImagePath & udtPattern.Image3)
         If IO.File.Exists(sImagePath & udtPattern.Image4) Then Kill(sImagePath & udtPattern.Image4)
+        Call ClearPatternRecord()
 
         ' Blanks the preview so the deleted record's summary is no longer shown.
         modControlArrays.webPrint.Navigate("about:blank")

@@ -180,12 +180,11 @@ Partial Public Class frmProjects
         sMsg = "This command CANNOT be undone.  Delete material record " & udtProject.Name & "?"
         iResponse = CustomBox(sMsg, 2)
         If iResponse = 2 Then
+            Call LoadProjectRecord()
             Call DeleteProjectRecord()
-            Call ClearProjectRecord()
             Call GetReportsFilePath("Project", sReportPath, sImagePath)
             ' Report files share the project name and differ only by the .rtf, .pdf and .htm
-            ' extensions. Name survives ClearProjectRecord, so these paths still hold the deleted
-            ' project's name.
+            ' extensions.
             If File.Exists(sReportPath & udtProject.Name & ".rtf") Then Kill(sReportPath & udtProject.Name & ".rtf")
             If File.Exists(sReportPath & udtProject.Name & ".pdf") Then Kill(sReportPath & udtProject.Name & ".pdf")
             If File.Exists(sReportPath & udtProject.Name & ".htm") Then Kill(sReportPath & udtProject.Name & ".htm")
@@ -193,6 +192,7 @@ Partial Public Class frmProjects
             If File.Exists(sImagePath & udtProject.Image2) Then Kill(sImagePath & udtProject.Image2)
             If File.Exists(sImagePath & udtProject.Image3) Then Kill(sImagePath & udtProject.Image3)
             If File.Exists(sImagePath & udtProject.Image4) Then Kill(sImagePath & udtProject.Image4)
+            Call ClearProjectRecord()
             modControlArrays.webPrint.Navigate("about:blank")
         End If
     End Sub

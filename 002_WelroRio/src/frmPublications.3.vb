@@ -330,10 +330,8 @@ Partial Public Class frmPublications
         If iResponse = 2 Then
 
             ' delete the publication record
+            LoadBookRecord()
             DeleteBookRecord()
-
-            ' clear the record
-            ClearBookRecord()
 
             ' delete any associated files
             GetReportsFilePath("Book", sReportPath, sImagePath)
@@ -347,6 +345,9 @@ Partial Public Class frmPublications
             If File.Exists(sImagePath & udtBook.Image2) Then Kill(sImagePath & udtBook.Image2)
             If File.Exists(sImagePath & udtBook.Image3) Then Kill(sImagePath & udtBook.Image3)
             If File.Exists(sImagePath & udtBook.Image4) Then Kill(sImagePath & udtBook.Image4)
+
+            ' clear the record
+            ClearBookRecord()
 
             ' clear the browser
             modControlArrays.webPrint.Navigate("about:blank")
