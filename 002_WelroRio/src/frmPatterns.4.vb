@@ -281,6 +281,14 @@ Partial Public Class frmPatterns
     End Sub
 #End Region
 
+#Region "Notes Buttons"
+    Private Sub btnNotes_Click(sender As Object, e As EventArgs) Handles btnPaste.Click, btnClearNotes.Click, btnCopyNotes.Click
+        If sender Is btnPaste Then rtfNotes.Text = Clipboard.GetText
+        If sender Is btnClearNotes Then rtfNotes.Text = ""
+        If sender Is btnCopyNotes Then Clipboard.SetText(rtfNotes.Text)
+    End Sub
+#End Region
+
 #Region "Tab Control Changed"
     Private Sub tabMain_Click(sender As Object, e As DevExpress.XtraTab.TabPageChangedEventArgs) Handles tabMain.SelectedPageChanged
         ' TabPages is zero-based, so index 1 is the second tab. The report is rebuilt each time

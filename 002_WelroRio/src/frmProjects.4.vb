@@ -320,7 +320,7 @@ Partial Public Class frmProjects
 
     Private Sub dtPicker2_EditValueChanged(ByVal sender As Object, ByVal e As EventArgs) Handles dtPicker2.EditValueChanged
         If Not bIsLoading Then
-            udtProject.Finish = dtPicker2.EditValue.ToString
+            udtProject.Finish = CStr(dtPicker2.EditValue)
         End If
     End Sub
 

@@ -329,6 +329,8 @@ Public Class frmVendors
             Exit Sub
         End If
 
+        giReportType = 0
+
         GetReportsFilePath("Source", sReportPath, sImagePath)
 
         'create web printing doc
@@ -351,6 +353,7 @@ Public Class frmVendors
     End Sub
 
     Private Sub btnExportActive_ItemClick(sender As System.Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles btnExportActive.ItemClick
+        giReportType = 1
         GetReportsFilePath("Source", sReportPath, sImagePath)
 
         'create web printing doc

@@ -249,6 +249,16 @@ Public Class PatternsTests
     End Sub
 
     <Fact>
+    Public Sub NotesButtonsCopyClearAndPaste()
+        f.XtraTabControl1.SelectedTabPage = f.tabNotes
+        f.rtfNotes.Text = "Lengthen sleeves 2 cm"
+        For Each oStep In {(f.btnCopyNotes, "Lengthen sleeves 2 cm"), (f.btnClearNotes, ""), (f.btnPaste, "Lengthen sleeves 2 cm")}
+            oStep.Item1.PerformClick()
+            Assert.Equal(oStep.Item2, f.rtfNotes.Text)
+        Next
+    End Sub
+
+    <Fact>
     Public Sub HelpShowsTheHelpCenter()
         f.btnHelp.PerformClick()
         Pump(100)

@@ -125,6 +125,24 @@ Public Class ProjectsTests
     End Sub
 
     <Fact>
+    Public Sub AnEndDateShownLetsNewOpenAndDeleteClearTheForm()
+        f.txtDescription.Text = "Wool coat" : f.rtfNotes.Text = "Lined" : f.dtPicker2.EditValue = #3/1/2025#
+        SaveRecord("Coat")
+        Using New DialogAnswerer("btn2")
+            f.btnNew.PerformClick()
+            SaveRecord("Vest")
+            ClickNode(f.tvProjects, f.tvProjects.Nodes(0), True)
+            ClickNode(f.tvProjects, f.tvProjects.Nodes(1), True)
+            Assert.Equal("VEST", f.txtName.Text)
+            ClickNode(f.tvProjects, f.tvProjects.Nodes(0), True)
+            f.btnDelete.PerformClick()
+        End Using
+        Assert.Equal({"VEST"}, NodeNames(f.tvProjects))
+        udtProject.Name = "Vest" : LoadProjectRecord()
+        Assert.Equal("||", String.Join("|", udtProject.Description, udtProject.Notes, udtProject.Finish))
+    End Sub
+
+    <Fact>
     Public Sub PrintRecordOpensTheReportEditor()
         SaveRecord("Baby")
         AssertReportShows(f.btnPrint, sDir & "/Projects/Project.htm", "Indigo")

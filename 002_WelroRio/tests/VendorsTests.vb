@@ -133,6 +133,22 @@ Public Class VendorsTests
     End Sub
 
     <Fact>
+    Public Sub ReportSettingsRebuildsTheSameVendorReport()
+        Dim f = OpenVendors()
+        SaveVendor(f, "Acme", "Paris")
+        SaveVendor(f, "Bolt", "Lyon")
+        For Each oReport In {f.btnExportActive, f.btnExport}
+            oReport.PerformClick()
+            Pump()
+            Dim sShown As String = Forms.frmReport.rtfEdit.Text
+            Forms.frmReport.btnSettings.PerformClick()
+            Assert.Equal(sShown, Forms.frmReport.rtfEdit.Text)
+            Forms.frmReport.Dispose()
+        Next
+        f.Dispose()
+    End Sub
+
+    <Fact>
     Public Sub DoneReturnsToWelcomeOrRefreshesTheCallersVendors()
         Dim f = OpenVendors()
         Forms.frmMain.Show()
