@@ -42,8 +42,6 @@ Namespace DevExpress.XtraGrid
             Controls.Add(CaptionLabel)
             AddHandler Grid.DataError, Sub(s, e) e.ThrowException = False
             AddHandler Grid.CellClick, AddressOf Grid_CellClick
-            ' An edited value waits in its row's edit, so the view does not re-sort or re-filter the row while the grid commits the cell.
-            AddHandler Grid.CellBeginEdit, Sub(s, e) TryCast(Grid.Rows(e.RowIndex).DataBoundItem, DataRowView)?.BeginEdit()
             ' The filter boxes follow the grid's columns as it scrolls, resizes and repaints.
             AddHandler Grid.Paint, Sub(s, e) LayoutFilterRow()
             AddHandler Grid.Scroll, Sub(s, e) LayoutFilterRow()
@@ -168,6 +166,12 @@ Namespace DevExpress.XtraGrid
     ''' <summary>The DataGridView: before the current cell moves on, the edited row is committed and takes its sorted and filtered place.</summary>
     Friend Class EditGrid
         Inherits DataGridView
+
+        ' An edited value waits in its row's edit, so the view does not re-sort or re-filter the row while the grid commits the cell.
+        Protected Overrides Sub OnCellBeginEdit(e As DataGridViewCellCancelEventArgs)
+            MyBase.OnCellBeginEdit(e)
+            TryCast(Rows(e.RowIndex).DataBoundItem, DataRowView)?.BeginEdit()
+        End Sub
 
         Protected Overrides Function SetCurrentCellAddressCore(columnIndex As Integer, rowIndex As Integer, setAnchorCellAddress As Boolean, validateCurrentCell As Boolean, throughMouseClick As Boolean) As Boolean
             Dim edited = TryCast(CurrentRow?.DataBoundItem, DataRowView)
