@@ -128,6 +128,25 @@ Friend Module TestSupport
         End Using
     End Function
 
+    ''' <summary>A form's control or bar item by name (the designer's members are Friend, out of late binding's reach).</summary>
+    Friend Function Item(oForm As Object, sName As String) As Object
+        Return oForm.GetType().GetProperty(sName, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.Public Or Reflection.BindingFlags.NonPublic).GetValue(oForm)
+    End Function
+
+    ''' <summary>An item screen (ItemScreens) opened from Welcome in a fresh program folder; an instance another test left behind is not the screen Welcome opens.</summary>
+    Friend Function OpenItemScreen(sScreen As String) As Object
+        Item(Forms, "frm" & sScreen).Dispose()
+        OpenFromWelcome(Sub() Item(Forms.frmWelcome, "btn" & sScreen).PerformClick(), 200)
+        Return Item(Forms, "frm" & sScreen)
+    End Function
+
+    ''' <summary>Types a record into an item screen: the name box (bare in sBoxes) gets sName, each "box=text" its text.</summary>
+    Friend Sub FillRecord(f As Object, sName As String, sBoxes As String())
+        For Each sBox In sBoxes
+            Item(f, sBox.Split("="c)(0)).Text = If(sBox.Contains("="), sBox.Split("="c)(1), sName)
+        Next
+    End Sub
+
     ''' <summary>Presses a Print button and checks the report editor shows sText from the written page sHtml.</summary>
     Friend Sub AssertReportShows(oPrint As DevExpress.XtraBars.BarItem, sHtml As String, sText As String)
         Using New DialogAnswerer()
@@ -141,6 +160,23 @@ Friend Module TestSupport
     End Sub
 
 End Module
+
+''' <summary>
+''' The seven item screens, for a test that covers them all (xunit MemberData): the screen's name (its frm
+''' and Welcome btn), its table, its tree, then the boxes a record needs ("box=text"; the name box bare).
+''' Each screen's folder bears its name.
+''' </summary>
+Public NotInheritable Class ItemScreens
+    Public Shared ReadOnly Property All As New List(Of Object()) From {
+        New Object() {"Notions", "Notions", "tvNotions", New String() {"txtName", "cboConstruction=Metal", "cboType=Zipper"}},
+        New Object() {"Patterns", "Patterns", "tvPatterns", New String() {"txtName", "cboCompany=Simplicity", "cboCategory=Tops", "cboBodyType=Misses"}},
+        New Object() {"Publications", "Books", "tvPublications", New String() {"txtTitle1", "cboCategory=Book", "cboPublisher=Dover", "cboAuthor=Ann", "cboSubject=Quilting", "cboFormat=Paperback"}},
+        New Object() {"Embroidery", "Embroidery", "tvEmbroidery", New String() {"txtName", "cboCategory=Flowers", "cboCompany=Acme", "txtArtist=Ann", "cboColorFamily=Blue"}},
+        New Object() {"Equipment", "Equipment", "tvEquipment", New String() {"txtName", "cboType=Sewing", "txtMfg=Brother"}},
+        New Object() {"Fabrics", "Fabrics", "tvMaterials", New String() {"txtName", "cboConstruction=Woven", "txtWidth=45"}},
+        New Object() {"Projects", "Projects", "tvProjects", New String() {"txtName", "cboType=Quilt", "txtColor=Indigo"}}
+    }
+End Class
 
 ''' <summary>
 ''' While in use, presses the given button (btn0 OK, btn1 No, btn2 Yes, btn3 Cancel) on every
