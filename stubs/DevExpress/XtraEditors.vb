@@ -227,6 +227,29 @@ Namespace DevExpress.XtraEditors
             If oParent IsNot Nothing AndAlso oParent.ActiveMdiChild IsNot Nothing Then oParent.ActiveMdiChild.WindowState = FormWindowState.Maximized
         End Sub
 
+        ' Mono's WebBrowser, which has no engine here, starts its engine at its first use, and cannot
+        ' once any other browser has been disposed or collected (they share one engine, which each
+        ' disposal marks stopped): it could then never navigate. As the form loads, a new browser marks
+        ' the engine started again and each of the form's browsers starts its own.
+        Protected Overrides Sub OnLoad(e As EventArgs)
+            Dim formBrowsers = Browsers(Me).ToList()
+            If formBrowsers.Count > 0 Then
+                Using New WebBrowser()
+                    For Each b In formBrowsers
+                        Try
+                            Dim started = b.CanGoBack
+                        Catch ex As NullReferenceException ' a browser whose engine failed to start before
+                        End Try
+                    Next
+                End Using
+            End If
+            MyBase.OnLoad(e)
+        End Sub
+
+        Private Shared Function Browsers(parent As Control) As IEnumerable(Of WebBrowser)
+            Return parent.Controls.Cast(Of Control).SelectMany(Function(c) If(TypeOf c Is WebBrowser, {CType(c, WebBrowser)}, Browsers(c)))
+        End Function
+
         ' Mono's WebBrowser, which has no engine here, can fail to refresh when its window is
         ' disabled or enabled around a modal dialog; the window's own state is set by then.
         Protected Overrides Sub OnEnabledChanged(e As EventArgs)
