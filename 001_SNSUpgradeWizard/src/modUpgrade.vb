@@ -2,10 +2,11 @@ Module modUpgrade
 
 	Private sMsg As String = ""
 	Private iResponse As Integer = 0
+	Private bCopyFailed As Boolean = False
 
 	''' <summary>
-	''' CopySNSFiles reports its own errors, so a failed copy does not stop FieldUpdate or the
-	''' completion message. Any error raised here skips the remaining steps and leaves Upgraded
+	''' CopySNSFiles reports its own errors, and a failed copy ends the upgrade before FieldUpdate
+	''' and the completion message. Any error raised here skips the remaining steps and leaves Upgraded
 	''' unset.
 	''' </summary>
 	Friend Sub BeginUpgrade()
@@ -15,6 +16,7 @@ Module modUpgrade
 		Try
 
 			Call CopySNSFiles()
+			If bCopyFailed Then Exit Sub
 			Call FieldUpdate()
 
             frmUpgrade.ProgressBar1.PerformStep()
@@ -42,6 +44,7 @@ Module modUpgrade
 	''' </summary>
 	Friend Sub CopySNSFiles()
 		'This routine will copy all files from the SNS folders to the Sytem folders
+		bCopyFailed = False
 
 		Try
 
@@ -119,6 +122,7 @@ Module modUpgrade
 			End If
 
 		Catch ex As Exception
+			bCopyFailed = True
 			Dim sProcName As String = System.Reflection.MethodBase.GetCurrentMethod().Name
 			Call GeneralError(sProcName, ex)
 		End Try
