@@ -12,7 +12,7 @@ Module modUpgradeFieldUpdate
     ''' <summary>
     ''' Every step runs on each call. A column is added only when it is missing, but
     ''' UpdateNewSettings and UpdateColorFamilyFields write again on every run, and re-seeding the
-    ''' colour list fails once per name on the primary key.
+    ''' colour list skips names that already exist.
     ''' </summary>
     Friend Sub FieldUpdate()
 
@@ -34,11 +34,11 @@ Module modUpgradeFieldUpdate
         AddEmbroiderySettingsColorFamilyField()
 
         ' Needs the table from CreateColorFamiliesTable. On a rerun every name already exists, so
-        ' each insert is rejected and reported through GeneralError with a dialog.
+        ' each insert is skipped.
         AddColorToColorFamilies()
 
-        ' These need the ColorFamily columns added above. Every row is set to "All", replacing any
-        ' value already chosen.
+        ' These need the ColorFamily columns added above. Rows without a colour family are set to
+        ' "All"; a value already chosen is kept.
         UpdateColorFamilyFields("Fabrics")
         UpdateColorFamilyFields("Notions")
         UpdateColorFamilyFields("Embroidery")
@@ -368,9 +368,9 @@ Module modUpgradeFieldUpdate
 
     Private Sub UpgradeDB(ByVal sFileName As String)
         Try
-            ' The same connection string serves as both source and destination of the upgrade.
+            ' The file is upgraded in place.
             Dim eng As New SqlServerCe.SqlCeEngine(gsMaterialsData)
-            eng.Upgrade(gsMaterialsData)
+            eng.Upgrade()
         Catch ex As Exception
             Dim st As String = System.Reflection.MethodBase.GetCurrentMethod().Name
             GeneralErrorNoDialog(st, ex)
@@ -421,9 +421,12 @@ Module modUpgradeFieldUpdate
 
             ' The parameter keeps the name out of the SQL text.
             sSQL = "INSERT INTO ColorFamilies(Name) VALUES (@Name)"
-            cmd.CommandText = sSQL
             cmd.Parameters.AddWithValue("@Name", sColorFamily)
-            cmd.ExecuteNonQuery()
+            cmd.CommandText = "SELECT COUNT(*) FROM ColorFamilies WHERE Name = @Name"
+            If CInt(cmd.ExecuteScalar()) = 0 Then
+                cmd.CommandText = sSQL
+                cmd.ExecuteNonQuery()
+            End If
 
         Catch ex As Exception
             Dim st As String = System.Reflection.MethodBase.GetCurrentMethod().Name
@@ -474,7 +477,7 @@ Module modUpgradeFieldUpdate
     End Sub
 
     ''' <summary>
-    ''' Sets ColorFamily to "All" on every row whose Name matches, overwriting any existing value.
+    ''' Sets ColorFamily to "All" on every row whose Name matches and whose ColorFamily is null.
     ''' Several rows sharing a name are all updated by one call.
     ''' </summary>
     Private Sub SaveColorFamily(ByVal sTableName As String, ByVal sName As String)
@@ -485,7 +488,7 @@ Module modUpgradeFieldUpdate
         Try
             cmd.Connection = cnn
             cnn.Open()
-            sSQL = "UPDATE " & sTableName & " SET ColorFamily = '" & "All" & "' WHERE Name = @Name"
+            sSQL = "UPDATE " & sTableName & " SET ColorFamily = '" & "All" & "' WHERE Name = @Name AND ColorFamily IS NULL"
             cmd.CommandText = sSQL
             cmd.Parameters.AddWithValue("@Name", sName)
             cmd.ExecuteNonQuery()

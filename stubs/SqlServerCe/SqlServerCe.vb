@@ -106,6 +106,16 @@ Namespace System.Data.SqlServerCe
             End Using
         End Function
 
+        Public Function ExecuteScalar() As Object
+            Using c = Build()
+                Try
+                    Return c.ExecuteScalar()
+                Catch ex As SqliteException
+                    Throw New SqlCeException(ex.Message, ex)
+                End Try
+            End Using
+        End Function
+
         ' SQL CE forms SQLite lacks: ALTER TABLE t ADD CONSTRAINT name UNIQUE (cols) becomes a unique index.
         ' (SQLite takes "ALTER TABLE t ADD col type" without COLUMN, and 'True'WHERE, as they are.)
         Private Shared Function Translate(sql As String) As String
@@ -197,7 +207,7 @@ Namespace System.Data.SqlServerCe
         End Sub
 
         ' SQLite files have no older SQL CE format to upgrade.
-        Public Sub Upgrade(destinationConnectionString As String)
+        Public Sub Upgrade()
         End Sub
     End Class
 
