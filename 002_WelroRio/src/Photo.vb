@@ -12,7 +12,8 @@ Public Class Photo
         Dim g As Graphics = Graphics.FromImage(sourcePhoto)
         isourcePhoto.SetResolution(96.0F, 96.0F)
         g.InterpolationMode = InterpolationMode.HighQualityBicubic
-        g.DrawImage(sourcePhoto, 0, 0, newSize.Width, newSize.Height)
+        g.DrawImage(isourcePhoto, 0, 0, newSize.Width, newSize.Height)
+        g.Dispose()
         Return sourcePhoto
     End Function
 
@@ -23,6 +24,7 @@ Public Class Photo
         iSourcePhoto.SetResolution(96.0F, 96.0F)
         g.InterpolationMode = InterpolationMode.HighQualityBicubic
         g.DrawImage(sourcePhoto, 0, 0, newSize.Height, newSize.Width)
+        g.Dispose()
         Return sourcePhoto
     End Function
 
