@@ -59,6 +59,11 @@ Public Class frmColors
                         txtColorCodes(i).Enabled = True
                         txtColorNames(i).Enabled = True
                     Next
+                    For i = udtColor.NumColors To 9
+                        cboColor(i).Enabled = False
+                        txtColorCodes(i).Enabled = False
+                        txtColorNames(i).Enabled = False
+                    Next
                 End If
             End If
         Catch ex As Exception
@@ -75,7 +80,7 @@ Public Class frmColors
             txtNumColors.Text = ""
             For iCtr As Integer = 0 To 9
                 cboColor(iCtr).Enabled = False
-                cboColor(iCtr).EditValue = Color.White
+                cboColor(iCtr).EditValue = Color.Transparent
                 udtColor.Color(iCtr) = Nothing
                 txtColorCodes(iCtr).Enabled = False
                 txtColorCodes(iCtr).Text = ""
@@ -102,7 +107,7 @@ Public Class frmColors
             ' do not keep colors from the previous palette.
             For i = 0 To 9
                 cboColor(i).Enabled = False
-                cboColor(i).EditValue = Color.White
+                cboColor(i).EditValue = Color.Transparent
                 udtColor.Color(i) = Nothing
                 txtColorCodes(i).Enabled = False
                 txtColorCodes(i).Text = ""
@@ -242,7 +247,7 @@ Public Class frmColors
 
         For i = 0 To 9
             cboColor(i).Enabled = False
-            cboColor(i).EditValue = Color.White
+            cboColor(i).EditValue = Color.Transparent
             udtColor.Color(i) = Nothing
             txtColorCodes(i).Enabled = False
             txtColorCodes(i).Text = ""

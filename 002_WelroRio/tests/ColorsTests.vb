@@ -45,6 +45,8 @@ Public Class ColorsTests
         EnterPalette(f, "Three", oRed, Color.Blue, Color.Green)
         Assert.True(f.cboColor2.Enabled AndAlso f.txtCode2.Enabled AndAlso f.txtName2.Enabled)
         Assert.False(f.cboColor3.Enabled)
+        LeaveCount(f, "2")
+        Assert.False(f.cboColor2.Enabled OrElse f.txtCode2.Enabled OrElse f.txtName2.Enabled)
         f.Dispose()
     End Sub
 
@@ -83,6 +85,18 @@ Public Class ColorsTests
         Using oAnswer As New DialogAnswerer()
             f.btnSave.PerformClick()
             Assert.Contains(oAnswer.Messages, Function(s) s.Contains("color code"))
+        End Using
+        ' After New, a slot whose colour was never picked is refused.
+        Using New DialogAnswerer("btn2")
+            f.btnNew.PerformClick()
+        End Using
+        f.txtName.Text = "Unpicked"
+        LeaveCount(f, "1")
+        f.txtCode0.Text = "C0"
+        f.txtName0.Text = "N0"
+        Using oAnswer As New DialogAnswerer()
+            f.btnSave.PerformClick()
+            Assert.Contains(oAnswer.Messages, Function(s) s.Contains("select the colors"))
         End Using
         Assert.Equal(0, CType(f.lstPalettes, ListBox).Items.Count)
         f.Dispose()
