@@ -467,7 +467,7 @@ Partial Public Class frmEquipment
     End Sub
 
     ''' <summary>
-    ''' This shares the save name "Active Equipment" with the all-active report.
+    ''' This is saved under its own name, apart from the all-active report.
     ''' </summary>
     Private Sub btnBlankReport_ItemClick(sender As Object, e As ItemClickEventArgs) Handles btnBlankReport.ItemClick
 
@@ -483,7 +483,7 @@ Partial Public Class frmEquipment
 
         'Generate the report
         GetHTMLPath("Equipment", gsReportDocLoad)
-        gsReportDocSave = sReportPath & "Active Equipment"
+        gsReportDocSave = sReportPath & "Blank Equipment"
         frmReport.MdiParent = frmMain
         frmReport.Show()
 
