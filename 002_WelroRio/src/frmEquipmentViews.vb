@@ -7,7 +7,12 @@ Public Class frmEquipmentViews
   ''' Set while Load fills the combo, so programmatic changes do not overwrite udtShow.ShowType.
   ''' </summary>
   Dim bIsLoading As Boolean = False
+  ''' <summary>
+  ''' udtShow as it was when the form opened, put back on Cancel.
+  ''' </summary>
+  Dim udtShowAtOpen As NewShowSetting
   Private Sub frmEquipmentViews_Load(eventSender As Object, eventArgs As EventArgs) Handles MyBase.Load
+    udtShowAtOpen = udtShow
     Try
       bIsLoading = True
       Me.LookAndFeel.SetSkinStyle(udtGlobal.SkinName)
@@ -36,6 +41,7 @@ Public Class frmEquipmentViews
   End Sub
 
   Private Sub btnCancel_Click(sender As Object, e As EventArgs) Handles btnCancel.Click
+    udtShow = udtShowAtOpen
     Me.Dispose()
   End Sub
 
