@@ -3,6 +3,7 @@ Imports DevExpress.XtraEditors.Controls
 Public Class frmFabricViews
 
     Private bIsLoading As Boolean = False
+    Private udtShowAtOpen As NewShowSetting
 
     Private Sub frmFilter_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
 
@@ -11,6 +12,9 @@ Public Class frmFabricViews
             ' Setting the combos' Text below raises SelectedIndexChanged; this flag stops those
             ' handlers writing into udtShow during load.
             bIsLoading = True
+
+            ' Values on opening, put back if the user cancels.
+            udtShowAtOpen = udtShow
 
             LookAndFeel.SetSkinStyle(udtGlobal.SkinName)
             Select Case udtGlobal.SkinName
@@ -42,7 +46,7 @@ Public Class frmFabricViews
 
     Private Sub cboShowConstruction_SelectedIndexChanged(sender As System.Object, e As System.EventArgs) Handles cboShowConstruction.SelectedIndexChanged
         If bIsLoading = False Then
-            ' Stored on every change, so either button keeps the choice.
+            ' Stored on every change; Cancel puts back the values from opening.
             udtShow.ShowConstruction = cboShowConstruction.Text
         End If
     End Sub
@@ -54,6 +58,7 @@ Public Class frmFabricViews
     End Sub
 
     Private Sub btnCancel_Click(sender As System.Object, e As System.EventArgs) Handles btnCancel.Click
+        udtShow = udtShowAtOpen
         Me.Dispose()
     End Sub
 
