@@ -61,15 +61,6 @@ Partial Public Class frmFabrics
         End If
 
 
-        'Set ZoomVariable
-        Select Case iImageNumber
-            Case 1
-                btnPicZoom1.Enabled = True
-            Case 2
-                btnPicZoom2.Enabled = True
-        End Select
-
-
         'Set Common dialog properties for selecting an image
         CD1.DefaultExt = ".png"
         CD1.Filter = "All Files (*.*)|*.*|PNG (*.png)|*.png|JPG (*.jpg)|*.jpg|JPEG (*.JPEG)|*.JPEG|Bitmap (*.bmp)|*.bmp"
@@ -89,6 +80,14 @@ Partial Public Class frmFabrics
         End If
 
         OpenImage(sInFilespec, sExtension, iImageNumber)
+
+        'Set ZoomVariable
+        Select Case iImageNumber
+            Case 1
+                btnPicZoom1.Enabled = True
+            Case 2
+                btnPicZoom2.Enabled = True
+        End Select
 
     End Sub
 
