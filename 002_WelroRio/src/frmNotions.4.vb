@@ -39,14 +39,6 @@ Partial Public Class frmNotions
         ' The name is stored before the dialog opens, so it is kept even if the user cancels.
         udtNotion.Name = txtName.Text
 
-        'set zoom button to enabled
-        Select Case iPass
-            Case 1
-                btnPicZoom1.Enabled = True
-            Case 2
-                btnPicZoom2.Enabled = True
-        End Select
-
         'Show the open dialog box
         CD1.DefaultExt = ".png"
         CD1.Filter = "All Files (*.*)|*.*|PNG (*.png)|*.png|JPG (*.jpg)|*.jpg|JPEG (*.JPEG)|*.JPEG|Bitmap (*.bmp)|*.bmp"
@@ -68,6 +60,14 @@ Partial Public Class frmNotions
 
         'load the image
         OpenImage(sFileName, sExt, iPass)
+
+        'set zoom button to enabled
+        Select Case iPass
+            Case 1
+                btnPicZoom1.Enabled = True
+            Case 2
+                btnPicZoom2.Enabled = True
+        End Select
     End Sub
 
     Private Sub btnPicClear_Click(sender As Object, e As EventArgs) Handles btnPicClear1.Click, btnPicClear2.Click
