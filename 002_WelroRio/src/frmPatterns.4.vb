@@ -73,7 +73,7 @@ Partial Public Class frmPatterns
         Call GetHTMLPath("Pattern", sHTMLName)
         PrintBlankPatternRecordHTML(sHTMLName)
         Call GetHTMLPath("Pattern", gsReportDocLoad)
-        gsReportDocSave = sReportPath & "Active Pattern"
+        gsReportDocSave = sReportPath & "Blank Pattern"
         frmReport.MdiParent = frmMain
         frmReport.Show()
     End Sub
