@@ -7,8 +7,10 @@ Imports DevExpress.LookAndFeel
 ''' </summary>
 Public Class frmProjectSettings
 	Private bisLoading As Boolean = False
+	Private udtSettingsAtOpen As NewProjectInfoSettings
 
 	Private Sub frmProjectSettings_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
+		udtSettingsAtOpen = udtProjectSettings
 		Try
 			' This is set before the boxes are filled, because each assignment below raises
 			' CheckedChanged. The handlers must not copy values back while loading.
@@ -58,6 +60,7 @@ Public Class frmProjectSettings
 	End Sub
 
 	Private Sub btnCancel_Click(sender As System.Object, e As System.EventArgs) Handles btnCancel.Click
+		udtProjectSettings = udtSettingsAtOpen
 		Me.Dispose()
 	End Sub
 
