@@ -6,6 +6,11 @@ Public Class frmPublicationSettings
     ''' </summary>
     Private bisLoading As Boolean = False
 
+    ''' <summary>
+    ''' The udtBookSettings values as they were when the dialog opened, put back by Cancel.
+    ''' </summary>
+    Private udtSettingsAtOpen As NewBookSettings
+
 
     Private Sub frmPublicationSettings_Load(ByVal eventSender As Object, ByVal eventArgs As EventArgs) Handles MyBase.Load
 
@@ -13,6 +18,8 @@ Public Class frmPublicationSettings
         ' Must be set before any Checked assignment below, since each one can raise
         ' CheckedChanged.
         bisLoading = True
+
+        udtSettingsAtOpen = udtBookSettings
 
         Me.LookAndFeel.SetSkinStyle(modStructures.udtGlobal.SkinName)
 
@@ -59,11 +66,12 @@ Public Class frmPublicationSettings
     End Sub
 
     ''' <summary>
-    ''' Does not call UpdateBookSettings. Ticks made in this dialog are already in udtBookSettings
-    ''' and stay there.
+    ''' Does not call UpdateBookSettings. Ticks made in this dialog are put back in udtBookSettings
+    ''' to the values it held when the dialog opened.
     ''' </summary>
     Private Sub btnCancel_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnCancel.Click
 
+        udtBookSettings = udtSettingsAtOpen
         Me.Dispose()
 
     End Sub
