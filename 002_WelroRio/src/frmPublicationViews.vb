@@ -30,7 +30,7 @@ Public Class frmPublicationViews
 
             ' Empty stored filters are saved back as "All" before being shown.
             If udtShow.ShowCategory = "" Then udtShow.ShowCategory = "All"
-            If udtShow.ShowAuthor = "" Then cboShowAuthors.Text = "All"
+            If udtShow.ShowAuthor = "" Then udtShow.ShowAuthor = "All"
             If udtShow.ShowPublisher = "" Then udtShow.ShowPublisher = "All"
             If udtShow.ShowSubject = "" Then udtShow.ShowSubject = "All"
             If udtShow.ShowFormats = "" Then udtShow.ShowFormats = "All"
