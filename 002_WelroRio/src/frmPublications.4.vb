@@ -163,19 +163,6 @@ Partial Public Class frmPublications
             udtBook.Name = txtTitle1.Text
         End If
 
-        Select Case iPicNum
-
-            Case 1
-                btnPicZoom1.Enabled = True
-            Case 2
-                btnPicZoom2.Enabled = True
-            Case 3
-                btnPicZoom3.Enabled = True
-            Case 4
-                btnPicZoom4.Enabled = True
-
-        End Select
-
         CD1.DefaultExt = ".png"
         ' "All Files" comes first in the filter, so any file can be picked. IsFileExtensionValid
         ' below is what limits the choice to images.
@@ -190,6 +177,19 @@ Partial Public Class frmPublications
 
             If IsFileExtensionValid(sImageName) = True Then
                 OpenImage(sImageName, sImageType, iPicNum)
+
+                Select Case iPicNum
+
+                    Case 1
+                        btnPicZoom1.Enabled = True
+                    Case 2
+                        btnPicZoom2.Enabled = True
+                    Case 3
+                        btnPicZoom3.Enabled = True
+                    Case 4
+                        btnPicZoom4.Enabled = True
+
+                End Select
             Else
                 sMsg = "Selected file is not a valid image file.  Please select a jpg, bmp, gif, or png file."
                 iResponse = CustomBox(sMsg, 1)
