@@ -92,6 +92,8 @@ Public Class frmReport
                         RTFAddPaginationFooter(udtEquipment.Name, True)
                     Case 6
                         RTFAddPaginationFooter(udtProject.Name, True)
+                    Case 7
+                        RTFAddPaginationFooter(udtVendor.Name, True)
                 End Select
 
                 bDocSaved = True
@@ -586,6 +588,28 @@ Public Class frmReport
         ' case.
         If gsReportDocLoad <> "" Then
             Me.rtfEdit.LoadDocument(gsReportDocLoad, DevExpress.XtraRichEdit.DocumentFormat.Html)
+
+            SetRTFPageStyle()
+
+            ' Reformat the footer
+            Select Case giWelcomeFlag
+                Case 0
+                    RTFAddPaginationFooter(udtFabric.Name, True)
+                Case 1
+                    RTFAddPaginationFooter(udtNotion.Name, True)
+                Case 2
+                    RTFAddPaginationFooter(udtPattern.Name, True)
+                Case 3
+                    RTFAddPaginationFooter(udtBook.Name, True)
+                Case 4
+                    RTFAddPaginationFooter(udtEmbroidery.Name, True)
+                Case 5
+                    RTFAddPaginationFooter(udtEquipment.Name, True)
+                Case 6
+                    RTFAddPaginationFooter(udtProject.Name, True)
+                Case 7
+                    RTFAddPaginationFooter(udtVendor.Name, True)
+            End Select
 
         End If
 

@@ -166,6 +166,7 @@ Public Class ReportTests
         Assert.False(R.chkBorders.Checked)
         Assert.False(udtGlobal.Borders)
         Assert.Contains("Dark blue twill", R.rtfEdit.Text)
+        Assert.Matches("\{\\footer .*Denim \{\\field\{\\\*\\fldinst PAGE\}", R.rtfEdit.RtfText)
         R.btnHelp.PerformClick()
         Pump()
         Assert.True(Forms.frmHelp.Visible)
