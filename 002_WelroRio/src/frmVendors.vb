@@ -190,6 +190,7 @@ Public Class frmVendors
         ' Only a response of 2 clears the record and the browser.
         If iResponse = 2 Then
             ClearSourceRecord()
+            bVendorSaved = False
             webPrint.Navigate("about:blank")
         End If
 
@@ -264,12 +265,12 @@ Public Class frmVendors
         udtVendor.VendorActive = chkVendorActive.Checked
 
         'update OR save vendor
+        Dim bNewRecord As Boolean = False
         If CheckForVendorRecord() = True Then
             UpdateVendorRecord()
         Else
             SaveVendorRecord()
-            ' Only a newly added record clears the form, and an updated record stays on screen.
-            ClearSourceRecord()
+            bNewRecord = True
         End If
 
         'generate a htm file to display
@@ -278,7 +279,12 @@ Public Class frmVendors
 
         webPrint.Navigate(sHTMLName)
 
-        bVendorSaved = True
+        ' Only a newly added record clears the form, and an updated record stays on screen.
+        If bNewRecord = True Then
+            ClearSourceRecord()
+        End If
+
+        bVendorSaved = Not bNewRecord
 
     End Sub
 

@@ -33,6 +33,7 @@ Public Class VendorsTests
         Using oAnswer As New DialogAnswerer()
             SaveVendor(f, "Acme", "Paris")
             Assert.Equal("", f.txtVendorName.Text)
+            Assert.Contains("Paris", File.ReadAllText(gsSystemPath & "\Sources\Source.htm"))
             SaveVendor(f, "Bolt", "Lyon")
             f.lstVendors.SelectedIndex = 0
             f.btnOpen.PerformClick()
@@ -137,6 +138,8 @@ Public Class VendorsTests
         Dim f = OpenVendors()
         SaveVendor(f, "Acme", "Paris")
         SaveVendor(f, "Bolt", "Lyon")
+        f.lstVendors.SelectedIndex = 1
+        f.btnOpen.PerformClick()
         For Each oReport In {f.btnExportActive, f.btnExport}
             oReport.PerformClick()
             Pump()
