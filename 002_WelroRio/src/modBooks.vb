@@ -45,17 +45,17 @@ Module modBooks
                 If System.DBNull.Value.Equals(dr.Item("Active")) = False Then
                     ' Inactive books are listed only when the view is exactly "Show All".
                     If CBool(dr.Item("Active")) Or udtShow.ShowView = "Show All" Then
-                        ' And binds tighter than Or here. A filter of "All" passes the row for
+                        ' AndAlso binds tighter than Or here. A filter of "All" passes the row for
                         ' that field; otherwise the field must equal the filter text exactly. The
                         ' next four tests follow the same rule for author, publisher, subject and
                         ' format.
-                        If System.DBNull.Value.Equals(dr.Item("Category")) = False And CStr(dr.Item("Category")) = udtShow.ShowCategory Or udtShow.ShowCategory = "All" Then
-                            If System.DBNull.Value.Equals(dr.Item("Authors")) = False And CStr(dr.Item("Authors")) = udtShow.ShowAuthor Or udtShow.ShowAuthor = "All" Then
-                                If System.DBNull.Value.Equals(dr.Item("Publisher")) = False And CStr(dr.Item("Publisher")) = udtShow.ShowPublisher Or udtShow.ShowPublisher = "All" Then
-                                    If System.DBNull.Value.Equals(dr.Item("Subject")) = False And CStr(dr.Item("Subject")) = udtShow.ShowSubject Or udtShow.ShowSubject = "All" Then
-                                        If System.DBNull.Value.Equals(dr.Item("Format")) = False And CStr(dr.Item("Format")) = udtShow.ShowFormats Or udtShow.ShowFormats = "All" Then
+                        If System.DBNull.Value.Equals(dr.Item("Category")) = False AndAlso CStr(dr.Item("Category")) = udtShow.ShowCategory Or udtShow.ShowCategory = "All" Then
+                            If System.DBNull.Value.Equals(dr.Item("Authors")) = False AndAlso CStr(dr.Item("Authors")) = udtShow.ShowAuthor Or udtShow.ShowAuthor = "All" Then
+                                If System.DBNull.Value.Equals(dr.Item("Publisher")) = False AndAlso CStr(dr.Item("Publisher")) = udtShow.ShowPublisher Or udtShow.ShowPublisher = "All" Then
+                                    If System.DBNull.Value.Equals(dr.Item("Subject")) = False AndAlso CStr(dr.Item("Subject")) = udtShow.ShowSubject Or udtShow.ShowSubject = "All" Then
+                                        If System.DBNull.Value.Equals(dr.Item("Format")) = False AndAlso CStr(dr.Item("Format")) = udtShow.ShowFormats Or udtShow.ShowFormats = "All" Then
                                             'If recordset has data, call subroutine to set nodes
-                                            SetBooksTree(CStr(dr.Item("Name")), CBool(dr.Item("Active")), CStr(dr.Item("Category")), CStr(dr.Item("Authors")), CStr(dr.Item("Publisher")), CStr(dr.Item("Subject")), CStr(dr.Item("Format")))
+                                            SetBooksTree(CStr(dr.Item("Name")), CBool(dr.Item("Active")), dr.Item("Category").ToString(), dr.Item("Authors").ToString(), dr.Item("Publisher").ToString(), dr.Item("Subject").ToString(), dr.Item("Format").ToString())
                                         End If
                                     End If
                                 End If
@@ -216,7 +216,7 @@ Module modBooks
             cmd.CommandText = sSql
             cmd.Parameters.AddWithValue("@Name", If(udtBook.Name, ""))
             cmd.ExecuteNonQuery()
-        Catch ex As SqlClient.SqlException
+        Catch ex As SqlCeException
             Dim sProcName As String = System.Reflection.MethodBase.GetCurrentMethod().Name
             Call GeneralError(sProcName, ex)
         Finally
@@ -288,7 +288,7 @@ Module modBooks
             ' @Name is used only as the key in the WHERE clause.
             cmd.Parameters.AddWithValue("@Name", If(udtBook.Name, ""))
             cmd.ExecuteNonQuery()
-        Catch ex As SqlClient.SqlException
+        Catch ex As SqlCeException
             Dim sProcName As String = System.Reflection.MethodBase.GetCurrentMethod().Name
             Call GeneralError(sProcName, ex)
         Finally
@@ -367,6 +367,8 @@ Module modBooks
         Catch ex As Exception
             Dim sProcName As String = System.Reflection.MethodBase.GetCurrentMethod().Name
             Call GeneralError(sProcName, ex)
+        Finally
+            cn.Close()
         End Try
     End Sub
 
@@ -413,7 +415,7 @@ Module modBooks
             cmd.CommandText = sSql
             cmd.Parameters.AddWithValue("@Name", If(udtBook.Category, ""))
             cmd.ExecuteNonQuery()
-        Catch ex As SqlClient.SqlException
+        Catch ex As SqlCeException
             Dim sProcName As String = System.Reflection.MethodBase.GetCurrentMethod().Name
             Call GeneralError(sProcName, ex)
         Finally
@@ -492,7 +494,7 @@ Module modBooks
             cmd.CommandText = sSql
             cmd.Parameters.AddWithValue("@Name", If(udtBook.Subject, ""))
             cmd.ExecuteNonQuery()
-        Catch ex As SqlClient.SqlException
+        Catch ex As SqlCeException
             Dim sProcName As String = System.Reflection.MethodBase.GetCurrentMethod().Name
             Call GeneralError(sProcName, ex)
         Finally
@@ -569,7 +571,7 @@ Module modBooks
             cmd.CommandText = sSql
             cmd.Parameters.AddWithValue("@Name", If(udtBook.Publisher, ""))
             cmd.ExecuteNonQuery()
-        Catch ex As SqlClient.SqlException
+        Catch ex As SqlCeException
             Dim sProcName As String = System.Reflection.MethodBase.GetCurrentMethod().Name
             Call GeneralError(sProcName, ex)
         Finally
@@ -646,7 +648,7 @@ Module modBooks
             cmd.CommandText = sSql
             cmd.Parameters.AddWithValue("@Name", If(udtBook.Authors, ""))
             cmd.ExecuteNonQuery()
-        Catch ex As SqlClient.SqlException
+        Catch ex As SqlCeException
             Dim sProcName As String = System.Reflection.MethodBase.GetCurrentMethod().Name
             Call GeneralError(sProcName, ex)
         Finally
@@ -723,7 +725,7 @@ Module modBooks
             cmd.CommandText = sSql
             cmd.Parameters.AddWithValue("@Name", If(udtBook.Format, ""))
             cmd.ExecuteNonQuery()
-        Catch ex As SqlClient.SqlException
+        Catch ex As SqlCeException
             Dim sProcName As String = System.Reflection.MethodBase.GetCurrentMethod().Name
             Call GeneralError(sProcName, ex)
         Finally
