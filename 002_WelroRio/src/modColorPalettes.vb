@@ -58,7 +58,7 @@ Module modColorPalettes
 
             dbComm.CommandText = sSQL
             dbComm.ExecuteNonQuery()
-        Catch ex As SqlClient.SqlException
+        Catch ex As Exception
             Dim currentMethodName As String = Reflection.MethodBase.GetCurrentMethod.Name
             GeneralError(currentMethodName, ex)
         Finally
@@ -241,6 +241,8 @@ Module modColorPalettes
         Catch ex As Exception
             Dim currentMethodName As String = Reflection.MethodBase.GetCurrentMethod.Name
             GeneralError(currentMethodName, ex)
+        Finally
+            dbConn.Close()
         End Try
 
     End Sub
