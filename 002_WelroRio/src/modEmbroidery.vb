@@ -37,10 +37,10 @@ Module modEmbroidery
 
                 If Not IsDBNull(RSX.Item("Active")) Then
                     If CBool(RSX.Item("Active")) Or udtShow.ShowView = "Show All" Then
-                        If Not IsDBNull(RSX.Item("Category")) And CStr(RSX.Item("Category")) = udtShow.ShowCategory Or udtShow.ShowCategory = "All" Then
-                            If Not IsDBNull(RSX.Item("Company")) And CStr(RSX.Item("Company")) = udtShow.ShowCompany Or udtShow.ShowCompany = "All" Then
-                                If Not IsDBNull(RSX.Item("ColorFamily")) And CStr(RSX.Item("ColorFamily")) = udtShow.ShowColorFamily Or udtShow.ShowColorFamily = "All" Then
-                                    SetEmbroideryTree(RSX.Item("Name"), RSX.Item("Active"), RSX.Item("Category"), RSX.Item("Company"), RSX.Item("ColorFamily"))
+                        If Not IsDBNull(RSX.Item("Category")) AndAlso CStr(RSX.Item("Category")) = udtShow.ShowCategory Or udtShow.ShowCategory = "All" Then
+                            If Not IsDBNull(RSX.Item("Company")) AndAlso CStr(RSX.Item("Company")) = udtShow.ShowCompany Or udtShow.ShowCompany = "All" Then
+                                If Not IsDBNull(RSX.Item("ColorFamily")) AndAlso CStr(RSX.Item("ColorFamily")) = udtShow.ShowColorFamily Or udtShow.ShowColorFamily = "All" Then
+                                    SetEmbroideryTree(RSX.Item("Name"), RSX.Item("Active"), RSX.Item("Category").ToString(), RSX.Item("Company").ToString(), RSX.Item("ColorFamily").ToString())
                                 End If
                             End If
                         End If
@@ -204,7 +204,7 @@ Module modEmbroidery
             MyCommand.CommandText = MySQL
             AddTextParameter(MyCommand, "@Name", udtEmbroidery.Name)
             MyCommand.ExecuteNonQuery()
-        Catch sqlex As SqlException
+        Catch sqlex As SqlCeException
             Dim gsMethod As String = MethodBase.GetCurrentMethod().Name
             GeneralError(gsMethod, sqlex)
         Finally
@@ -257,7 +257,7 @@ Module modEmbroidery
             AddTextParameter(MyCommand, "@Upgraded", CStr(udtEmbroidery.Upgraded))
             AddTextParameter(MyCommand, "@Name", udtEmbroidery.Name)
             MyCommand.ExecuteNonQuery()
-        Catch sqlex As SqlException
+        Catch sqlex As SqlCeException
             Dim gsMethod As String = MethodBase.GetCurrentMethod().Name
             GeneralError(gsMethod, sqlex)
         Finally
@@ -383,6 +383,8 @@ Module modEmbroidery
         Catch ex As Exception
             Dim gsMethod As String = MethodBase.GetCurrentMethod().Name
             GeneralError(gsMethod, ex)
+        Finally
+            MyConn.Close()
         End Try
     End Sub
 
@@ -634,7 +636,7 @@ Module modEmbroidery
             AddTextParameter(MyCommand, "@Name", udtEmbroidery.Company)
             MyCommand.ExecuteNonQuery()
 
-        Catch sqlex As SqlException
+        Catch sqlex As SqlCeException
             Dim gsMethod As String = MethodBase.GetCurrentMethod().Name
             GeneralError(gsMethod, sqlex)
         Finally
@@ -714,7 +716,7 @@ Module modEmbroidery
             AddTextParameter(MyCommand, "@Name", udtEmbroidery.Category)
             MyCommand.ExecuteNonQuery()
 
-        Catch sqlex As SqlException
+        Catch sqlex As SqlCeException
             Dim gsMethod As String = MethodBase.GetCurrentMethod().Name
             GeneralError(gsMethod, sqlex)
         Finally
@@ -936,7 +938,7 @@ Module modEmbroidery
             AddTextParameter(MyCommand, "@Name", udtEmbroidery.ColorFamily)
             MyCommand.ExecuteNonQuery()
 
-        Catch sqlex As SqlException
+        Catch sqlex As SqlCeException
             Dim gsMethod As String = MethodBase.GetCurrentMethod().Name
             GeneralError(gsMethod, sqlex)
         Finally
