@@ -45,11 +45,11 @@ Module modEquipment
                 If Not Equals(DBNull.Value, dr.Item("Active")) Then
                     ' Inactive items appear only when ShowView is exactly "Show All".
                     If CBool(dr.Item("Active")) = True Or udtShow.ShowView = "Show All" Then
-                        ' Not binds tighter than And, and And tighter than Or, so this reads (Type
-                        ' not null And Type = ShowType) Or ShowType = "All". And does not
-                        ' short-circuit, so CStr runs on Type even when the null test is False.
-                        If Not Equals(DBNull.Value, dr.Item("Type")) And CStr(dr.Item("Type")) = udtShow.ShowType Or udtShow.ShowType = "All" Then
-                            SetEquipmentTree(CStr(dr.Item("Name")), CBool(dr.Item("Active")), CStr(dr.Item("Type")))
+                        ' Not binds tighter than AndAlso, and AndAlso tighter than Or, so this reads
+                        ' (Type not null AndAlso Type = ShowType) Or ShowType = "All". AndAlso
+                        ' short-circuits, so CStr runs on Type only when the null test is True.
+                        If Not Equals(DBNull.Value, dr.Item("Type")) AndAlso CStr(dr.Item("Type")) = udtShow.ShowType Or udtShow.ShowType = "All" Then
+                            SetEquipmentTree(CStr(dr.Item("Name")), CBool(dr.Item("Active")), Convert.ToString(dr.Item("Type")))
                         End If
                     End If
                 End If
@@ -202,7 +202,7 @@ Module modEquipment
             ' takes only the first.
             Cmd.ExecuteNonQuery()
 
-        Catch exErr As SqlClient.SqlException
+        Catch exErr As SqlServerCe.SqlCeException
             'handle general errors
             Dim sProc As String = System.Reflection.MethodBase.GetCurrentMethod().Name
             GeneralError(sProc, exErr)
@@ -256,7 +256,7 @@ Module modEquipment
             ' becomes the text True or False.
             Cmd.CommandText = sSQL
             Cmd.ExecuteNonQuery()
-        Catch exErr As SqlClient.SqlException
+        Catch exErr As SqlServerCe.SqlCeException
             'handle general errors
             Dim sProc As String = System.Reflection.MethodBase.GetCurrentMethod().Name
             GeneralError(sProc, exErr)
@@ -352,6 +352,8 @@ Module modEquipment
             'handle general errors
             Dim sProc As String = System.Reflection.MethodBase.GetCurrentMethod().Name
             GeneralError(sProc, exErr)
+        Finally
+            Conn.Close()
         End Try
 
     End Sub
@@ -501,7 +503,7 @@ Module modEquipment
             ' after the insert.
             Cmd.CommandText = sSQL
             Cmd.ExecuteNonQuery()
-        Catch exErr As SqlClient.SqlException
+        Catch exErr As SqlServerCe.SqlCeException
             'handle general errors
             Dim sProc As String = System.Reflection.MethodBase.GetCurrentMethod().Name
             GeneralError(sProc, exErr)
