@@ -52,20 +52,20 @@ Module modFabrics
         'determine whether to show inactive records
         If Not IsDBNull(row!Active) Then
           ' A row with a null Active is never listed, and inactive fabrics appear only when
-          ' ShowView is "Show All". In the two tests below, And binds tighter than Or, so a row
+          ' ShowView is "Show All". In the two tests below, AndAlso binds tighter than Or, so a row
           ' passes when its value matches the selection or the selection is "All".
           If (CBool(row!Active) Or udtShow.ShowView = "Show All") Then
             '
             'determine whether to filter list by construction
-            If (Not IsDBNull(row!Construction)) And CStr(row!Construction) = udtShow.ShowConstruction _
+            If (Not IsDBNull(row!Construction)) AndAlso CStr(row!Construction) = udtShow.ShowConstruction _
                 Or udtShow.ShowConstruction = "All" Then
               '
               'determine whether to filter list by color family
-              If (Not IsDBNull(row!ColorFamily)) And CStr(row!ColorFamily) = udtShow.ShowColorFamily _
+              If (Not IsDBNull(row!ColorFamily)) AndAlso CStr(row!ColorFamily) = udtShow.ShowColorFamily _
                   Or udtShow.ShowColorFamily = "All" Then
                 '
-                Call SetMaterialsTree(row!Name, row!Active, row!Construction,
-                                      row!Width, row!ColorFamily)
+                Call SetMaterialsTree(row!Name, row!Active, row!Construction.ToString(),
+                                      row!Width.ToString(), row!ColorFamily.ToString())
               End If
             End If
           End If
@@ -419,6 +419,8 @@ Module modFabrics
     Catch ex As Exception
       Dim st As String = Reflection.MethodBase.GetCurrentMethod.Name
       Call GeneralError(st, ex)
+    Finally
+      cn.Close()
     End Try
 
   End Sub
