@@ -95,14 +95,15 @@ Partial Module modGenerateHTML
                                 ' before LoadPatternRecord is called.
                                 udtPattern.Name = dr.Item("Name")
                                 LoadPatternRecord()
+                                iCount = iCount + 1
+                                sBorderImage = sBlueBorderLg
 
                                 sBodyText += "<table>" & vbCrLf
                                 sBodyText += "<tr>" & vbCrLf
                                 sBodyText += "<td colspan=" & Chr(34) & "3" & Chr(34) & ">" & vbCrLf
-                                ' The gold separator is left out only for the first row of the
-                                ' table, judged by i and not by how many records have been
-                                ' printed.
-                                If i > 0 Then
+                                ' The gold separator is left out only for the first printed
+                                ' record, judged by iCount and not by i.
+                                If iCount > 1 Then
                                     ' The text is split so that it joins into the &nbsp; entity. A
                                     ' div holding only that keeps a blank line's height, where an
                                     ' empty div would collapse.
@@ -496,6 +497,7 @@ Partial Module modGenerateHTML
                                                     "center" & Chr(34) & " width=" & Chr(34) & bmp1.Width & Chr(34) & " height=" & _
                                                     Chr(34) & bmp1.Height & Chr(34) & " /></div>" & vbCrLf
                                             sBodyText += "</td>" & vbCrLf
+                                            bmp1.Dispose()
                                         End If
 
                                         ' A missing or empty Image2 leaves the row with only the
@@ -512,6 +514,7 @@ Partial Module modGenerateHTML
                                                     "center" & Chr(34) & " width=" & Chr(34) & bmp2.Width & Chr(34) & " height=" & _
                                                     Chr(34) & bmp2.Height & Chr(34) & " /></div>" & vbCrLf
                                             sBodyText += "</td>" & vbCrLf
+                                            bmp2.Dispose()
                                         End If
 
                                         sBodyText += "</tr>" & vbCrLf
@@ -555,6 +558,7 @@ Partial Module modGenerateHTML
                                                  "center" & Chr(34) & " width=" & Chr(34) & bmp1.Width & Chr(34) & " height=" & _
                                                 Chr(34) & bmp1.Height & Chr(34) & " /></div>" & vbCrLf
                                             sBodyText += "</td>" & vbCrLf
+                                            bmp1.Dispose()
                                         End If
 
                                         sImageName = sImagePath & udtPattern.Image4
@@ -569,6 +573,7 @@ Partial Module modGenerateHTML
                                                  "center" & Chr(34) & " width=" & Chr(34) & bmp2.Width & Chr(34) & " height=" & _
                                                 Chr(34) & bmp2.Height & Chr(34) & " /></div>" & vbCrLf
                                             sBodyText += "</td>" & vbCrLf
+                                            bmp2.Dispose()
                                         End If
 
                                         sBodyText += "</tr>" & vbCrLf
