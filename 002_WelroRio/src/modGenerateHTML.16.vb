@@ -336,6 +336,8 @@ Partial Module modGenerateHTML
                     sBodyText &= "<div class=" & DQ & "textImage" & DQ & ">Back Image</div>" & vbNewLine
                     sBodyText &= "</td>" & vbNewLine
                 End If
+                sBodyText &= "</tr>" & vbNewLine
+                sBodyText &= "<tr>" & vbNewLine
 
                 ' squeeze first image into template
                 sImageName = sImagePath & udtProject.Image1
@@ -346,24 +348,22 @@ Partial Module modGenerateHTML
                     ' get image dimensions
                     Dim original As Bitmap = New Bitmap(sImageName.Replace("\", "/"))
 
-                    ' The row holding the first pair of photos is opened by the first photo's
-                    ' cell.
-                    sBodyText &= "<tr>" & vbNewLine
+                    ' The row holding the first pair of photos is opened after the headings row.
                     sBodyText &= "<td align=" & DQ & "center" & DQ & ">" & vbNewLine
                     ' Width and height come from the bitmap's pixel size, so the photo is laid out
                     ' at native size with no scaling. For example, an 800 by 600 photo gives
                     ' width="800" height="600".
                     sBodyText &= "<div><img src=" & DQ & sImageName & DQ & "class=" & DQ & "center" & DQ & " width=" & DQ & original.Width & DQ & " height=" & DQ & original.Height & DQ & " /></div>" & vbNewLine
+                    original.Dispose()
                     sBodyText &= "</td>" & vbNewLine
 
                 End If
 
                 ' squeeze second image into template
                 sImageName = sImagePath & udtProject.Image2
-                ' Inside this block each photo is placed when its file exists. Its own print flag
-                ' is not checked again, so the pair test above is the only place the Image1 and
-                ' Image2 flags count.
-                If File.Exists(sImageName) Then
+                ' Inside this block each photo is placed when its file exists. The back photo
+                ' also needs its own print flag; the Image1 flag counts only in the pair test above.
+                If udtProjectSettings.Image2 AndAlso File.Exists(sImageName) Then
 
                     ' get image dimensions
                     Dim original As Bitmap = New Bitmap(sImageName.Replace("\", "/"))
@@ -375,6 +375,7 @@ Partial Module modGenerateHTML
                     sBodyText &= "</td>" & vbNewLine
                     sBodyText &= "<td align=" & DQ & "center" & DQ & ">" & vbNewLine
                     sBodyText &= "<div><img src=" & DQ & sImageName & DQ & "class=" & DQ & "center" & DQ & " width=" & DQ & original.Width & DQ & " height=" & DQ & original.Height & DQ & " /></div>" & vbNewLine
+                    original.Dispose()
                     sBodyText &= "</td>" & vbNewLine
 
                 End If
@@ -419,11 +420,11 @@ Partial Module modGenerateHTML
                     ' get image dimensions
                     Dim original As Bitmap = New Bitmap(sImageName.Replace("\", "/"))
 
-                    ' The later pair follows the same layout as the first, with the row opened by
-                    ' the first photo's cell.
+                    ' In the later pair the row is opened by the first photo's cell.
                     sBodyText &= "<tr>" & vbNewLine
                     sBodyText &= "<td align=" & DQ & "center" & DQ & ">" & vbNewLine
                     sBodyText &= "<div><img src=" & DQ & sImageName & DQ & "class=" & DQ & "center" & DQ & " width=" & DQ & original.Width & DQ & " height=" & DQ & original.Height & DQ & " /></div>" & vbNewLine
+                    original.Dispose()
                     sBodyText &= "</td>" & vbNewLine
 
                 End If
@@ -442,6 +443,7 @@ Partial Module modGenerateHTML
                     sBodyText &= "</td>" & vbNewLine
                     sBodyText &= "<td align=" & DQ & "center" & DQ & ">" & vbNewLine
                     sBodyText &= "<div><img src=" & DQ & sImageName & DQ & "class=" & DQ & "center" & DQ & " width=" & DQ & original.Width & DQ & " height=" & DQ & original.Height & DQ & " /></div>" & vbNewLine
+                    original.Dispose()
                     sBodyText &= "</td>" & vbNewLine
 
                 End If
