@@ -231,6 +231,7 @@ Partial Module modGenerateHTML
         Dim dtSources As New DataTable
         Dim drSources As DataRow
         Dim i As Integer = 0
+        Dim iPrinted As Integer = 0
 
         ' The page is rebuilt from scratch, because sBodyText may still hold the last page written
         ' by either method.
@@ -294,15 +295,15 @@ Partial Module modGenerateHTML
 
                     sBodyText += "<tr>" & vbCrLf
                     sBodyText += "<td colspan=""3"">" & vbCrLf
-                    ' i counts rows read, not vendors printed. The spacer and gold border
-                    ' therefore appear before any vendor that is not in the first row of the
-                    ' result, even when it is the first vendor shown.
-                    If i > 0 Then
+                    ' iPrinted counts vendors already printed, so the spacer and gold border
+                    ' appear only between vendors and never above the first vendor shown.
+                    If iPrinted > 0 Then
                         sBodyText += "<div>" & "&nbsp;" & "</div>" & vbCrLf
                         sBodyText += "<div>" & "&nbsp;" & "</div>" & vbCrLf
                         sBodyText += "<div>" & "&nbsp;" & "</div>" & vbCrLf
                         sBodyText += "<div><img src=""" & sGoldBorderLg & """class=""center""alt="""""" /></div>" & vbCrLf
                     End If
+                    iPrinted += 1
                     sBodyText += "<div class=""textHeader"">" & "Vendor Record: " & udtVendor.Name & "</div>" & vbCrLf
                     ' sBorderImage is not assigned in this method. It holds whatever the last
                     ' PrintVendorHTML call set, or Nothing before any call, and Nothing
@@ -481,7 +482,6 @@ Partial Module modGenerateHTML
             i += 1
         Next
 
-        sBodyText += "</table>" & vbCrLf
         sBodyText += "</body>" & vbCrLf
         sBodyText += "</html>" & vbCrLf
 
