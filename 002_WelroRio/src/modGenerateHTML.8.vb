@@ -454,6 +454,7 @@ Partial Module modGenerateHTML
                                                     ' those files stay in place.
                                                     sBodyText += "<div><img src=" & """" & sImageName & """class=" & """center""" & " width=" & """" & myBitmap.Width & """" & " height=" & """" & myBitmap.Height & """" & " /></div>" & vbCrLf
                                                     sBodyText += "</td>" & vbCrLf
+                                                    myBitmap.Dispose()
                                                 End If
 
                                                 sImageName = sImagePath & udtBook.Image2
@@ -466,6 +467,7 @@ Partial Module modGenerateHTML
                                                     sBodyText += "<td align=" & """center""" & ">" & vbCrLf
                                                     sBodyText += "<div><img src=" & """" & sImageName & """class=" & """center""" & " width=" & """" & myBitmap.Width & """" & " height=" & """" & myBitmap.Height & """" & " /></div>" & vbCrLf
                                                     sBodyText += "</td>" & vbCrLf
+                                                    myBitmap.Dispose()
                                                 End If
 
                                                 sBodyText += "</tr>" & vbCrLf
@@ -503,6 +505,7 @@ Partial Module modGenerateHTML
                                                     sBodyText += "<td align=" & """center""" & ">" & vbCrLf
                                                     sBodyText += "<div><img src=" & """" & sImageName & """class=" & """center""" & " width=" & """" & myBitmap.Width & """" & " height=" & """" & myBitmap.Height & """" & " /></div>" & vbCrLf
                                                     sBodyText += "</td>" & vbCrLf
+                                                    myBitmap.Dispose()
                                                 End If
 
                                                 sImageName = sImagePath & udtBook.Image4
@@ -516,6 +519,7 @@ Partial Module modGenerateHTML
                                                     sBodyText += "<td align=" & """center""" & ">" & vbCrLf
                                                     sBodyText += "<div><img src=" & """" & sImageName & """class=" & """center""" & " width=" & """" & myBitmap.Width & """" & " height=" & """" & myBitmap.Height & """" & " /></div>" & vbCrLf
                                                     sBodyText += "</td>" & vbCrLf
+                                                    myBitmap.Dispose()
                                                 End If
 
                                                 sBodyText += "</tr>" & vbCrLf
