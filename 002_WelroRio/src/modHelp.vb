@@ -716,6 +716,7 @@ Module modHelp
             ' example, 1000 x 750 gives iResize of about 1.4286, which displays as 700 x 525. The
             ' src is the full path built in GetHelpItem.
             sBodyText = sBodyText & "<div><img src=""" & sImageName & """class=""center""alt="""" width=""" & CInt(myBitMap.Width / iResize) & """ height=""" & CInt(myBitMap.Height / iResize) & """ /></div>" & vbCrLf
+            myBitMap.Dispose()
 
             sBodyText = sBodyText & "</td>" & vbCrLf
             sBodyText = sBodyText & "</tr>" & vbCrLf
@@ -760,6 +761,7 @@ Module modHelp
             sBodyText = sBodyText & "<td colspan=""3"">" & vbCrLf
 
             sBodyText = sBodyText & "<div><img src=""" & sImageName & """class=""center""alt="""" width=""" & CInt(myBitMap.Width / iResize) & """ height=""" & CInt(myBitMap.Height / iResize) & """ /></div>" & vbCrLf
+            myBitMap.Dispose()
 
             sBodyText = sBodyText & "</td>" & vbCrLf
             sBodyText = sBodyText & "</tr>" & vbCrLf
