@@ -55,20 +55,20 @@ Module modNotions
                     ' Inactive notions are listed only when the view is "Show All".
                     If CBool(dr("Active")) Or udtShow.ShowView = "Show All" Then
 
-                        ' And binds tighter than Or, so a row passes when its Construction matches
+                        ' AndAlso binds tighter than Or, so a row passes when its Construction matches
                         ' the chosen value, or whenever the filter is "All". The Type and
                         ' ColorFamily tests below follow the same rule, and a row must pass all
                         ' three to be shown.
-                        If Not IsDBNull(dr("Construction")) And CStr(dr("Construction")) = udtShow.ShowConstruction _
+                        If Not IsDBNull(dr("Construction")) AndAlso CStr(dr("Construction")) = udtShow.ShowConstruction _
                         Or udtShow.ShowConstruction = "All" Then
 
-                            If Not IsDBNull(dr("Type")) And CStr(dr("Type")) = udtShow.ShowType Or udtShow.ShowType = "All" Then
+                            If Not IsDBNull(dr("Type")) AndAlso CStr(dr("Type")) = udtShow.ShowType Or udtShow.ShowType = "All" Then
 
-                                If Not IsDBNull(dr("ColorFamily")) And CStr(dr("ColorFamily")) = udtShow.ShowColorFamily _
+                                If Not IsDBNull(dr("ColorFamily")) AndAlso CStr(dr("ColorFamily")) = udtShow.ShowColorFamily _
                                 Or udtShow.ShowColorFamily = "All" Then
 
-                                    SetNotionsTree(dr("Name"), CBool(dr("Active")), dr("Construction"),
-                                                dr("Type"), dr("ColorFamily"))
+                                    SetNotionsTree(dr("Name"), CBool(dr("Active")), dr("Construction").ToString(),
+                                                dr("Type").ToString(), dr("ColorFamily").ToString())
 
                                 End If
                             End If
@@ -251,7 +251,7 @@ Module modNotions
             cm.Parameters.AddWithValue("@Name", If(udtNotion.Name, ""))
             cm.ExecuteNonQuery()
 
-        Catch ex As SqlClient.SqlException
+        Catch ex As SqlCeException
             Call GeneralError(Reflection.MethodBase.GetCurrentMethod().Name, ex)
 
         Finally
@@ -335,7 +335,7 @@ Module modNotions
             cm.Parameters.AddWithValue("@Name", If(udtNotion.Name, ""))
             cm.ExecuteNonQuery()
 
-        Catch ex As SqlClient.SqlException
+        Catch ex As SqlCeException
             Call GeneralError(Reflection.MethodBase.GetCurrentMethod().Name, ex)
 
         Finally
@@ -509,6 +509,9 @@ Module modNotions
 
         Catch ex As Exception
             Call GeneralError(Reflection.MethodBase.GetCurrentMethod().Name, ex)
+
+        Finally
+            cn.Close()
 
         End Try
 
@@ -737,7 +740,7 @@ Module modNotions
             cm.Parameters.AddWithValue("@Name", If(udtNotion.Type, ""))
             cm.ExecuteNonQuery()
 
-        Catch ex As SqlClient.SqlException
+        Catch ex As SqlCeException
             Call GeneralError(Reflection.MethodBase.GetCurrentMethod().Name, ex)
 
         Finally
@@ -1048,7 +1051,7 @@ Module modNotions
             cm.Parameters.AddWithValue("@Name", If(udtNotion.ColorFamily, ""))
             cm.ExecuteNonQuery()
 
-        Catch ex As SqlClient.SqlException
+        Catch ex As SqlCeException
             Call GeneralError(Reflection.MethodBase.GetCurrentMethod().Name, ex)
 
         Finally
