@@ -43,16 +43,16 @@ Module modPatterns
                         ' Active must be non-null for a row to be considered at all. Inactive rows
                         ' show only when the view is "Show All".
                         If CBool(dtRow.Item("Active")) Or udtShow.ShowView = "Show All" Then
-                            ' And binds tighter than Or, so this reads (not null And matches the
-                            ' chosen company) Or filter is "All". The same grouping applies to
+                            ' AndAlso binds tighter than Or, so this reads (not null AndAlso matches
+                            ' the chosen company) Or filter is "All". The same grouping applies to
                             ' category and body type below.
-                            If Not IsDBNull(dtRow.Item("Company")) And CStr(dtRow.Item("Company")) = udtShow.ShowCompany Or udtShow.ShowCompany = "All" Then
-                                If Not IsDBNull(dtRow.Item("Category")) And CStr(dtRow.Item("Category")) = udtShow.ShowCategory Or udtShow.ShowCategory = "All" Then
-                                    If Not IsDBNull(dtRow.Item("BodyType")) And CStr(dtRow.Item("BodyType")) = udtShow.ShowBodyType Or udtShow.ShowBodyType = "All" Then
-                                        ' The null checks above do not guard these values. A row
-                                        ' that passes only because its filter is "All" still hands
-                                        ' its column values to SetPatternsTree.
-                                        SetPatternsTree(dtRow.Item("Name"), dtRow.Item("Active"), dtRow.Item("Company"), dtRow.Item("Category"), dtRow.Item("BodyType"))
+                            If Not IsDBNull(dtRow.Item("Company")) AndAlso CStr(dtRow.Item("Company")) = udtShow.ShowCompany Or udtShow.ShowCompany = "All" Then
+                                If Not IsDBNull(dtRow.Item("Category")) AndAlso CStr(dtRow.Item("Category")) = udtShow.ShowCategory Or udtShow.ShowCategory = "All" Then
+                                    If Not IsDBNull(dtRow.Item("BodyType")) AndAlso CStr(dtRow.Item("BodyType")) = udtShow.ShowBodyType Or udtShow.ShowBodyType = "All" Then
+                                        ' A row that passes only because its filter is "All" can
+                                        ' still hold nulls; ToString hands them to SetPatternsTree
+                                        ' as empty text.
+                                        SetPatternsTree(dtRow.Item("Name"), dtRow.Item("Active"), dtRow.Item("Company").ToString(), dtRow.Item("Category").ToString(), dtRow.Item("BodyType").ToString())
                                     End If
                                 End If
                             End If
@@ -206,7 +206,7 @@ Module modPatterns
             Command.CommandText = SQLString
             Command.Parameters.AddWithValue("@Name", If(udtPattern.Name, ""))
             Command.ExecuteNonQuery()
-        Catch ex As SqlClient.SqlException
+        Catch ex As SqlCeException
             Dim MethodName As String = MethodBase.GetCurrentMethod.Name
             GeneralError(MethodName, ex)
         Finally
@@ -294,7 +294,7 @@ Module modPatterns
                 .AddWithValue("@Name", If(udtPattern.Name, ""))
             End With
             Command.ExecuteNonQuery()
-        Catch ex As SqlClient.SqlException
+        Catch ex As SqlCeException
             Dim MethodName As String = MethodBase.GetCurrentMethod.Name
             GeneralError(MethodName, ex)
         Finally
@@ -436,6 +436,8 @@ Module modPatterns
         Catch e As Exception
             Dim MethodName As String = MethodBase.GetCurrentMethod.Name
             GeneralError(MethodName, e)
+        Finally
+            DataConnect.Close()
         End Try
 
     End Sub
@@ -713,7 +715,7 @@ Module modPatterns
             Command.Parameters.AddWithValue("@Name", If(udtPattern.Company, ""))
             Command.ExecuteNonQuery()
 
-        Catch ex As SqlClient.SqlException
+        Catch ex As SqlCeException
             Dim MethodName As String = MethodBase.GetCurrentMethod.Name
             GeneralError(MethodName, ex)
         Finally
@@ -803,7 +805,7 @@ Module modPatterns
             Command.Parameters.AddWithValue("@Category", If(udtPattern.Category, ""))
             Command.ExecuteNonQuery()
 
-        Catch ex As SqlClient.SqlException
+        Catch ex As SqlCeException
             Dim MethodName As String = MethodBase.GetCurrentMethod.Name
             GeneralError(MethodName, ex)
         Finally
@@ -892,7 +894,7 @@ Module modPatterns
             Command.Parameters.AddWithValue("@Name", If(udtPattern.BodyType, ""))
             Command.ExecuteNonQuery()
 
-        Catch ex As SqlClient.SqlException
+        Catch ex As SqlCeException
             Dim MethodName As String = MethodBase.GetCurrentMethod.Name
             GeneralError(MethodName, ex)
         Finally
