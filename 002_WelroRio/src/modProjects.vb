@@ -40,11 +40,11 @@ Module modProjects
 				If Not DBNull.Value.Equals(dRow("Active")) Then
 					' Inactive projects appear only when the view is "Show All".
 					If CBool(dRow("Active")) = True Or udtShow.ShowView = "Show All" Then
-						' And binds tighter than Or here, so a row passes when its Type equals the
+						' AndAlso binds tighter than Or here, so a row passes when its Type equals the
 						' chosen type, or whenever the chosen type is "All".
-						If Not DBNull.Value.Equals(dRow("Type")) And CStr(dRow("Type")) = udtShow.ShowType _
+						If Not DBNull.Value.Equals(dRow("Type")) AndAlso CStr(dRow("Type")) = udtShow.ShowType _
 						Or udtShow.ShowType = "All" Then
-							SetProjectsTree(CStr(dRow("Name")), CBool(dRow("Active")), CStr(dRow("Type")))
+							SetProjectsTree(CStr(dRow("Name")), CBool(dRow("Active")), dRow("Type").ToString)
 						End If
 					End If
 				End If
@@ -206,7 +206,7 @@ Module modProjects
 			cm.Parameters.AddWithValue("@Name", udtProject.Name & "")
 			cm.ExecuteNonQuery()
 
-		Catch sql As SqlClient.SqlException
+		Catch sql As SqlServerCe.SqlCeException
 
 			Call GeneralError(System.Reflection.MethodInfo.GetCurrentMethod.Name, sql)
 
@@ -282,7 +282,7 @@ Module modProjects
 			cm.Parameters.AddWithValue("@Name", udtProject.Name & "")
 			cm.ExecuteNonQuery()
 
-		Catch sql As SqlClient.SqlException
+		Catch sql As SqlServerCe.SqlCeException
 
 			Call GeneralError(System.Reflection.MethodInfo.GetCurrentMethod.Name, sql)
 
@@ -719,7 +719,7 @@ Module modProjects
 			cm.Parameters.AddWithValue("@Name", udtProject.Type & "")
 			cm.ExecuteNonQuery()
 
-		Catch sql As SqlClient.SqlException
+		Catch sql As SqlServerCe.SqlCeException
 
 			Call GeneralError(System.Reflection.MethodInfo.GetCurrentMethod.Name, sql)
 
