@@ -15,8 +15,6 @@ Module modVersion
     Friend Function CheckForUpdate() As Boolean
 
         Dim sFileLocation As String = GetUpdateLink()
-        Dim iThisVersion As Integer = 0
-        Dim iNewVersion As Integer = 0
         Dim sLocalFileName As String = gsSystemPath & "/version.txt"
 
         CheckForUpdate = False
@@ -26,44 +24,47 @@ Module modVersion
             Dim WebReq As HttpWebRequest = CType(HttpWebRequest.Create(sFileLocation.ToString), HttpWebRequest)
             Dim WebResponse As HttpWebResponse = CType(WebReq.GetResponse(), HttpWebResponse)
 
-            Dim FileStream As Stream = WebResponse.GetResponseStream()
+            Using FileStream As Stream = WebResponse.GetResponseStream()
 
-            ' An upper bound of 100000 gives 100001 bytes. Reading stops at the end of the stream
-            ' or when the buffer is full, and anything past that is dropped.
-            Dim sizeOfFile As Byte() = New [Byte](100000) {}
-            Dim sizeRead As Integer = sizeOfFile.Length
-            Dim byteArraySize As Integer = 0
+                ' An upper bound of 100000 gives 100001 bytes. Reading stops at the end of the stream
+                ' or when the buffer is full, and anything past that is dropped.
+                Dim sizeOfFile As Byte() = New [Byte](100000) {}
+                Dim sizeRead As Integer = sizeOfFile.Length
+                Dim byteArraySize As Integer = 0
 
-            While sizeRead > 0
-                Dim nRead As Integer = FileStream.Read(sizeOfFile, byteArraySize, sizeRead)
-                If nRead = 0 Then
-                    Exit While
+                While sizeRead > 0
+                    Dim nRead As Integer = FileStream.Read(sizeOfFile, byteArraySize, sizeRead)
+                    If nRead = 0 Then
+                        Exit While
+                    End If
+                    byteArraySize += nRead
+                    sizeRead -= nRead
+                End While
+
+                ' Create truncates any earlier version.txt, so none of its old bytes remain after
+                ' the new ones.
+                Using sDownloadedFile As New FileStream(sLocalFileName, FileMode.Create, FileAccess.Write)
+
+                    sDownloadedFile.Write(sizeOfFile, 0, byteArraySize)
+
+                    FileStream.Close()
+                    sDownloadedFile.Close()
+                End Using
+            End Using
+
+            Using sRead As New StreamReader(sLocalFileName)
+                Dim sVersion As String = sRead.ReadToEnd.Trim()
+                sRead.Close()
+
+                Dim vNewVersion As New Version(sVersion)
+                Dim vThisVersion As New Version(Application.ProductVersion)
+
+                If vNewVersion > vThisVersion Then
+                    CheckForUpdate = True
+                Else
+                    CheckForUpdate = False
                 End If
-                byteArraySize += nRead
-                sizeRead -= nRead
-            End While
-
-            ' OpenOrCreate does not truncate, so if an earlier version.txt was longer, its
-            ' trailing bytes remain after the new ones.
-            Dim sDownloadedFile As New FileStream(sLocalFileName, FileMode.OpenOrCreate, FileAccess.Write)
-
-            sDownloadedFile.Write(sizeOfFile, 0, byteArraySize)
-
-            FileStream.Close()
-            sDownloadedFile.Close()
-
-            Dim sRead As New StreamReader(sLocalFileName)
-            Dim sVersion As String = sRead.ReadToEnd.Replace(".", "").Substring(0, 4)
-            sRead.Close()
-
-            iNewVersion = CType(sVersion, Integer)
-            iThisVersion = CType(Application.ProductVersion.Replace(".", ""), Integer)
-
-            If iNewVersion > iThisVersion Then
-                CheckForUpdate = True
-            Else
-                CheckForUpdate = False
-            End If
+            End Using
         Catch ex As Exception
             sMsg = "The remote name could not be resolved"
             ' A name-resolution failure is recognised by its message text and shown to the user.
