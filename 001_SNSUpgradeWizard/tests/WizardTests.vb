@@ -37,14 +37,7 @@ Public Class WizardTests
     <Fact>
     Public Sub UpgradeCopiesTheOldInstallAndUpgradesItsDatabase()
         Dim old = MakeOldInstall("upgrade")
-        Dim said = OnUiThread(Sub()
-                                  gsSNSPath = old
-                                  Dim frm = SNSUpgradeWizard.My.MyProject.Forms.frmUpgrade
-                                  frm.Show()
-                                  frm.btnUpgrade.PerformClick()
-                                  Assert.True(frm.Enabled)
-                                  frm.Close()
-                              End Sub)
+        Dim said = RunUpgrade(old)
         Assert.Equal(2, said.Count)
         Assert.Contains("has been completed", said(1))
         Assert.False(File.Exists(Path.Combine(gsSystemPath, "error.txt")))
@@ -62,6 +55,41 @@ Public Class WizardTests
         Dim settings = Query("SELECT * FROM Settings WHERE ID = 0").Rows(0)
         Assert.True(CBool(settings("Upgraded")))
         Assert.Equal(1200, CInt(settings("formMainWidth")))
+    End Sub
+
+    <Fact>
+    Public Sub UpgradingAnUpgradedDatabaseKeepsItsColourFamiliesWithoutErrors()
+        Dim old = MakeOldInstall("again")
+        RunUpgrade(old)
+        File.Copy(Path.Combine(gsSystemPath, "Databases", "SNS.sdf"), Path.Combine(old, "Databases", "SNS.sdf"), True)
+        Dim cnn As New SqlServerCe.SqlCeConnection("Data Source=" & old & "\Databases\SNS.sdf;")
+        cnn.Open()
+        Dim cmd As New SqlServerCe.SqlCeCommand("UPDATE Fabrics SET ColorFamily = 'Blue' WHERE Name = 'Blue Lawn'", cnn)
+        cmd.ExecuteNonQuery()
+        cnn.Close()
+        Dim said = RunUpgrade(old)
+        Assert.Equal(2, said.Count)
+        Assert.Equal("Blue", Query("SELECT ColorFamily FROM Fabrics WHERE Name = 'Blue Lawn'").Rows(0)(0))
+        Assert.Equal(10, Query("SELECT * FROM ColorFamilies").Rows.Count)
+        ' The ColorFamilies table is there already, and the wizard logs that its CREATE failed.
+        File.Delete(Path.Combine(gsSystemPath, "error.txt"))
+    End Sub
+
+    <Fact>
+    Public Sub AFailedCopyIsNotReportedAsACompletedUpgrade()
+        Dim old = MakeOldInstall("copyfails")
+        ' A file where the Fabrics folder goes makes that folder's copy fail.
+        Dim blocker = Path.Combine(gsSystemPath, "Fabrics")
+        If Directory.Exists(blocker) Then Directory.Delete(blocker, True)
+        File.WriteAllText(blocker, "")
+        Try
+            Dim said = RunUpgrade(old)
+            Assert.Equal(2, said.Count)
+            Assert.DoesNotContain(said, Function(s) s.Contains("has been completed"))
+        Finally
+            File.Delete(blocker)
+            File.Delete(Path.Combine(gsSystemPath, "error.txt"))
+        End Try
     End Sub
 
     <Fact>
@@ -106,6 +134,18 @@ Public Class WizardTests
             b.TreeView.SelectedNode = node
         Next
         Return node
+    End Function
+
+    ' Upgrades from the old install with the wizard's Upgrade button; returns the dialogs' texts.
+    Private Shared Function RunUpgrade(old As String) As List(Of String)
+        Return OnUiThread(Sub()
+                              gsSNSPath = old
+                              Dim frm = SNSUpgradeWizard.My.MyProject.Forms.frmUpgrade
+                              frm.Show()
+                              frm.btnUpgrade.PerformClick()
+                              Assert.True(frm.Enabled)
+                              frm.Close()
+                          End Sub)
     End Function
 
     ' Runs the work on a UI thread of its own, with a timer that answers each wizard dialog with Yes, or OK
