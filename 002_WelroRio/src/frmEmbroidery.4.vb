@@ -551,13 +551,6 @@ Partial Public Class frmEmbroidery
             Exit Sub
         Else
             udtEmbroidery.Name = txtName.Text
-            Select Case iNum
-                Case 1
-                    'enable zoom 
-                    btnPicZoom1.Enabled = True
-                Case 2
-                    btnPicZoom2.Enabled = True
-            End Select
             With CD1
                 .DefaultExt = ".png"
                 ' All Files is listed first, so any file can be picked; the extension check below
@@ -570,6 +563,13 @@ Partial Public Class frmEmbroidery
                     sImageExt = GetFileExtension(sImageFile)
                     If IsFileExtensionValid(sImageFile) Then
                         OpenImage(sImageFile, sImageExt, iNum)  'opens the image in the pic box
+                        Select Case iNum
+                            Case 1
+                                'enable zoom 
+                                btnPicZoom1.Enabled = True
+                            Case 2
+                                btnPicZoom2.Enabled = True
+                        End Select
                     Else
                         sMsg = "Selected file is not a valid image file.  Please select a jpg, bmp, gif, or png file."
                         iResponse = CustomBox(sMsg, 1)

@@ -553,14 +553,6 @@ Partial Public Class frmEquipment
             udtEquipment.Name = txtName.Text
         End If
 
-        'Enable gallery buttons
-        Select Case iPictureNum
-            Case 1
-                btnPicZoom1.Enabled = True
-            Case 2
-                btnPicZoom2.Enabled = True
-        End Select
-
         'Add filter
         CD1.DefaultExt = ".png"
         ' All Files is listed first and selected by default, so IsFileExtensionValid below is what
@@ -583,6 +575,14 @@ Partial Public Class frmEquipment
 
                 'Resize and save 
                 OpenImage(sFilePath, sFileExt, iPictureNum)
+
+                'Enable gallery buttons
+                Select Case iPictureNum
+                    Case 1
+                        btnPicZoom1.Enabled = True
+                    Case 2
+                        btnPicZoom2.Enabled = True
+                End Select
 
             Else
                 sMsg = "Selected file is not a valid image file.  Please select a jpg, bmp, gif, or png file."

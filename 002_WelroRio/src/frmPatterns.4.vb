@@ -98,18 +98,6 @@ Partial Public Class frmPatterns
             udtPattern.Name = txtName.Text
         End If
 
-        Select Case picnum
-            Case 1
-                ' The zoom button is enabled before the dialog opens, whether or not an image is
-                ' then loaded.
-                btnPicZoom1.Enabled = True
-            Case 2
-                btnPicZoom2.Enabled = True
-            Case 3
-                btnPicZoom3.Enabled = True
-            Case 4
-                btnPicZoom4.Enabled = True
-        End Select
         '' Configure open file dialog box
         CD1.DefaultExt = ".png"
         ' All Files is listed first, so any file can be picked. The extension is checked only
@@ -125,6 +113,17 @@ Partial Public Class frmPatterns
             sExt = GetFileExtension(sSourceFile)
             If (IsFileExtensionValid(sSourceFile)) Then
                 OpenImage(sSourceFile, sExt, picnum)
+                Select Case picnum
+                    Case 1
+                        ' The zoom button is enabled only once an image is loaded.
+                        btnPicZoom1.Enabled = True
+                    Case 2
+                        btnPicZoom2.Enabled = True
+                    Case 3
+                        btnPicZoom3.Enabled = True
+                    Case 4
+                        btnPicZoom4.Enabled = True
+                End Select
             Else
                 sMsg = "Selected file is not a valid image file.  Please select a jpg, bmp, gif, or png file."
                 iResponse = CustomBox(sMsg, 1)

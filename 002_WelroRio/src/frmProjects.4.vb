@@ -433,16 +433,6 @@ Partial Public Class frmProjects
         Else
             ' The typed name is copied into udtProject.Name before the image is opened.
             udtProject.Name = txtName.Text
-            Select Case iPicNumber
-                Case 1
-                    btnPicZoom1.Enabled = True
-                Case 2
-                    btnPicZoom2.Enabled = True
-                Case 3
-                    btnPicZoom3.Enabled = True
-                Case 4
-                    btnPicZoom4.Enabled = True
-            End Select
             CD1.DefaultExt = ".png"
             CD1.Filter = "All Files (*.*)|*.*|PNG (*.png)|*.png|JPG (*.jpg)|*.jpg|JPEG (*.JPEG)|*.JPEG|Bitmap (*.bmp)|*.bmp"
             CD1.AddExtension = True
@@ -453,6 +443,16 @@ Partial Public Class frmProjects
                 sImageType = GetFileExtension(sFileName)
                 If IsFileExtensionValid(sFileName) Then
                     OpenImage(sFileName, sImageType, iPicNumber)
+                    Select Case iPicNumber
+                        Case 1
+                            btnPicZoom1.Enabled = True
+                        Case 2
+                            btnPicZoom2.Enabled = True
+                        Case 3
+                            btnPicZoom3.Enabled = True
+                        Case 4
+                            btnPicZoom4.Enabled = True
+                    End Select
                 Else
                     sMsg = "Selected file is not a valid image file.  Please select a jpg, bmp, gif, or png file."
                     iResponse = CustomBox(sMsg, 1)

@@ -166,6 +166,16 @@ Public Class EquipmentTests
     End Sub
 
     <Fact>
+    Public Sub CancelledPhotoDialogLeavesZoomDisabled()
+        f.txtName.Text = "Loom"
+        f.btnPicClear1.PerformClick()
+        Using New WhenShown(Function(o) o.GetType().Name = "DialogForm", Sub(o) Descendants(o).OfType(Of Button).First(Function(b) b.Text = "Cancel").PerformClick())
+            f.btnPicOpen1.PerformClick()
+        End Using
+        Assert.False(f.btnPicZoom1.Enabled)
+    End Sub
+
+    <Fact>
     Public Sub TypesAreAddedAndDeletedWithConfirmation()
         f.cboType.Text = "Weaving"
         f.btnAddType.PerformClick()
