@@ -530,7 +530,7 @@ Partial Public Class frmEmbroidery
         GetHTMLPath("Embroidery", sHTMLName)
         PrintBlankEmbroideryRecordHTML(sHTMLName)
         GetHTMLPath("Embroidery", gsReportDocLoad)
-        gsReportDocSave = sReportPath & "Active Embroidery"
+        gsReportDocSave = sReportPath & "Blank Embroidery"
         'opens report form
         frmReport.MdiParent = frmMain
         frmReport.Show()

@@ -30,7 +30,7 @@ Partial Public Class frmFabrics
 
         'Save the document for Printing from the report form using DevExpress
         GetHTMLPath("Fabric", gsReportDocLoad)
-        gsReportDocSave = sReportPath & udtFabric.Name
+        gsReportDocSave = sReportPath & "Blank Fabric"
         ' The report globals above are set before the report form is shown as a child of the main
         ' window.
         frmReport.MdiParent = frmMain

@@ -652,7 +652,7 @@ Partial Public Class frmNotions
 
         Call PrintBlankNotionRecordHTML(sHTMLName)
         Call GetHTMLPath("Notion", gsReportDocLoad)
-        gsReportDocSave = sReportPath & "Active Notions"
+        gsReportDocSave = sReportPath & "Blank Notions"
 
         frmReport.MdiParent = frmMain
         frmReport.Show()

@@ -385,8 +385,8 @@ Partial Public Class frmProjects
         Call PrintBlankProjectRecordHTML(sHTMLName)
 
         Call GetHTMLPath("Project", gsReportDocLoad)
-        ' The blank form uses the same save name as the all-active report.
-        gsReportDocSave = sReportPath & "Active Project"
+        ' The blank form has its own save name, apart from the all-active report.
+        gsReportDocSave = sReportPath & "Blank Project"
         frmReport.MdiParent = frmMain
         frmReport.Show()
     End Sub

@@ -136,8 +136,8 @@ Partial Public Class frmPublications
         Call GetHTMLPath("Book", sHTMLName)
         Call PrintBlankBookRecordHTML(sHTMLName)
         Call GetHTMLPath("Book", gsReportDocLoad)
-        ' The blank report uses the same "Active Publication" save name as the full report.
-        gsReportDocSave = sReportPath & "Active Publication"
+        ' The blank report has its own save name, apart from the full report.
+        gsReportDocSave = sReportPath & "Blank Publication"
 
         frmReport.MdiParent = frmMain
         frmReport.Show()

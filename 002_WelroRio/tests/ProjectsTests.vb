@@ -163,6 +163,20 @@ Public Class ProjectsTests
     End Sub
 
     <Fact>
+    Public Sub BlankFormSavedFromTheReportLeavesTheActiveReportFile()
+        SaveRecord("Baby")
+        For Each oPrint In {f.btnPrintAll, f.btnBlankReport}
+            oPrint.PerformClick()
+            Pump()
+            Using New DialogAnswerer("btn1")
+                Forms.frmReport.btnSaveRTF.PerformClick()
+            End Using
+            Forms.frmReport.btnDone.PerformClick()
+        Next
+        Assert.Contains("Indigo", File.ReadAllText(sDir & "/Projects/Active Project.rtf"))
+    End Sub
+
+    <Fact>
     Public Sub PreviewTabWritesThePage()
         SaveRecord("Baby")
         f.tabMain.SelectedTabPage = f.tabSummary
