@@ -3,8 +3,10 @@ Option Explicit On
 
 Public Class frmEmbroideryViews
     Dim bIsLoading As Boolean = False
+    Dim udtShowAtOpen As NewShowSetting
 
     Private Sub frmEmbroideryViews_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
+        udtShowAtOpen = udtShow
         Try
             ' bIsLoading stays True until Finally, so setting each combo's Text below does not
             ' write back through the SelectedIndexChanged handlers, and Finally clears it even if
@@ -43,6 +45,7 @@ Public Class frmEmbroideryViews
     End Sub
 
     Private Sub btnCancel_Click(sender As Object, e As EventArgs) Handles btnCancel.Click
+        udtShow = udtShowAtOpen
         Dispose()
     End Sub
 

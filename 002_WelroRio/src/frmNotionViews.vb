@@ -7,9 +7,11 @@ Public Class frmNotionViews
     ''' part-loaded text into udtShow.
     ''' </summary>
     Dim bIsLoading As Boolean = False
+    Dim udtShowAtOpen As NewShowSetting
 
     Private Sub frmNotionViews_Load(eventSender As Object, eventArgs As EventArgs) Handles MyBase.Load
 
+        udtShowAtOpen = udtShow
         Try
 
             bIsLoading = True
@@ -30,8 +32,8 @@ Public Class frmNotionViews
             Call LoadNotionsTypesCombo()
             Call LoadNotionsColorFamilyCombo()
 
-            ' An empty saved choice is written back as "All", so the default stays in udtShow even
-            ' if nothing is picked.
+            ' An empty saved choice is written back as "All", so Select keeps the default even if
+            ' nothing is picked.
             If udtShow.ShowConstruction = "" Then
                 udtShow.ShowConstruction = "All"
             End If
@@ -58,8 +60,8 @@ Public Class frmNotionViews
 
     Private Sub cboShowConstruction_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cboShowNConstruction.SelectedIndexChanged
 
-        ' Each change goes into udtShow at once; Select and Cancel only close the form, so Cancel
-        ' keeps changes already picked.
+        ' Each change goes into udtShow at once; Select only closes the form, and Cancel puts back
+        ' the filters it opened with.
         If bIsLoading = True Then Exit Sub
 
         udtShow.ShowConstruction = cboShowNConstruction.Text
@@ -83,6 +85,7 @@ Public Class frmNotionViews
     End Sub
 
     Private Sub btnCancel_Click(sender As Object, e As EventArgs) Handles btnCancel.Click
+        udtShow = udtShowAtOpen
         Me.Dispose()
     End Sub
 

@@ -1,7 +1,9 @@
 Public Class frmPatternViews
     Private bIsLoading As Boolean = False
+    Private udtShowAtOpen As NewShowSetting
 
     Private Sub frmPatternViews_Load(eventSender As Object, eventArgs As EventArgs) Handles MyBase.Load
+        udtShowAtOpen = udtShow
         Try
             ' Set before the combos are filled so their change handlers skip writing into udtShow.
             bIsLoading = True
@@ -60,10 +62,11 @@ Public Class frmPatternViews
     End Sub
 
     ''' <summary>
-    ''' Picks are stored in udtShow as soon as they change, so closing here neither commits nor
-    ''' undoes anything.
+    ''' Picks are stored in udtShow as soon as they change, so Cancel puts back the filters the
+    ''' form opened with.
     ''' </summary>
     Private Sub btnCancel_Click(sender As Object, e As EventArgs) Handles btnCancel.Click
+        udtShow = udtShowAtOpen
         Me.Dispose()
 
     End Sub

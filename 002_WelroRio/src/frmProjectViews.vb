@@ -1,9 +1,11 @@
 Public Class frmProjectViews
 
     Private bIsLoading As Boolean = False
+    Private udtShowAtOpen As NewShowSetting
 
     Private Sub frmProjectViews_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
 
+        udtShowAtOpen = udtShow
         Try
 
             bIsLoading = True
@@ -52,6 +54,7 @@ Public Class frmProjectViews
 
     Private Sub btnCancel_Click(sender As Object, e As EventArgs) Handles btnCancel.Click
 
+        udtShow = udtShowAtOpen
         Dispose()
 
     End Sub

@@ -7,7 +7,9 @@ Public Class frmPublicationViews
     ''' write those programmatic values back into udtShow.
     ''' </summary>
     Private bIsLoading As Boolean = False
+    Private udtShowAtOpen As NewShowSetting
     Private Sub frmPublicationViews_Load(eventSender As Object, eventArgs As EventArgs) Handles MyBase.Load
+        udtShowAtOpen = udtShow
         Try
 
             bIsLoading = True
@@ -52,8 +54,8 @@ Public Class frmPublicationViews
     End Sub
 
     ''' <summary>
-    ''' Each choice goes straight into udtShow, so it is already kept whichever button closes the
-    ''' dialog.
+    ''' Each choice goes straight into udtShow; Cancel puts back the filters the dialog opened
+    ''' with.
     ''' </summary>
     Private Sub cboShowAuthors_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cboShowAuthors.SelectedIndexChanged
         If bIsLoading Then Return
@@ -81,6 +83,7 @@ Public Class frmPublicationViews
     End Sub
 
     Private Sub btnCancel_Click(sender As Object, e As EventArgs) Handles btnCancel.Click
+        udtShow = udtShowAtOpen
         Me.Dispose()
     End Sub
 

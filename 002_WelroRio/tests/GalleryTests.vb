@@ -120,6 +120,29 @@ Public Class GalleryTests
     End Sub
 
     <Fact>
+    Public Sub ViewsCancelKeepsTheFilterThePageHad()
+        Dim f = OpenGallery()
+        LoadProjectArrays()
+        For Each sType In {"Quilt", "Garment"}
+            udtProject.Type = sType
+            SaveProjectTypeRecord()
+        Next
+        AddProject("Quilt A", "Quilt", True, "qa1.png", "", "")
+        AddProject("Garment", "Garment", True, "ga1.png", "", "")
+        f.btnStash.EditValue = "Projects"
+        Using New FormAction(Of frmProjectViews)(Sub(oViews)
+                                                      oViews.cboShowType.SelectedIndex = oViews.cboShowType.Properties.Items.IndexOf("Quilt")
+                                                      oViews.btnCancel.PerformClick()
+                                                  End Sub)
+            f.btnViews.PerformClick()
+        End Using
+        Assert.Equal("All", udtShow.ShowType)
+        Assert.Equal({"qa1.png", "ga1.png"}, Pictures())
+        f.Dispose()
+        Forms.frmMain.Dispose()
+    End Sub
+
+    <Fact>
     Public Sub FullSizeShowsTheOriginalOfTheClickedPicture()
         NewProgramFolder()
         LoadSettings()
