@@ -4,7 +4,9 @@ Public Class frmEmbroiderySettings
     ''' values back into udtEmbroiderySettings.
     ''' </summary>
     Dim bisLoading As Boolean = False
+    Dim udtSettingsAtOpen As NewEmbroiderySettings
     Private Sub frmEmbroiderySettings_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
+        udtSettingsAtOpen = udtEmbroiderySettings
         ' Set before any Checked assignment and cleared only after the last one; any box filled
         ' outside this window writes straight back.
         bisLoading = True
@@ -30,11 +32,12 @@ Public Class frmEmbroiderySettings
         bisLoading = False
     End Sub
     Private Sub btnCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCancel.Click
+        udtEmbroiderySettings = udtSettingsAtOpen
         Me.Dispose()
     End Sub
     ''' <summary>
-    ''' Each tick is already copied into udtEmbroiderySettings by its handler, so Cancel leaves
-    ''' those changes in memory; only Save also calls UpdateEmbroiderySettings.
+    ''' Each tick is already copied into udtEmbroiderySettings by its handler, so Cancel puts back
+    ''' the values the form opened with; only Save also calls UpdateEmbroiderySettings.
     ''' </summary>
     Private Sub btnSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSave.Click
         ' Runs before Dispose, while the form still exists.

@@ -7,9 +7,11 @@ Imports DevExpress.XtraEditors
 Public Class frmEquipmentSettings
 
     Private bisLoading As Boolean = False
+    Private udtSettingsAtOpen As NewEquipInfoSettings
 
     Private Sub frmEquipmentSettings_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
 
+        udtSettingsAtOpen = udtEquipmentSettings
         ' Setting Checked below raises CheckedChanged. This flag stops those handlers from writing
         ' back during load, which would otherwise copy Image1 into Image2.
         bisLoading = True
@@ -49,10 +51,11 @@ Public Class frmEquipmentSettings
 
     ''' <summary>
     ''' Each CheckedChanged handler has already written its toggle into udtEquipmentSettings, so
-    ''' Cancel closes the form without restoring the earlier values.
+    ''' Cancel puts back the values the form opened with.
     ''' </summary>
     Private Sub btnCancel_Click(sender As Object, e As EventArgs) Handles btnCancel.Click
 
+        udtEquipmentSettings = udtSettingsAtOpen
         ' Dispose closes the dialog and frees its controls, so showing it again needs a new
         ' instance.
         Me.Dispose()

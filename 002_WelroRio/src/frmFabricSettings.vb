@@ -5,7 +5,9 @@ Imports DevExpress.XtraEditors
 ''' </summary>
 Public Class frmFabricSettings
     Dim bisLoading As Boolean = False
+    Dim udtSettingsAtOpen As NewMaterialSettings
     Private Sub frmFabricSettings_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
+        udtSettingsAtOpen = udtFabricSettings
         ' Setting Checked below raises CheckedChanged. This flag keeps the handlers from writing
         ' back during load, which would otherwise copy Image1 into Image2.
         bisLoading = True
@@ -44,10 +46,11 @@ Public Class frmFabricSettings
     End Sub
 
     ''' <summary>
-    ''' Ticks have already been written to udtFabricSettings, so Cancel leaves them there; it only
-    ''' skips UpdateFabricPrintSettings.
+    ''' Ticks have already been written to udtFabricSettings, so Cancel puts back the values the
+    ''' form opened with and skips UpdateFabricPrintSettings.
     ''' </summary>
     Private Sub btnCancel_Click(sender As System.Object, e As System.EventArgs) Handles btnCancel.Click
+        udtFabricSettings = udtSettingsAtOpen
         Me.Dispose()
     End Sub
 

@@ -11,9 +11,11 @@ Public Class frmNotionSettings
 	''' writing back.
 	''' </summary>
 	Private bisLoading As Boolean = False
+	Private udtSettingsAtOpen As NewNotionSettings
 
 	Private Sub frmNotionSettings_Load(sender As Object, e As EventArgs) Handles MyBase.Load
 
+		udtSettingsAtOpen = udtNotionSettings
 		' Set before the first Checked assignment and cleared after the last. Without it, loading
 		' would fire every handler, and chkSet22 would overwrite Image2 with Image1.
 		bisLoading = True
@@ -47,6 +49,7 @@ Public Class frmNotionSettings
 	End Sub
 
 	Private Sub btnCancel_Click(sender As Object, e As EventArgs) Handles btnCancel.Click
+		udtNotionSettings = udtSettingsAtOpen
 		Me.Dispose()
 	End Sub
 

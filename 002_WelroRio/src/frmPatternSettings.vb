@@ -5,8 +5,10 @@ Public Class frmPatternSettings
     ''' handlers skip writing them back during that copy.
     ''' </summary>
     Dim bisLoading As Boolean = False
+    Dim udtSettingsAtOpen As NewPatternInfoSettings
 
     Private Sub frmPatternSettings_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+        udtSettingsAtOpen = udtPatternSettings
         ' Set before any Checked assignment below, because each assignment raises CheckedChanged.
         bisLoading = True
 
@@ -58,10 +60,11 @@ Public Class frmPatternSettings
     End Sub
 
     ''' <summary>
-    ''' Ticks already made stay in udtPatternSettings, because each handler wrote them when it
-    ''' fired. Cancel only closes the form.
+    ''' Each handler wrote its tick into udtPatternSettings when it fired, so Cancel puts back the
+    ''' values the form opened with.
     ''' </summary>
     Private Sub btnCancel_Click(sender As Object, e As EventArgs) Handles btnCancel.Click
+        udtPatternSettings = udtSettingsAtOpen
         Me.Dispose()
     End Sub
 

@@ -160,6 +160,19 @@ Public Class ReportTests
     End Sub
 
     <Fact>
+    Public Sub SettingsCancelLeavesTheSettingAndTheRegeneratedReport()
+        OpenFabricReport()
+        Using New FormAction(Of frmFabricSettings)(Sub(oSettings)
+                                                        oSettings.chkSet11.Checked = False
+                                                        oSettings.btnCancel.PerformClick()
+                                                    End Sub)
+            R.btnSettings.PerformClick()
+        End Using
+        Assert.True(udtFabricSettings.Description)
+        Assert.Contains("Dark blue twill", R.rtfEdit.Text)
+    End Sub
+
+    <Fact>
     Public Sub ShowBordersHelpAndDone()
         OpenFabricReport()
         R.chkBorders.PerformClick()
