@@ -53,6 +53,20 @@ Public Class FabricsTests
     End Sub
 
     <Fact>
+    Public Sub FabricsWithoutAColourFamilyAreListedWithTheOthers()
+        ' The upgrade adds ColorFamily as an empty (NULL) column to fabrics saved before it.
+        SaveFabric("Denim") : SaveFabric("Jersey")
+        Dim cn As New SqlServerCe.SqlCeConnection(gsMaterialsData)
+        cn.Open()
+        For Each sSql In {"ALTER TABLE Fabrics DROP COLUMN ColorFamily", "ALTER TABLE Fabrics ADD ColorFamily NVARCHAR(100) NULL"}
+            Call New SqlServerCe.SqlCeCommand(sSql, cn).ExecuteNonQuery()
+        Next
+        cn.Close()
+        SaveFabric("Linen", sFamily:="Blue")
+        Assert.Equal({"DENIM", "JERSEY", "LINEN"}, NodeNames(F.tvMaterials))
+    End Sub
+
+    <Fact>
     Public Sub OpenFillsTheFormFromTheTreeAndWritesThePreview()
         F.txtName.Text = "Denim"
         AddPhoto(F.btnPicOpen1)
