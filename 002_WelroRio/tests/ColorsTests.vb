@@ -1,4 +1,4 @@
-' The colour palette dialog (issue 13): frmColors and modColorPalettes on the shipped ColorPalettes table.
+' The colour palette dialog: frmColors and modColorPalettes on the shipped ColorPalettes table.
 Public Class ColorsTests
 
     Private Shared ReadOnly oRed As Color = Color.FromArgb(255, 200, 10, 20)

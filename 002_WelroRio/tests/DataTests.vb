@@ -1,4 +1,4 @@
-' What the data jobs rest on (issue 4): flags that UpdateSettings writes as 'True' / 'False' text
+' What the data jobs rest on: flags that UpdateSettings writes as 'True' / 'False' text
 ' read back as Booleans in LoadSettings.
 Public Class DataTests
 

@@ -1,6 +1,6 @@
 Imports System.IO
 
-' Deleting a record (issue 25): on every item screen Delete removes the deleted record's own photos
+' Deleting a record: on every item screen Delete removes the deleted record's own photos
 ' and leaves another record's in place.
 Public Class DeleteTests
     Implements IDisposable

@@ -1,6 +1,6 @@
 Imports System.IO
 
-' The Embroidery screen (issue 10): frmEmbroidery and modEmbroidery, opened from the Welcome screen.
+' The Embroidery screen: frmEmbroidery and modEmbroidery, opened from the Welcome screen.
 Public Class EmbroideryTests
     Implements IDisposable
 
@@ -227,7 +227,7 @@ Public Class EmbroideryTests
         Assert.Equal(Color.Teal.ToArgb, f.picColor0.BackColor.ToArgb)
         Assert.Equal("7-Teal;", f.txtColors.Text)
         Assert.Equal("Spring", udtEmbroidery.ColorName)
-        ' The record's report shows the palette's heading on its own line and its swatch (issue 22).
+        ' The record's report shows the palette's heading on its own line and its swatch.
         SaveRecord("Rose")
         AssertReportShows(f.btnPrint, sDir & "/Embroidery/Embroidery.htm", "7 Teal")
         Dim sLines = Forms.frmReport.rtfEdit.Text.Split({vbCr, vbLf}, StringSplitOptions.RemoveEmptyEntries).Select(Function(s) s.Trim()).ToList()

@@ -1,6 +1,6 @@
 Imports System.IO
 
-' The Equipment screen (issue 11): frmEquipment and modEquipment, opened from the Welcome screen.
+' The Equipment screen: frmEquipment and modEquipment, opened from the Welcome screen.
 Public Class EquipmentTests
     Implements IDisposable
 

@@ -1,6 +1,6 @@
 Imports System.IO
 
-' The Fabrics screen (issue 6): every job as the user runs it from the Welcome screen.
+' The Fabrics screen: every job as the user runs it from the Welcome screen.
 Public Class FabricsTests
     Implements IDisposable
 

@@ -1,7 +1,7 @@
 Imports System.IO
 Imports System.Text.RegularExpressions
 
-' The image gallery and its views (issue 16), and the full-size picture (issue 13).
+' The image gallery and its views, and the full-size picture.
 Public Class GalleryTests
 
     ' A saved fabric as the fabric screen leaves it: the row, and its picture in Images\ and Images\Original\.

@@ -1,6 +1,6 @@
 Imports System.IO
 
-' The Notions screen (issue 7): every job as the user runs it from the Welcome screen. The shapes
+' The Notions screen: every job as the user runs it from the Welcome screen. The shapes
 ' are those of Fabrics (FabricsTests), so each test here is kept to its job's own steps.
 Public Class NotionsTests
     Implements IDisposable

@@ -1,6 +1,6 @@
 Imports System.IO
 
-' The Patterns screen (issue 8), opened from the Welcome screen as a user does, in evaluation mode.
+' The Patterns screen, opened from the Welcome screen as a user does, in evaluation mode.
 Public Class PatternsTests
     Implements IDisposable
 

@@ -1,6 +1,6 @@
 Imports System.IO
 
-' The Projects screen (issue 12): frmProjects and modProjects, opened from the Welcome screen.
+' The Projects screen: frmProjects and modProjects, opened from the Welcome screen.
 Public Class ProjectsTests
     Implements IDisposable
 

@@ -1,6 +1,6 @@
 Imports System.IO
 
-' The Publications screen (issue 9), opened from the Welcome screen as a user does, in evaluation mode.
+' The Publications screen, opened from the Welcome screen as a user does, in evaluation mode.
 Public Class PublicationsTests
     Implements IDisposable
 

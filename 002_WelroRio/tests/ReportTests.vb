@@ -1,6 +1,6 @@
 Imports System.IO
 
-' The report editor (issue 14): a fabric record's report viewed, edited, saved, reopened, printed and regenerated.
+' The report editor: a fabric record's report viewed, edited, saved, reopened, printed and regenerated.
 Public Class ReportTests
     Implements IDisposable
 

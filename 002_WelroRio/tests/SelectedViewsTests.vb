@@ -1,6 +1,6 @@
 Imports System.Data.SqlServerCe
 
-' Print > Selected Views lists every row through the screen's shared record (issue 23); the record
+' Print > Selected Views lists every row through the screen's shared record; the record
 ' open on the screen must come out of it as it went in.
 Public Class SelectedViewsTests
     Implements IDisposable

@@ -1,6 +1,6 @@
 Imports System.IO
 
-' Settings, Help, the licence screens and closing the program (issue 17).
+' Settings, Help, the licence screens and closing the program.
 Public Class SettingsHelpLicenceTests
 
     Private Shared Function ReadSetting(sColumn As String) As Object

@@ -1,4 +1,4 @@
-' The start of the program (issue 3): settings, the evaluation start and the message box.
+' The start of the program: settings, the evaluation start and the message box.
 Public Class StartTests
 
     <Fact>

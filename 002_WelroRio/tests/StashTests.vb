@@ -1,6 +1,6 @@
 Imports System.Data.SqlServerCe
 
-' View Stash (issue 15): the grid binds each table by its print settings, filters, saves edits,
+' View Stash: the grid binds each table by its print settings, filters, saves edits,
 ' prints the selected rows and re-lays its columns after the settings dialog.
 Public Class StashTests
 

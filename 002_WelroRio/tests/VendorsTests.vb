@@ -1,6 +1,6 @@
 Imports System.IO
 
-' The vendor screen (issue 13): frmVendors and modVendorsDB on the shipped Sources table.
+' The vendor screen: frmVendors and modVendorsDB on the shipped Sources table.
 Public Class VendorsTests
 
     Private Shared Function OpenVendors(Optional ByVal iFlag As Integer = 7) As frmVendors
