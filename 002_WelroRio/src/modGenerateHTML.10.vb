@@ -14,6 +14,7 @@ Partial Module modGenerateHTML
         Dim drNewRow As DataRow
         Dim iIndex As Integer = 0
         Dim iRow As Integer = 0
+        Dim iPrinted As Integer = 0
         Dim iColorFamilyCount As Integer = 0
         Dim udtOpenEmbroidery As NewEmbroidery = udtEmbroidery
 
@@ -86,17 +87,16 @@ Partial Module modGenerateHTML
                                 sBodyText &= "<table>" & vbNewLine       ' start of the main table
                                 sBodyText &= "<tr>" & vbNewLine          ' start of the row
                                 sBodyText &= "<td colspan=" & Chr(34) & "3" & Chr(34) & ">" & vbNewLine
-                                ' iRow counts every fetched row, including rows the filters
-                                ' rejected. The separator is therefore left out only when the very
-                                ' first table row is shown, not for the first record that actually
-                                ' appears.
-                                If iRow > 0 Then
+                                ' iPrinted counts the records already shown, so the separator is
+                                ' left out only for the first record that actually appears.
+                                If iPrinted > 0 Then
                                     'separator between records
                                     sBodyText &= "<div>&nbsp;</div>" & vbNewLine
                                     sBodyText &= "<div>&nbsp;</div>" & vbNewLine
                                     sBodyText &= "<div>&nbsp;</div>" & vbNewLine
                                     sBodyText &= "<div><img src=" & Chr(34) & sGoldBorderLg & Chr(34) & "class=" & Chr(34) & "center" & Chr(34) & "alt=" & Chr(34) & Chr(34) & Chr(34) & " /></div>" & vbNewLine
                                 End If
+                                iPrinted += 1
                                 ' The record name is placed into the markup exactly as stored.
                                 sBodyText &= "<div class=" & Chr(34) & "textHeader" & Chr(34) & ">Embroidery Record: " & udtEmbroidery.Name & "</div>" & vbNewLine
                                 'border line

@@ -14,6 +14,7 @@ Partial Module modGenerateHTML
         Dim dt As New DataTable
         Dim row As DataRow
         Dim i As Integer = 0
+        Dim iPrinted As Integer = 0
         Dim j As Integer = 0
         Dim e As Integer = 0
         Dim udtOpenEquipment As NewEquipInfo = udtEquipment
@@ -75,15 +76,15 @@ Partial Module modGenerateHTML
                         sBodyText = sBodyText & "<table>" & vbNewLine
                         sBodyText = sBodyText & "<tr>" & vbNewLine
                         sBodyText = sBodyText & "<td colspan=""3"">" & vbNewLine
-                        ' This tests the row index, not the number of records printed. The first
-                        ' printed record still gets the gold separator whenever an earlier row was
-                        ' skipped.
-                        If i > 0 Then
+                        ' This tests the number of records printed, so the first printed record
+                        ' never gets the gold separator.
+                        If iPrinted > 0 Then
                             sBodyText = sBodyText & "<div>&nbsp;</div>" & vbNewLine
                             sBodyText = sBodyText & "<div>&nbsp;</div>" & vbNewLine
                             sBodyText = sBodyText & "<div>&nbsp;</div>" & vbNewLine
                             sBodyText = sBodyText & "<div><img src=""" & sGoldBorderLg & """class=""center""alt="""""" /></div>" & vbNewLine
                         End If
+                        iPrinted += 1
                         sBodyText = sBodyText & "<div class=""textHeader"">Equipment Record: " & udtEquipment.Name & "</div>" & vbNewLine
                         ' On the first record this is whatever sBorderImage held before the call.
                         ' Later records reuse the red or gray border set by an earlier record.
@@ -405,7 +406,7 @@ Partial Module modGenerateHTML
                     End If
                 End If
             End If
-            ' This runs for every row, whether it was printed or not. The separator test above
+            ' This runs for every row, whether it was printed or not. The row lookup at the top
             ' depends on that.
             i += 1
         Next row

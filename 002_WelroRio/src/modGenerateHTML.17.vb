@@ -85,16 +85,15 @@ Partial Module modGenerateHTML
                         sBodyText += "<table>" & vbCrLf
                         sBodyText += "<tr>" & vbCrLf
                         sBodyText += "<td colspan=""3"">" & vbCrLf
-                        ' lStartRow is the row's index in dt.Rows, not a count of printed
-                        ' projects. If row 0 is filtered out, the first project shown still gets
-                        ' this gold divider. For example, when row 0 is inactive, the project from
-                        ' row 1 is printed first, with the divider above it.
-                        If lStartRow > 0 Then
+                        ' lRowCount counts the projects already printed, so the first project
+                        ' shown never gets this gold divider.
+                        If lRowCount > 0 Then
                             sBodyText += "<div>&nbsp;</div>" & vbCrLf
                             sBodyText += "<div>&nbsp;</div>" & vbCrLf
                             sBodyText += "<div>&nbsp;</div>" & vbCrLf
                             sBodyText += "<div><img src=""" & sGoldBorderLg & """class=""center""" & "alt=""""" & " /></div>" & vbCrLf
                         End If
+                        lRowCount += 1
                         sBodyText += "<div class=""textHeader"">" & "Project Record: " & udtProject.Name & "</div>" & vbCrLf
                         sBodyText += "<div><img src=""" & sBorderImage & """class=""center""" & "alt=""""" & " /></div>" & vbCrLf
                         sBodyText += "</td>" & vbCrLf

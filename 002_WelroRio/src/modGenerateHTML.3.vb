@@ -16,6 +16,7 @@ Partial Friend Module modGenerateHTML
         Dim A_DT As New DataTable
         Dim A_DR As DataRow
         Dim iRecordCount As Integer = 0
+        Dim iPrinted As Integer = 0
         Dim sDate As String = ""
         Dim sMonth As String = ""
         Dim sYear As String = ""
@@ -98,15 +99,15 @@ Partial Friend Module modGenerateHTML
                                 sBodyText += "<table>" & vbCrLf
                                 sBodyText += "<tr>" & vbCrLf
                                 sBodyText += "<td colspan=""3"">" & vbCrLf
-                                ' iRecordCount counts every row of the table, printed or not. The
-                                ' gap and gold separator are left out only when this is the first
-                                ' row of the table.
-                                If iRecordCount > 0 Then
+                                ' iPrinted counts fabrics already printed, so the gap and gold
+                                ' separator are left out only for the first fabric shown.
+                                If iPrinted > 0 Then
                                     sBodyText += "<div>&nbsp;</div>" & vbCrLf
                                     sBodyText += "<div>&nbsp;</div>" & vbCrLf
                                     sBodyText += "<div>&nbsp;</div>" & vbCrLf
                                     sBodyText += "<div><img src=""" & sGoldBorderLg & """class=""center""alt="""""" /></div>" & vbCrLf
                                 End If
+                                iPrinted += 1
                                 sBodyText += "<div class=""textHeader"">Fabric Record: " & udtFabric.Name & "</div>" & vbCrLf
                                 sBodyText += "<div><img src=""" & sBorderImage & """class=""center""alt="""""" /></div>" & vbCrLf
                                 sBodyText += "</td>" & vbCrLf

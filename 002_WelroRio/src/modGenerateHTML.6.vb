@@ -25,6 +25,7 @@ Partial Module modGenerateHTML
         Dim NotionRow As DataRow
         Dim iIndex As Integer = 0
         Dim iRowCtr As Integer = 0
+        Dim iPrinted As Integer = 0
         Dim sQuantity As String = ""
         Dim sBackColor As String = ""
         Dim sHTML As String = ""
@@ -118,16 +119,15 @@ Partial Module modGenerateHTML
 
                                 sBodyText &= "<tr>" & vbCrLf
                                 sBodyText &= "<td colspan=""3"">" & vbCrLf
-                                ' This counts table rows, not printed records. The extra spacing
-                                ' and gold border therefore appear before every printed record
-                                ' except one taken from the very first row. If that first row is
-                                ' filtered out, the first printed record gets them too.
-                                If iRowCtr > 0 Then
+                                ' iPrinted counts records already printed, so the extra spacing
+                                ' and gold border appear before every printed record but the first.
+                                If iPrinted > 0 Then
                                     sBodyText &= "<div>&nbsp;</div>" & vbCrLf
                                     sBodyText &= "<div>&nbsp;</div>" & vbCrLf
                                     sBodyText &= "<div>&nbsp;</div>" & vbCrLf
                                     sBodyText &= "<div><img src=""" & sGoldBorderLg & """" & "class=""center""" & "alt=""""" & """ /></div>" & vbCrLf
                                 End If
+                                iPrinted += 1
                                 sBodyText &= "<div class=""textHeader"">Notion Record: " & udtNotion.Name & "</div>" & vbCrLf
                                 sBodyText &= "<div><img src=""" & sBorderImage & """" & "class=""center""" & "alt=""""" & """ /></div>" & vbCrLf
                                 sBodyText &= "</td>" & vbCrLf
@@ -596,7 +596,7 @@ Partial Module modGenerateHTML
 
                 ' This is incremented for every row, whether filtered out or not, so it always
                 ' equals the For Each position. The Rows(iRowCtr) lookup at the top of the loop
-                ' and the separator test before each record header both depend on that.
+                ' depends on that.
                 iRowCtr += 1
             Next
 

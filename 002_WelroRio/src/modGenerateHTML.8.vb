@@ -111,16 +111,15 @@ Partial Module modGenerateHTML
                                         sBodyText += "<tr>" & vbCrLf
                                         sBodyText += "<td colspan=""3"">" & vbCrLf
 
-                                        ' The gold separator depends on the row's position in the
-                                        ' table, not on how many records have been written. If row
-                                        ' 0 is filtered out and row 1 is the first match, that
-                                        ' first written record still gets the separator.
-                                        If iRowCount > 0 Then
+                                        ' iCount counts the records already written, so the gold
+                                        ' separator is left out only for the first written record.
+                                        If iCount > 0 Then
                                             sBodyText += "<div>&nbsp;</div>" & vbCrLf
                                             sBodyText += "<div>&nbsp;</div>" & vbCrLf
                                             sBodyText += "<div>&nbsp;</div>" & vbCrLf
                                             sBodyText += "<div><img src=" & """" & sGoldBorderLg & """class=" & """center""" & "alt=" & """"""" /></div>" & vbCrLf
                                         End If
+                                        iCount = iCount + 1
 
                                         sBodyText += "<div class=""textHeader"">" & "Publication Record: " & udtBook.Name & "</div>" & vbCrLf
                                         ' sBorderImage is module-level and is only assigned in the
@@ -536,8 +535,7 @@ Partial Module modGenerateHTML
             End If
 
             ' This runs for every row, whether or not it passed the filters. It keeps iRowCount in
-            ' step with the For Each position used to re-fetch the row and to decide on the
-            ' leading separator.
+            ' step with the For Each position used to re-fetch the row.
             iRowCount = iRowCount + 1
         Next
         udtBook = udtOpenBook

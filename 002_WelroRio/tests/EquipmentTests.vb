@@ -137,6 +137,15 @@ Public Class EquipmentTests
     End Sub
 
     <Fact>
+    Public Sub PrintSelectedViewsPutsNoGoldSeparatorAboveTheFirstRecordShown()
+        SaveRecord("Retired", bActive:=False)
+        SaveRecord("Loom")
+        f.cboShowView.SelectedIndex = 1
+        AssertReportShows(f.btnPrintAll, sDir & "/Equipment/Equipment.htm", "Loom")
+        Assert.DoesNotContain("grdGoldLg.png", File.ReadAllText(sDir & "/Equipment/Equipment.htm"))
+    End Sub
+
+    <Fact>
     Public Sub PrintBlankFormOpensTheReportEditor()
         AssertReportShows(f.btnBlankReport, sDir & "/Equipment/Equipment.htm", "Model")
     End Sub
