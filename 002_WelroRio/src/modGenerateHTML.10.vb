@@ -81,6 +81,7 @@ Partial Module modGenerateHTML
                                 ' call.
                                 udtEmbroidery.Name = CStr(drNewRow("Name"))
                                 LoadEmbroideryRecord()
+                                sBorderImage = sBlueBorderLg
 
                                 ' Each shown record opens its own table. The header, details,
                                 ' colours, stops, description and notes rows all go into it.

@@ -72,6 +72,7 @@ Partial Module modGenerateHTML
                         ' The load is keyed by udtEquipment.Name, so Name must be set on the line
                         ' above before this call.
                         modEquipment.LoadEquipmentRecord()
+                        sBorderImage = sBlueBorderLg
 
                         sBodyText = sBodyText & "<table>" & vbNewLine
                         sBodyText = sBodyText & "<tr>" & vbNewLine
@@ -86,8 +87,6 @@ Partial Module modGenerateHTML
                         End If
                         iPrinted += 1
                         sBodyText = sBodyText & "<div class=""textHeader"">Equipment Record: " & udtEquipment.Name & "</div>" & vbNewLine
-                        ' On the first record this is whatever sBorderImage held before the call.
-                        ' Later records reuse the red or gray border set by an earlier record.
                         sBodyText = sBodyText & "<div><img src=""" & sBorderImage & """class=""center""alt="""""" /></div>" & vbNewLine
                         sBodyText = sBodyText & "</td>" & vbNewLine
                         sBodyText = sBodyText & "</tr>" & vbNewLine
@@ -224,8 +223,6 @@ Partial Module modGenerateHTML
                             modVendorsDB.LoadVendorRecord()
 
                             sBodyText = sBodyText & "<table>" & vbNewLine
-                            ' This assignment stays in effect after this record, so the next
-                            ' record's header border becomes red.
                             sBorderImage = sRedBorderLg
                             sBodyText = sBodyText & "<tr>" & vbNewLine
                             sBodyText = sBodyText & "<td colspan=""3"">" & vbNewLine
@@ -275,8 +272,6 @@ Partial Module modGenerateHTML
                         ' Quantity is preset to "0" rather than empty, so this test fails only if
                         ' the load leaves it empty. In practice the setting decides.
                         If udtEquipment.Quantity <> "" And udtEquipmentSettings.Quantity Then
-                            ' This also carries over, so the next record's header border becomes
-                            ' gray.
                             sBorderImage = sGrayBorderLg
                             sBodyText = sBodyText & "<tr>" & vbNewLine
                             sBodyText = sBodyText & "<td colspan=""3"">" & vbNewLine

@@ -35,11 +35,6 @@ Partial Module modGenerateHTML
 
         sBodyText = ""
 
-        ' This is set once per report, not per record. The sections below reassign it to gold, red
-        ' or gray, so from the second printed record on, the header border takes the colour last
-        ' assigned by an earlier record.
-        sBorderImage = sBlueBorderLg
-
         sBodyText &= "<!doctype html>" & vbCrLf
         sBodyText &= "<html>" & vbCrLf
         sBodyText &= "<head>" & vbCrLf
@@ -112,6 +107,7 @@ Partial Module modGenerateHTML
                                 ' on udtNotion before the call.
                                 udtNotion.Name = CStr(NotionRow("Name"))
                                 LoadNotionsRecord()
+                                sBorderImage = sBlueBorderLg
 
 
                                 ' Data Area

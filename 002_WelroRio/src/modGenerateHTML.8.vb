@@ -106,6 +106,7 @@ Partial Module modGenerateHTML
                                         ' after it.
                                         udtBook.Name = CStr(drData.Item("Name"))
                                         LoadBookRecord()
+                                        sBorderImage = sBlueBorderLg
 
                                         sBodyText += "<table>" & vbCrLf
                                         sBodyText += "<tr>" & vbCrLf
@@ -122,10 +123,6 @@ Partial Module modGenerateHTML
                                         iCount = iCount + 1
 
                                         sBodyText += "<div class=""textHeader"">" & "Publication Record: " & udtBook.Name & "</div>" & vbCrLf
-                                        ' sBorderImage is module-level and is only assigned in the
-                                        ' vendor block below. Here it holds whatever it held
-                                        ' before this call, or sRedBorderLg once an earlier record
-                                        ' in this report had a vendor section.
                                         sBodyText += "<div><img src=" & """" & sBorderImage & """class=" & """center""" & "alt=" & """"""" /></div>" & vbCrLf
                                         sBodyText += "</td>" & vbCrLf
                                         sBodyText += "</tr>" & vbCrLf
@@ -330,9 +327,6 @@ Partial Module modGenerateHTML
 
                                             LoadVendorRecord()
 
-                                            ' This assignment outlives the record. Every later
-                                            ' record's header border also uses sRedBorderLg,
-                                            ' because nothing resets sBorderImage.
                                             sBorderImage = sRedBorderLg
 
                                             sBodyText += "<tr>" & vbCrLf
