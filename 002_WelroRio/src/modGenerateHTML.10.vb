@@ -497,7 +497,6 @@ Partial Module modGenerateHTML
         Next
         udtEmbroidery = udtOpenEmbroidery
 
-        sBodyText &= "</table>" & vbNewLine
         sBodyText &= "</body>" & vbNewLine
         sBodyText &= "</html>" & vbNewLine
 

@@ -593,8 +593,6 @@ Partial Module modGenerateHTML
         Next
         udtPattern = udtOpenPattern
 
-        sBodyText += "</table>" & vbCrLf
-
         sBodyText += "</body>" & vbCrLf
         sBodyText += "</html>" & vbCrLf
 

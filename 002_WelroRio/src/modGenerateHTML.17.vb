@@ -395,7 +395,6 @@ Partial Module modGenerateHTML
             lStartRow += 1
         Next
         udtProject = udtOpenProject
-        sBodyText += "</table>" & vbCrLf
         sBodyText += "</body>" & vbCrLf
         sBodyText += "</html>" & vbCrLf
 
