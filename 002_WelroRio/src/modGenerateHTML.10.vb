@@ -467,6 +467,7 @@ Partial Module modGenerateHTML
                                         sBodyText &= "<tr>" & vbNewLine
                                         sBodyText &= "<td align=" & Chr(34) & "center" & Chr(34) & ">" & vbNewLine
                                         sBodyText &= "<div><img src=" & Chr(34) & sImageName & Chr(34) & "class=" & Chr(34) & "center" & Chr(34) & " width=" & Chr(34) & CStr(objImage.Width) & Chr(34) & " height=" & Chr(34) & CStr(objImage.Height) & Chr(34) & " /></div>" & vbNewLine
+                                        objImage.Dispose()
                                         sBodyText &= "</td>" & vbNewLine
                                     End If
                                     'back image
@@ -480,6 +481,7 @@ Partial Module modGenerateHTML
                                         sBodyText &= "</td>" & vbNewLine
                                         sBodyText &= "<td align=" & Chr(34) & "center" & Chr(34) & ">" & vbNewLine
                                         sBodyText &= "<div><img src=" & Chr(34) & sImageName & Chr(34) & "class=" & Chr(34) & "center" & Chr(34) & " width=" & Chr(34) & CStr(objImage.Width) & Chr(34) & " height=" & Chr(34) & CStr(objImage.Height) & Chr(34) & " /></div>" & vbNewLine
+                                        objImage.Dispose()
                                         sBodyText &= "</td>" & vbNewLine
                                     End If
                                     sBodyText &= "</tr>" & vbNewLine

@@ -476,6 +476,7 @@ Partial Module modGenerateHTML
                 ' src is the full local file path, so the browser loads the image straight from
                 ' disk.
                 sBodyText &= "<div><img src=" & Chr(34) & sImageName & Chr(34) & "class=" & Chr(34) & "center" & Chr(34) & " width=" & Chr(34) & img.Width & Chr(34) & " height=" & Chr(34) & img.Height & Chr(34) & " /></div>" & vbCrLf
+                img.Dispose()
                 sBodyText &= "</td>" & vbCrLf
 
             End If
@@ -495,6 +496,7 @@ Partial Module modGenerateHTML
 
                 sBodyText &= "<td align=" & Chr(34) & "center" & Chr(34) & ">" & vbCrLf
                 sBodyText &= "<div><img src=" & Chr(34) & sImageName & Chr(34) & "class=" & Chr(34) & "center" & Chr(34) & " width=" & Chr(34) & img.Width & Chr(34) & " height=" & Chr(34) & img.Height & Chr(34) & " /></div>" & vbCrLf
+                img.Dispose()
                 sBodyText &= "</td>" & vbCrLf
 
             End If

@@ -378,6 +378,7 @@ Partial Module modGenerateHTML
                                 sBodyText = sBodyText & "<tr>" & vbNewLine
                                 sBodyText = sBodyText & "<td align=""center"">" & vbNewLine
                                 sBodyText = sBodyText & "<div><img src=""" & sImageName & """class=""center"" width=""" & jpg.Width & """ height=""" & jpg.Height & """ /></div>" & vbNewLine
+                                jpg.Dispose()
                                 sBodyText = sBodyText & "</td>" & vbNewLine
                             End If
 
@@ -393,6 +394,7 @@ Partial Module modGenerateHTML
                                 sBodyText = sBodyText & "</td>" & vbNewLine
                                 sBodyText = sBodyText & "<td align=""center"">" & vbNewLine
                                 sBodyText = sBodyText & "<div><img src=""" & sImageName & """class=""center"" width=""" & jpg.Width & """ height=""" & jpg.Height & """ /></div>" & vbNewLine
+                                jpg.Dispose()
                                 sBodyText = sBodyText & "</td>" & vbNewLine
                             End If
                             sBodyText = sBodyText & "</tr>" & vbNewLine

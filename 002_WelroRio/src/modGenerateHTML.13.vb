@@ -515,6 +515,7 @@ Partial Module modGenerateHTML
                     sBodyText += "<tr>" & vbNewLine
                     sBodyText += "<td align=""center"">" & vbNewLine
                     sBodyText += "<div><img src=""" & sImageName & """class=""center"" width=""" & oImage1.Width & """ height=""" & oImage1.Height & """ /></div>" & vbNewLine
+                    oImage1.Dispose()
                     sBodyText += "</td>" & vbNewLine
 
                 End If
@@ -531,6 +532,7 @@ Partial Module modGenerateHTML
 
                     sBodyText += "<td align=""center"">" & vbNewLine
                     sBodyText += "<div><img src=""" & sImageName & """class=""center"" width=""" & oImage2.Width & """ height=""" & oImage2.Height & """ /></div>" & vbNewLine
+                    oImage2.Dispose()
                     sBodyText += "</td>" & vbNewLine
                 End If
 
@@ -570,6 +572,7 @@ Partial Module modGenerateHTML
                     sBodyText += "<tr>" & vbNewLine
                     sBodyText += "<td align=""center"">" & vbNewLine
                     sBodyText += "<div><img src=""" & sImageName & """class=""center"" width=""" & oImage3.Width & """ height=""" & oImage3.Height & """ /></div>" & vbNewLine
+                    oImage3.Dispose()
                     sBodyText += "</td>" & vbNewLine
 
                 End If
@@ -585,6 +588,7 @@ Partial Module modGenerateHTML
 
                     sBodyText += "<td align=""center"">" & vbNewLine
                     sBodyText += "<div><img src=""" & sImageName & """class=""center"" width=""" & oImage4.Width & """ height=""" & oImage4.Height & """ /></div>" & vbNewLine
+                    oImage4.Dispose()
                     sBodyText += "</td>" & vbNewLine
                 End If
 

@@ -318,6 +318,7 @@ Partial Module modGenerateHTML
                                     ' src is the local file path, so the saved page shows the
                                     ' photo only where that path exists.
                                     sBodyText += "<div><img src=""" & sImageName & """class=""center""" & " width=""" & img.Width & """ height=""" & img.Height & """ /></div>" & vbCrLf
+                                    img.Dispose()
                                     sBodyText += "</td>" & vbCrLf
 
                                 End If
@@ -331,6 +332,7 @@ Partial Module modGenerateHTML
                                     sBodyText += "</td>" & vbCrLf
                                     sBodyText += "<td align=""center"">" & vbCrLf
                                     sBodyText += "<div><img src=""" & sImageName & """class=""center""" & " width=""" & img.Width & """ height=""" & img.Height & """ /></div>" & vbCrLf
+                                    img.Dispose()
                                     sBodyText += "</td>" & vbCrLf
                                 End If
 
@@ -367,6 +369,7 @@ Partial Module modGenerateHTML
                                     sBodyText += "<tr>" & vbCrLf
                                     sBodyText += "<td align=""center"">" & vbCrLf
                                     sBodyText += "<div><img src=""" & sImageName & """class=""center""" & " width=""" & img.Width & """ height=""" & img.Height & """ /></div>" & vbCrLf
+                                    img.Dispose()
                                     sBodyText += "</td>" & vbCrLf
                                 End If
 
@@ -379,6 +382,7 @@ Partial Module modGenerateHTML
                                     sBodyText += "</td>" & vbCrLf
                                     sBodyText += "<td align=""center"">" & vbCrLf
                                     sBodyText += "<div><img src=""" & sImageName & """class=""center""" & " width=""" & img.Width & """ height=""" & img.Height & """ /></div>" & vbCrLf
+                                    img.Dispose()
                                     sBodyText += "</td>" & vbCrLf
                                 End If
 

@@ -540,6 +540,7 @@ Partial Friend Module modGenerateHTML
                                         ' shows the picture only on a machine where that path
                                         ' exists.
                                         sBodyText += "<div><img src=""" & sImageName & """class=""center"" width=""" & objSourceImage.Width & """ height=""" & objSourceImage.Height & """ /></div>" & vbCrLf
+                                        objSourceImage.Dispose()
                                         sBodyText += "</td>" & vbCrLf
                                     End If
 
@@ -551,6 +552,7 @@ Partial Friend Module modGenerateHTML
                                         sBodyText += "</td>" & vbCrLf
                                         sBodyText += "<td align=""center"">" & vbCrLf
                                         sBodyText += "<div><img src=""" & sImageName & """class=""center"" width=""" & objSourceImage.Width & """ height=""" & objSourceImage.Height & """ /></div>" & vbCrLf
+                                        objSourceImage.Dispose()
                                         sBodyText += "</td>" & vbCrLf
                                     End If
                                     sBodyText += "</tr>" & vbCrLf

@@ -467,6 +467,7 @@ Partial Module modGenerateHTML
                 ' The src is the local file path built above, so the photo appears only while that
                 ' file can be reached from where the page is opened.
                 sBodyText &= "<div><img src=""" & sImageName & """class=""center"" width=""" & oImage.Width & """ height=""" & oImage.Height & """ />" & "</div>" & vbNewLine
+                oImage.Dispose()
                 sBodyText &= "</td>" & vbNewLine
 
             End If
@@ -484,6 +485,7 @@ Partial Module modGenerateHTML
                 sBodyText &= "</td>" & vbNewLine
                 sBodyText &= "<td align=""center"">" & vbNewLine
                 sBodyText &= "<div><img src=""" & sImageName & """class=""center"" width=""" & oImage.Width & """ height=""" & oImage.Height & """ />" & "</div>" & vbNewLine
+                oImage.Dispose()
                 sBodyText &= "</td>" & vbNewLine
 
             End If

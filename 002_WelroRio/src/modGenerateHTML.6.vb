@@ -564,6 +564,7 @@ Partial Module modGenerateHTML
                                         sBodyText &= "<tr>" & vbCrLf
                                         sBodyText &= "<td align=""center"">" & vbCrLf
                                         sBodyText &= "<div><img src=""" & sImageName & """" & "class=""center"" width=""" & imgFront.Width & """ height=""" & imgFront.Height & """ /></div>" & vbCrLf
+                                        imgFront.Dispose()
                                         sBodyText &= "</td>" & vbCrLf
                                     End If
 
@@ -576,6 +577,7 @@ Partial Module modGenerateHTML
                                         sBodyText &= "</td>" & vbCrLf
                                         sBodyText &= "<td align=""center"">" & vbCrLf
                                         sBodyText &= "<div><img src=""" & sImageName & """" & "class=""center"" width=""" & imgBack.Width & """ height=""" & imgBack.Height & """ /></div>" & vbCrLf
+                                        imgBack.Dispose()
                                         sBodyText &= "</td>" & vbCrLf
                                     End If
                                     sBodyText &= "</tr>" & vbCrLf

@@ -336,6 +336,7 @@ Partial Module modGenerateHTML
                     ' src is the local file path, not embedded data. The saved page shows the
                     ' picture only where that path can still be reached.
                     sBodyText += "<div><img src=""" & sImageName & """class=""center"" width=""" & oImage.Width & """ height=""" & oImage.Height & """ /></div>" & vbNewLine
+                    oImage.Dispose()
                     sBodyText += "</td>" & vbNewLine
                 End If
                 sImageName = sImagePath & udtBook.Image2
@@ -348,6 +349,7 @@ Partial Module modGenerateHTML
                     sBodyText += "</td>" & vbNewLine
                     sBodyText += "<td align=""center"">" & vbNewLine
                     sBodyText += "<div><img src=""" & sImageName & """class=""center"" width=""" & oImage.Width & """ height=""" & oImage.Height & """ /></div>" & vbNewLine
+                    oImage.Dispose()
                     sBodyText += "</td>" & vbNewLine
                 End If
                 ' This closes the front and back picture row whichever pictures were found.
@@ -383,6 +385,7 @@ Partial Module modGenerateHTML
                     sBodyText += "<tr>" & vbNewLine
                     sBodyText += "<td align=""center"">" & vbNewLine
                     sBodyText += "<div><img src=""" & sImageName & """class=""center"" width=""" & oImage.Width & """ height=""" & oImage.Height & """ /></div>" & vbNewLine
+                    oImage.Dispose()
                     sBodyText += "</td>" & vbNewLine
                 End If
                 sImageName = sImagePath & udtBook.Image4
@@ -393,6 +396,7 @@ Partial Module modGenerateHTML
                     sBodyText += "</td>" & vbNewLine
                     sBodyText += "<td align=""center"">" & vbNewLine
                     sBodyText += "<div><img src=""" & sImageName & """class=""center"" width=""" & oImage.Width & """ height=""" & oImage.Height & """ /></div>" & vbNewLine
+                    oImage.Dispose()
                     sBodyText += "</td>" & vbNewLine
                 End If
                 ' This closes the row for images three and four, the same way as the front and

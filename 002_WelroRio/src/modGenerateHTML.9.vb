@@ -451,6 +451,7 @@ Partial Module modGenerateHTML
                              & "<div><img src=""" & sImageName & """class=""center"" width=""" _
                              & bmp.Width & """ height=""" & bmp.Height & """ /></div>" & vbCrLf _
                              & "</td>" & vbCrLf
+                bmp.Dispose()
 
             End If
 
@@ -471,6 +472,7 @@ Partial Module modGenerateHTML
                              & "<div><img src=""" & sImageName & """class=""center"" width=""" _
                              & bmp.Width & """ height=""" & bmp.Height & """ /></div>" & vbCrLf _
                              & "</td>" & vbCrLf
+                bmp.Dispose()
 
             End If
 

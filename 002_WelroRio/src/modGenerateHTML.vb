@@ -613,6 +613,7 @@ Partial Module modGenerateHTML
                 sBodyText &= "<div>" & "<img src=" & Chr(34) & sImageName & Chr(34) & "class=" & Chr(34) & "center" & Chr(34) _
                 & " width=" & Chr(34) & Picture.Width & Chr(34) & " height=" & Chr(34) & Picture.Height _
                 & Chr(34) & " />" & "</div>" & vbCrLf
+                Picture.Dispose()
                 sBodyText &= "</td>" & vbCrLf
             End If
 
@@ -631,6 +632,7 @@ Partial Module modGenerateHTML
                 sBodyText &= "<div>" & "<img src=" & Chr(34) & sImageName & Chr(34) & "class=" & Chr(34) & "center" & Chr(34) _
                 & " width=" & Chr(34) & Picture.Width & Chr(34) & " height=" & Chr(34) & Picture.Height _
                 & Chr(34) & " />" & "</div>" & vbCrLf
+                Picture.Dispose()
 
                 sBodyText &= "</td>" & vbCrLf
             End If

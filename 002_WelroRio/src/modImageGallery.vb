@@ -200,6 +200,7 @@ Module modImageGallery
                                 ' path relative to gallery.htm.
                                 sBodyText += "<div class=""padding"" align=""center""><img src=""" + sImagePath + sImageData + """alt=""brivomex.com"" " & _
                                              "width=""" & bmTest.Width / dImageScale & """ height=""" & bmTest.Height / dImageScale & """ /></div>" & vbCrLf
+                                bmTest.Dispose()
                                 ' The test is by file name, so a record whose Image1 is literally
                                 ' Blank_256.png also gets the empty caption.
                                 If sImageData = "Blank_256.png" Then
@@ -245,6 +246,7 @@ Module modImageGallery
                             End If
                             sBodyText += "<div class=""padding"" align=""center""><img src=""" + sImagePath + sImageData + """alt=""brivomex.com"" " & _
                                          "width=""" & bmTest.Width / dImageScale & """ height=""" & bmTest.Height / dImageScale & """ /></div>" & vbCrLf
+                            bmTest.Dispose()
                             If sImageData = "Blank_256.png" Then
                                 sBodyText += "<p class=""textCaption"">&nbsp;</div>" & vbCrLf
                             Else
@@ -356,6 +358,7 @@ Module modImageGallery
                                     End If
                                     sBodyText += "<div class=""padding"" align=""center""><img src=""" + sImagePath + sImageData + """alt=""brivomex.com"" " & _
                                                  "width=""" & bmTest.Width / dImageScale & """ height=""" & bmTest.Height / dImageScale & """ /></div>" & vbCrLf
+                                    bmTest.Dispose()
                                     If sImageData = "Blank_256.png" Then
                                         sBodyText += "<p class=""textCaption"">&nbsp;</div>" & vbCrLf
                                     Else
@@ -397,6 +400,7 @@ Module modImageGallery
                                 End If
                                 sBodyText += "<div class=""padding"" align=""center""><img src=""" + sImagePath + sImageData + """alt=""brivomex.com"" " & _
                                              "width=""" & bmTest.Width / dImageScale & """ height=""" & bmTest.Height / dImageScale & """ /></div>" & vbCrLf
+                                bmTest.Dispose()
                                 If sImageData = "Blank_256.png" Then
                                     sBodyText += "<p class=""textCaption"">&nbsp;</div>" & vbCrLf
                                 Else
@@ -499,6 +503,7 @@ Module modImageGallery
                                     End If
                                     sBodyText += "<div class=""padding"" align=""center""><img src=""" + sImagePath + sImageData + """alt=""brivomex.com"" " & _
                                                  "width=""" & bmTest.Width / dImageScale & """ height=""" & bmTest.Height / dImageScale & """ /></div>" & vbCrLf
+                                    bmTest.Dispose()
                                     If sImageData = "Blank_256.png" Then
                                         sBodyText += "<p class=""textCaption"">&nbsp;</div>" & vbCrLf
                                     Else
@@ -539,6 +544,7 @@ Module modImageGallery
                         End If
                         sBodyText += "<div class=""padding"" align=""center""><img src=""" + sImagePath + sImageData + """alt=""brivomex.com"" " & _
                                      "width=""" & bmTest.Width / dImageScale & """ height=""" & bmTest.Height / dImageScale & """ /></div>" & vbCrLf
+                        bmTest.Dispose()
                         If sImageData = "Blank_256.png" Then
                             sBodyText += "<p class=""textCaption"">&nbsp;</div>" & vbCrLf
                         Else
@@ -634,6 +640,7 @@ Module modImageGallery
                             End If
                             sBodyText += "<div class=""padding"" align=""center""><img src=""" + sImagePath + sImageData + """alt=""brivomex.com"" " & _
                                          "width=""" & bmTest.Width / dImageScale & """ height=""" & bmTest.Height / dImageScale & """ /></div>" & vbCrLf
+                            bmTest.Dispose()
                             If sImageData = "Blank_256.png" Then
                                 sBodyText += "<p class=""textCaption"">&nbsp;</div>" & vbCrLf
                             Else
@@ -674,6 +681,7 @@ Module modImageGallery
                         End If
                         sBodyText += "<div class=""padding"" align=""center""><img src=""" + sImagePath + sImageData + """alt=""brivomex.com"" " & _
                                      "width=""" & bmTest.Width / dImageScale & """ height=""" & bmTest.Height / dImageScale & """ /></div>" & vbCrLf
+                        bmTest.Dispose()
                         If sImageData = "Blank_256.png" Then
                             sBodyText += "<p class=""textCaption"">&nbsp;</div>" & vbCrLf
                         Else
@@ -785,6 +793,7 @@ Module modImageGallery
                                     End If
                                     sBodyText += "<div class=""padding"" align=""center""><img src=""" + sImagePath + sImageData + """alt=""brivomex.com"" " & _
                                                  "width=""" & bmTest.Width / dImageScale & """ height=""" & bmTest.Height / dImageScale & """ /></div>" & vbCrLf
+                                    bmTest.Dispose()
                                     If sImageData = "Blank_256.png" Then
                                         sBodyText += "<p class=""textCaption"">&nbsp;</div>" & vbCrLf
                                     Else
@@ -824,6 +833,7 @@ Module modImageGallery
                                 End If
                                 sBodyText += "<div class=""padding"" align=""center""><img src=""" + sImagePath + sImageData + """alt=""brivomex.com"" " & _
                                              "width=""" & bmTest.Width / dImageScale & """ height=""" & bmTest.Height / dImageScale & """ /></div>" & vbCrLf
+                                bmTest.Dispose()
                                 If sImageData = "Blank_256.png" Then
                                     sBodyText += "<p class=""textCaption"">&nbsp;</div>" & vbCrLf
                                 Else
@@ -865,6 +875,7 @@ Module modImageGallery
                             End If
                             sBodyText += "<div class=""padding"" align=""center""><img src=""" + sImagePath + sImageData + """alt=""brivomex.com"" " & _
                                             "width=""" & bmTest.Width / dImageScale & """ height=""" & bmTest.Height / dImageScale & """ /></div>" & vbCrLf
+                            bmTest.Dispose()
                             If sImageData = "Blank_256.png" Then
                                 sBodyText += "<p class=""textCaption"">&nbsp;</div>" & vbCrLf
                             Else
@@ -906,6 +917,7 @@ Module modImageGallery
                             End If
                             sBodyText += "<div class=""padding"" align=""center""><img src=""" + sImagePath + sImageData + """alt=""brivomex.com"" " & _
                                          "width=""" & bmTest.Width / dImageScale & """ height=""" & bmTest.Height / dImageScale & """ /></div>" & vbCrLf
+                            bmTest.Dispose()
                             If sImageData = "Blank_256.png" Then
                                 sBodyText += "<p class=""textCaption"">&nbsp;</div>" & vbCrLf
                             Else
@@ -1019,6 +1031,7 @@ Module modImageGallery
                                             End If
                                             sBodyText += "<div class=""padding"" align=""center""><img src=""" + sImagePath + sImageData + """alt=""brivomex.com"" " & _
                                                         "width=""" & bmTest.Width / dImageScale & """ height=""" & bmTest.Height / dImageScale & """ /></div>" & vbCrLf
+                                            bmTest.Dispose()
                                             If sImageData = "Blank_256.png" Then
                                                 sBodyText += "<p class=""textCaption"">&nbsp;</div>" & vbCrLf
                                             Else
@@ -1058,6 +1071,7 @@ Module modImageGallery
                                         End If
                                         sBodyText += "<div class=""padding"" align=""center""><img src=""" + sImagePath + sImageData + """alt=""brivomex.com"" " & _
                                                      "width=""" & bmTest.Width / dImageScale & """ height=""" & bmTest.Height / dImageScale & """ /></div>" & vbCrLf
+                                        bmTest.Dispose()
                                         If sImageData = "Blank_256.png" Then
                                             sBodyText += "<p class=""textCaption"">&nbsp;</div>" & vbCrLf
                                         Else
@@ -1098,6 +1112,7 @@ Module modImageGallery
                                     End If
                                     sBodyText += "<div class=""padding"" align=""center""><img src=""" + sImagePath + sImageData + """alt=""brivomex.com"" " & _
                                                  "width=""" & bmTest.Width / dImageScale & """ height=""" & bmTest.Height / dImageScale & """ /></div>" & vbCrLf
+                                    bmTest.Dispose()
                                     If sImageData = "Blank_256.png" Then
                                         sBodyText += "<p class=""textCaption"">&nbsp;</div>" & vbCrLf
                                     Else
@@ -1138,6 +1153,7 @@ Module modImageGallery
                                 End If
                                 sBodyText += "<div class=""padding"" align=""center""><img src=""" + sImagePath + sImageData + """alt=""brivomex.com"" " & _
                                              "width=""" & bmTest.Width / dImageScale & """ height=""" & bmTest.Height / dImageScale & """ /></div>" & vbCrLf
+                                bmTest.Dispose()
                                 If sImageData = "Blank_256.png" Then
                                     sBodyText += "<p class=""textCaption"">&nbsp;</div>" & vbCrLf
                                 Else
@@ -1241,6 +1257,7 @@ Module modImageGallery
                             End If
                             sBodyText += "<div class=""padding"" align=""center""><img src=""" + sImagePath + sImageData + """alt=""brivomex.com"" " & _
                                          "width=""" & bmTest.Width / dImageScale & """ height=""" & bmTest.Height / dImageScale & """ /></div>" & vbCrLf
+                            bmTest.Dispose()
                             If sImageData = "Blank_256.png" Then
                                 sBodyText += "<p class=""textCaption"">&nbsp;</div>" & vbCrLf
                             Else
@@ -1280,6 +1297,7 @@ Module modImageGallery
                         End If
                         sBodyText += "<div class=""padding"" align=""center""><img src=""" + sImagePath + sImageData + """alt=""brivomex.com"" " & _
                                      "width=""" & bmTest.Width / dImageScale & """ height=""" & bmTest.Height / dImageScale & """ /></div>" & vbCrLf
+                        bmTest.Dispose()
                         If sImageData = "Blank_256.png" Then
                             sBodyText += "<p class=""textCaption"">&nbsp;</div>" & vbCrLf
                         Else
@@ -1320,6 +1338,7 @@ Module modImageGallery
                     End If
                     sBodyText += "<div class=""padding"" align=""center""><img src=""" + sImagePath + sImageData + """alt=""brivomex.com"" " & _
                                  "width=""" & bmTest.Width / dImageScale & """ height=""" & bmTest.Height / dImageScale & """ /></div>" & vbCrLf
+                    bmTest.Dispose()
                     If sImageData = "Blank_256.png" Then
                         sBodyText += "<p class=""textCaption"">&nbsp;</div>" & vbCrLf
                     Else
@@ -1360,6 +1379,7 @@ Module modImageGallery
                     End If
                     sBodyText += "<div class=""padding"" align=""center""><img src=""" + sImagePath + sImageData + """alt=""brivomex.com"" " & _
                                  "width=""" & bmTest.Width / dImageScale & """ height=""" & bmTest.Height / dImageScale & """ /></div>" & vbCrLf
+                    bmTest.Dispose()
                     If sImageData = "Blank_256.png" Then
                         sBodyText += "<p class=""textCaption"">&nbsp;</div>" & vbCrLf
                     Else

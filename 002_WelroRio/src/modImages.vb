@@ -320,6 +320,7 @@ Module modImages
             ' The full-size copy goes to the Original subfolder under the same name. No format is
             ' passed, so the extension in destFileName does not choose the encoding here.
             oBitmap.Save((sOrigFilePath & "\Original\" & destFileName).Replace("\", "/"))
+            oBitmap.Dispose()
 
             Call resizeImage(sFileName, sOrigFilePath, destFileName, x, y)
 
@@ -352,6 +353,7 @@ Module modImages
             ElseIf fName.EndsWith(".png") Then
                 Call newImage.ResizePhoto(iSourceImage, New Size(x, y)).Save(fName, Drawing.Imaging.ImageFormat.Png)
             End If
+            iSourceImage.Dispose()
 
         Catch ex As Exception
             GeneralError(System.Reflection.MethodBase.GetCurrentMethod.Name, ex)
