@@ -343,7 +343,7 @@ Partial Module modGenerateHTML
                 sImageName = sImagePath & udtProject.Image1
                 ' A name with no file behind it is skipped without error, and no cell is written
                 ' for that photo.
-                If File.Exists(sImageName) Then
+                If udtProjectSettings.Image1 AndAlso File.Exists(sImageName) Then
 
                     ' get image dimensions
                     Dim original As Bitmap = New Bitmap(sImageName.Replace("\", "/"))
@@ -361,8 +361,8 @@ Partial Module modGenerateHTML
 
                 ' squeeze second image into template
                 sImageName = sImagePath & udtProject.Image2
-                ' Inside this block each photo is placed when its file exists. The back photo
-                ' also needs its own print flag; the Image1 flag counts only in the pair test above.
+                ' Inside this block each photo is placed when its own print flag is on and its
+                ' file exists.
                 If udtProjectSettings.Image2 AndAlso File.Exists(sImageName) Then
 
                     ' get image dimensions
@@ -412,16 +412,17 @@ Partial Module modGenerateHTML
                     sBodyText &= "<div class=" & DQ & "textImage" & DQ & ">Image</div>" & vbNewLine
                     sBodyText &= "</td>" & vbNewLine
                 End If
+                sBodyText &= "</tr>" & vbNewLine
+                sBodyText &= "<tr>" & vbNewLine
 
                 ' squeeze first image into template
                 sImageName = sImagePath & udtProject.Image3
-                If File.Exists(sImageName) Then
+                If udtProjectSettings.Image3 AndAlso File.Exists(sImageName) Then
 
                     ' get image dimensions
                     Dim original As Bitmap = New Bitmap(sImageName.Replace("\", "/"))
 
-                    ' In the later pair the row is opened by the first photo's cell.
-                    sBodyText &= "<tr>" & vbNewLine
+                    ' The row holding the later pair is opened after the headings row.
                     sBodyText &= "<td align=" & DQ & "center" & DQ & ">" & vbNewLine
                     sBodyText &= "<div><img src=" & DQ & sImageName & DQ & "class=" & DQ & "center" & DQ & " width=" & DQ & original.Width & DQ & " height=" & DQ & original.Height & DQ & " /></div>" & vbNewLine
                     original.Dispose()
@@ -431,7 +432,7 @@ Partial Module modGenerateHTML
 
                 ' squeeze second image into template
                 sImageName = sImagePath & udtProject.Image4
-                If File.Exists(sImageName) Then
+                If udtProjectSettings.Image4 AndAlso File.Exists(sImageName) Then
 
                     ' get image dimensions
                     Dim original As Bitmap = New Bitmap(sImageName.Replace("\", "/"))

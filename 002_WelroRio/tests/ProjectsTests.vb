@@ -149,6 +149,23 @@ Public Class ProjectsTests
     End Sub
 
     <Fact>
+    Public Sub PrintRecordLeavesOutTheFrontPhotoWhenItsSettingIsOff()
+        f.txtName.Text = "Baby" : AddPhoto(f.btnPicOpen1)
+        f.tabAll.SelectedTabPage = f.tabBack : AddPhoto(f.btnPicOpen2)
+        SaveRecord("Baby")
+        AssertReportShows(f.btnPrint, sDir & "/Projects/Project.htm", "Indigo")
+        Using New FormAction(Of frmProjectSettings)(Sub(oSettings)
+                                                         oSettings.chkSet13.Checked = False
+                                                         oSettings.btnSave.PerformClick()
+                                                     End Sub)
+            Forms.frmReport.btnSettings.PerformClick()
+        End Using
+        Dim sHtml As String = File.ReadAllText(sDir & "/Projects/Project.htm")
+        Assert.DoesNotContain("Baby_1.jpg", sHtml)
+        Assert.Contains("Baby_2.jpg", sHtml)
+    End Sub
+
+    <Fact>
     Public Sub PrintSelectedViewsListsTheRecordsThatPassTheFilters()
         SaveRecord("Baby")
         f.txtName.Text = "Coat" : AddPhoto(f.btnPicOpen1)
