@@ -147,9 +147,9 @@ Module modImageGallery
                 If sView = "Show All" Or (sView = "Show Active Only" And udtFabric.Active = True) Then
                     ' Each filter passes a record whose column equals the chosen value, or every
                     ' record when the filter is All.
-                    If (Not IsDBNull(dr.Item("Construction")) And CStr(dr.Item("Construction")) = udtShow.ShowConstruction) Or
+                    If (Not IsDBNull(dr.Item("Construction")) AndAlso CStr(dr.Item("Construction")) = udtShow.ShowConstruction) Or
                        udtShow.ShowConstruction = "All" Then
-                        If (Not IsDBNull(dr.Item("ColorFamily")) And CStr(dr.Item("ColorFamily")) = udtShow.ShowColorFamily) Or
+                        If (Not IsDBNull(dr.Item("ColorFamily")) AndAlso CStr(dr.Item("ColorFamily")) = udtShow.ShowColorFamily) Or
                           udtShow.ShowColorFamily = "All" Then
                             ' An empty Image1 falls back to the shared blank placeholder, which
                             ' gets an empty caption further down.
@@ -315,12 +315,12 @@ Module modImageGallery
                 udtNotion.Active = dr.Item("Active")
                 ' Only Show All and Show Active Only let a record through.
                 If sView = "Show All" Or (sView = "Show Active Only" And udtNotion.Active = True) Then
-                    If (Not IsDBNull(dr.Item("Construction")) And CStr(dr.Item("Construction")) = udtShow.ShowConstruction) Or
+                    If (Not IsDBNull(dr.Item("Construction")) AndAlso CStr(dr.Item("Construction")) = udtShow.ShowConstruction) Or
                         udtShow.ShowConstruction = "All" Then
                         ' Type is the second of three filters. All lets every record through.
-                        If (Not IsDBNull(dr.Item("Type")) And CStr(dr.Item("Type")) = udtShow.ShowType) Or
+                        If (Not IsDBNull(dr.Item("Type")) AndAlso CStr(dr.Item("Type")) = udtShow.ShowType) Or
                              udtShow.ShowType = "All" Then
-                            If (Not IsDBNull(dr.Item("ColorFamily")) And CStr(dr.Item("ColorFamily")) = udtShow.ShowColorFamily) Or
+                            If (Not IsDBNull(dr.Item("ColorFamily")) AndAlso CStr(dr.Item("ColorFamily")) = udtShow.ShowColorFamily) Or
                               udtShow.ShowColorFamily = "All" Then
                                 If IsDBNull(dr.Item("Image1")) Or CStr(dr.Item("Image1")) = "" Then
                                     sImageData = "Blank_256.png"
@@ -464,11 +464,11 @@ Module modImageGallery
                 If sView = "Show All" Or (sView = "Show Active Only" And udtEmbroidery.Active = True) Then
                     ' Each filter passes a record whose column equals the chosen value, or every
                     ' record when set to All.
-                    If (Not IsDBNull(dr.Item("Category")) And CStr(dr.Item("Category")) = udtShow.ShowCategory) Or
+                    If (Not IsDBNull(dr.Item("Category")) AndAlso CStr(dr.Item("Category")) = udtShow.ShowCategory) Or
                         udtShow.ShowCategory = "All" Then
-                        If (Not IsDBNull(dr.Item("Company")) And CStr(dr.Item("Company")) = udtShow.ShowCompany) Or
+                        If (Not IsDBNull(dr.Item("Company")) AndAlso CStr(dr.Item("Company")) = udtShow.ShowCompany) Or
                              udtShow.ShowCompany = "All" Then
-                            If (Not IsDBNull(dr.Item("ColorFamily")) And CStr(dr.Item("ColorFamily")) = udtShow.ShowColorFamily) Or
+                            If (Not IsDBNull(dr.Item("ColorFamily")) AndAlso CStr(dr.Item("ColorFamily")) = udtShow.ShowColorFamily) Or
                               udtShow.ShowColorFamily = "All" Then
                                 If IsDBNull(dr.Item("Image1")) Or CStr(dr.Item("Image1")) = "" Then
                                     sImageData = "Blank_256.png"
@@ -607,7 +607,7 @@ Module modImageGallery
                 udtEquipment.Active = dr.Item("Active")
                 If sView = "Show All" Or (sView = "Show Active Only" And udtEquipment.Active = True) Then
                     ' Type is the only category filter here. All lets every record through.
-                    If (Not IsDBNull(dr.Item("Type")) And CStr(dr.Item("Type")) = udtShow.ShowType) Or
+                    If (Not IsDBNull(dr.Item("Type")) AndAlso CStr(dr.Item("Type")) = udtShow.ShowType) Or
                         udtShow.ShowType = "All" Then
                         If IsDBNull(dr.Item("Image1")) Or CStr(dr.Item("Image1")) = "" Then
                             sImageData = "Blank_256.png"
@@ -747,16 +747,16 @@ Module modImageGallery
                 ' name.
                 bTwo = False
                 bFour = False
-                If Not IsDBNull(dr.Item("Image3")) And CStr(dr.Item("Image3")) <> "" Then bTwo = True
-                If Not IsDBNull(dr.Item("Image4")) And CStr(dr.Item("Image4")) <> "" Then bFour = True
+                If Not IsDBNull(dr.Item("Image3")) AndAlso CStr(dr.Item("Image3")) <> "" Then bTwo = True
+                If Not IsDBNull(dr.Item("Image4")) AndAlso CStr(dr.Item("Image4")) <> "" Then bFour = True
                 If sView = "Show All" Or (sView = "Show Active Only" And udtPattern.Active = True) Then
                     ' Each filter passes a record whose column equals the chosen value, or every
                     ' record when set to All.
-                    If (Not IsDBNull(dr.Item("Company")) And CStr(dr.Item("Company")) = udtShow.ShowCompany) Or
+                    If (Not IsDBNull(dr.Item("Company")) AndAlso CStr(dr.Item("Company")) = udtShow.ShowCompany) Or
                             udtShow.ShowCompany = "All" Then
-                        If (Not IsDBNull(dr.Item("Category")) And CStr(dr.Item("Category")) = udtShow.ShowCategory) Or
+                        If (Not IsDBNull(dr.Item("Category")) AndAlso CStr(dr.Item("Category")) = udtShow.ShowCategory) Or
                                 udtShow.ShowCategory = "All" Then
-                            If (Not IsDBNull(dr.Item("BodyType")) And CStr(dr.Item("BodyType")) = udtShow.ShowBodyType) Or
+                            If (Not IsDBNull(dr.Item("BodyType")) AndAlso CStr(dr.Item("BodyType")) = udtShow.ShowBodyType) Or
                                     udtShow.ShowBodyType = "All" Then
                                 If IsDBNull(dr.Item("Image1")) Or CStr(dr.Item("Image1")) = "" Then
                                     sImageData = "Blank_256.png"
@@ -984,20 +984,20 @@ Module modImageGallery
                 ' bTwo marks a non-empty Image3 and bFour a non-empty Image4.
                 bTwo = False
                 bFour = False
-                If Not IsDBNull(dr.Item("Image3")) And CStr(dr.Item("Image3")) <> "" Then bTwo = True
-                If Not IsDBNull(dr.Item("Image4")) And CStr(dr.Item("Image4")) <> "" Then bFour = True
+                If Not IsDBNull(dr.Item("Image3")) AndAlso CStr(dr.Item("Image3")) <> "" Then bTwo = True
+                If Not IsDBNull(dr.Item("Image4")) AndAlso CStr(dr.Item("Image4")) <> "" Then bFour = True
                 If sView = "Show All" Or (sView = "Show Active Only" And udtBook.Active = True) Then
                     ' Five filters are nested here. Each passes a record whose column equals the
                     ' chosen value, or every record when set to All.
-                    If (Not IsDBNull(dr.Item("Category")) And CStr(dr.Item("Category")) = udtShow.ShowCategory) Or
+                    If (Not IsDBNull(dr.Item("Category")) AndAlso CStr(dr.Item("Category")) = udtShow.ShowCategory) Or
                         udtShow.ShowCategory = "All" Then
-                        If (Not IsDBNull(dr.Item("Authors")) And CStr(dr.Item("Authors")) = udtShow.ShowAuthor) Or
+                        If (Not IsDBNull(dr.Item("Authors")) AndAlso CStr(dr.Item("Authors")) = udtShow.ShowAuthor) Or
                             udtShow.ShowAuthor = "All" Then
-                            If (Not IsDBNull(dr.Item("Publisher")) And CStr(dr.Item("Publisher")) = udtShow.ShowPublisher) Or
+                            If (Not IsDBNull(dr.Item("Publisher")) AndAlso CStr(dr.Item("Publisher")) = udtShow.ShowPublisher) Or
                                udtShow.ShowPublisher = "All" Then
-                                If (Not IsDBNull(dr.Item("Subject")) And CStr(dr.Item("Subject")) = udtShow.ShowSubject) Or
+                                If (Not IsDBNull(dr.Item("Subject")) AndAlso CStr(dr.Item("Subject")) = udtShow.ShowSubject) Or
                                 udtShow.ShowSubject = "All" Then
-                                    If (Not IsDBNull(dr.Item("Format")) And CStr(dr.Item("Format")) = udtShow.ShowFormats) Or
+                                    If (Not IsDBNull(dr.Item("Format")) AndAlso CStr(dr.Item("Format")) = udtShow.ShowFormats) Or
                                         (udtShow.ShowFormats = "All") Then
                                         If IsDBNull(dr.Item("Image1")) Or CStr(dr.Item("Image1")) = "" Then
                                             sImageData = "Blank_256.png"
@@ -1221,11 +1221,11 @@ Module modImageGallery
                 ' bTwo marks a non-empty Image3 and bFour a non-empty Image4.
                 bTwo = False
                 bFour = False
-                If Not IsDBNull(dr.Item("Image3")) And CStr(dr.Item("Image3")) <> "" Then bTwo = True
-                If Not IsDBNull(dr.Item("Image4")) And CStr(dr.Item("Image4")) <> "" Then bFour = True
+                If Not IsDBNull(dr.Item("Image3")) AndAlso CStr(dr.Item("Image3")) <> "" Then bTwo = True
+                If Not IsDBNull(dr.Item("Image4")) AndAlso CStr(dr.Item("Image4")) <> "" Then bFour = True
                 If sView = "Show All" Or (sView = "Show Active Only" And udtProject.Active = True) Then
                     ' Type is the only category filter here. All lets every record through.
-                    If (Not IsDBNull(dr.Item("Type")) And CStr(dr.Item("Type")) = udtShow.ShowType) Or
+                    If (Not IsDBNull(dr.Item("Type")) AndAlso CStr(dr.Item("Type")) = udtShow.ShowType) Or
                         udtShow.ShowType = "All" Then
                         If IsDBNull(dr.Item("Image1")) Or CStr(dr.Item("Image1")) = "" Then
                             sImageData = "Blank_256.png"
