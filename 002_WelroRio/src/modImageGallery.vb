@@ -153,7 +153,7 @@ Module modImageGallery
                           udtShow.ShowColorFamily = "All" Then
                             ' An empty Image1 falls back to the shared blank placeholder, which
                             ' gets an empty caption further down.
-                            If IsDBNull(dr.Item("Image1")) Or CStr(dr.Item("Image1")) = "" Then
+                            If IsDBNull(dr.Item("Image1")) OrElse CStr(dr.Item("Image1")) = "" Then
                                 sImageData = "Blank_256.png"
                             Else
                                 udtFabric.Name = dr.Item("Name")
@@ -218,7 +218,7 @@ Module modImageGallery
 
                         ' Image2 repeats the Image1 steps and shares iImageCount, so a record's
                         ' second picture can land at the start of the next row.
-                        If IsDBNull(dr.Item("Image2")) Or CStr(dr.Item("Image2")) = "" Then
+                        If IsDBNull(dr.Item("Image2")) OrElse CStr(dr.Item("Image2")) = "" Then
                             sImageData = "Blank_256.png"
                         Else
                             udtFabric.Name = dr.Item("Name")
@@ -322,7 +322,7 @@ Module modImageGallery
                              udtShow.ShowType = "All" Then
                             If (Not IsDBNull(dr.Item("ColorFamily")) AndAlso CStr(dr.Item("ColorFamily")) = udtShow.ShowColorFamily) Or
                               udtShow.ShowColorFamily = "All" Then
-                                If IsDBNull(dr.Item("Image1")) Or CStr(dr.Item("Image1")) = "" Then
+                                If IsDBNull(dr.Item("Image1")) OrElse CStr(dr.Item("Image1")) = "" Then
                                     sImageData = "Blank_256.png"
                                 Else
                                     udtNotion.Name = dr.Item("Name")
@@ -372,7 +372,7 @@ Module modImageGallery
 
                             ' Second picture of the record, counted in the same odd/even pairing
                             ' as the first.
-                            If IsDBNull(dr.Item("Image2")) Or CStr(dr.Item("Image2")) = "" Then
+                            If IsDBNull(dr.Item("Image2")) OrElse CStr(dr.Item("Image2")) = "" Then
                                 sImageData = "Blank_256.png"
                             Else
                                 udtNotion.Name = dr.Item("Name")
@@ -470,7 +470,7 @@ Module modImageGallery
                              udtShow.ShowCompany = "All" Then
                             If (Not IsDBNull(dr.Item("ColorFamily")) AndAlso CStr(dr.Item("ColorFamily")) = udtShow.ShowColorFamily) Or
                               udtShow.ShowColorFamily = "All" Then
-                                If IsDBNull(dr.Item("Image1")) Or CStr(dr.Item("Image1")) = "" Then
+                                If IsDBNull(dr.Item("Image1")) OrElse CStr(dr.Item("Image1")) = "" Then
                                     sImageData = "Blank_256.png"
                                 Else
                                     udtEmbroidery.Name = dr.Item("Name")
@@ -516,7 +516,7 @@ Module modImageGallery
                                 End If
 
                     ' Image2 is handled with the same steps and the same pair counter as Image1.
-                    If IsDBNull(dr.Item("Image2")) Or CStr(dr.Item("Image2")) = "" Then
+                    If IsDBNull(dr.Item("Image2")) OrElse CStr(dr.Item("Image2")) = "" Then
                         sImageData = "Blank_256.png"
                     Else
                         udtEmbroidery.Name = dr.Item("Name")
@@ -609,7 +609,7 @@ Module modImageGallery
                     ' Type is the only category filter here. All lets every record through.
                     If (Not IsDBNull(dr.Item("Type")) AndAlso CStr(dr.Item("Type")) = udtShow.ShowType) Or
                         udtShow.ShowType = "All" Then
-                        If IsDBNull(dr.Item("Image1")) Or CStr(dr.Item("Image1")) = "" Then
+                        If IsDBNull(dr.Item("Image1")) OrElse CStr(dr.Item("Image1")) = "" Then
                             sImageData = "Blank_256.png"
                         Else
                             udtEquipment.Name = dr.Item("Name")
@@ -653,7 +653,7 @@ Module modImageGallery
                         End If
 
                     ' Image2 follows the same steps and shares the pair counter with Image1.
-                    If IsDBNull(dr.Item("Image2")) Or CStr(dr.Item("Image2")) = "" Then
+                    If IsDBNull(dr.Item("Image2")) OrElse CStr(dr.Item("Image2")) = "" Then
                         sImageData = "Blank_256.png"
                     Else
                         udtEquipment.Name = dr.Item("Name")
@@ -758,7 +758,7 @@ Module modImageGallery
                                 udtShow.ShowCategory = "All" Then
                             If (Not IsDBNull(dr.Item("BodyType")) AndAlso CStr(dr.Item("BodyType")) = udtShow.ShowBodyType) Or
                                     udtShow.ShowBodyType = "All" Then
-                                If IsDBNull(dr.Item("Image1")) Or CStr(dr.Item("Image1")) = "" Then
+                                If IsDBNull(dr.Item("Image1")) OrElse CStr(dr.Item("Image1")) = "" Then
                                     sImageData = "Blank_256.png"
                                 Else
                                     udtPattern.Name = dr.Item("Name")
@@ -805,7 +805,7 @@ Module modImageGallery
                                     End If
                                 End If
 
-                            If IsDBNull(dr.Item("Image2")) Or CStr(dr.Item("Image2")) = "" Then
+                            If IsDBNull(dr.Item("Image2")) OrElse CStr(dr.Item("Image2")) = "" Then
                                 sImageData = "Blank_256.png"
                             Else
                                 udtPattern.Name = dr.Item("Name")
@@ -999,7 +999,7 @@ Module modImageGallery
                                 udtShow.ShowSubject = "All" Then
                                     If (Not IsDBNull(dr.Item("Format")) AndAlso CStr(dr.Item("Format")) = udtShow.ShowFormats) Or
                                         (udtShow.ShowFormats = "All") Then
-                                        If IsDBNull(dr.Item("Image1")) Or CStr(dr.Item("Image1")) = "" Then
+                                        If IsDBNull(dr.Item("Image1")) OrElse CStr(dr.Item("Image1")) = "" Then
                                             sImageData = "Blank_256.png"
                                         Else
                                             udtBook.Name = dr.Item("Name")
@@ -1043,7 +1043,7 @@ Module modImageGallery
                                             End If
                                         End If
 
-                                    If IsDBNull(dr.Item("Image2")) Or CStr(dr.Item("Image2")) = "" Then
+                                    If IsDBNull(dr.Item("Image2")) OrElse CStr(dr.Item("Image2")) = "" Then
                                         sImageData = "Blank_256.png"
                                     Else
                                         udtBook.Name = dr.Item("Name")
@@ -1227,7 +1227,7 @@ Module modImageGallery
                     ' Type is the only category filter here. All lets every record through.
                     If (Not IsDBNull(dr.Item("Type")) AndAlso CStr(dr.Item("Type")) = udtShow.ShowType) Or
                         udtShow.ShowType = "All" Then
-                        If IsDBNull(dr.Item("Image1")) Or CStr(dr.Item("Image1")) = "" Then
+                        If IsDBNull(dr.Item("Image1")) OrElse CStr(dr.Item("Image1")) = "" Then
                             sImageData = "Blank_256.png"
                         Else
                             udtProject.Name = dr.Item("Name")
@@ -1269,7 +1269,7 @@ Module modImageGallery
                             End If
                         End If
 
-                    If IsDBNull(dr.Item("Image2")) Or CStr(dr.Item("Image2")) = "" Then
+                    If IsDBNull(dr.Item("Image2")) OrElse CStr(dr.Item("Image2")) = "" Then
                         sImageData = "Blank_256.png"
                     Else
                         udtProject.Name = dr.Item("Name")
