@@ -570,7 +570,7 @@ Partial Friend Module modGenerateHTML
             '-- Close out the document.
             sBodyText += "</body>" & vbCrLf
             sBodyText += "</html>" & vbCrLf
-        Catch myException As SqlException
+        Catch myException As SqlCeException
             Dim sCurrentSub As String = System.Reflection.MethodBase.GetCurrentMethod().Name
             GeneralError(sCurrentSub, myException)
         Finally
@@ -580,7 +580,7 @@ Partial Friend Module modGenerateHTML
         End Try
         udtFabric = udtOpenFabric
 
-        ' The file is written after the Try block, so it is also written when a SqlException was
+        ' The file is written after the Try block, so it is also written when a SqlCeException was
         ' handled. The content is then whatever sBodyText held at that point, possibly without the
         ' closing body and html tags. False overwrites an existing file instead of appending.
         ' WriteLine adds one trailing line break after the whole document.
