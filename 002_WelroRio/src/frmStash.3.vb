@@ -121,61 +121,61 @@ Partial Public Class frmStash
             GridView1.OptionsCustomization.AllowColumnResizing = True
             GridView1.OptionsCustomization.AllowSort = True
 
-            ' The variable names do not match field positions; only the Columns(n) index chooses
-            ' the field. For example, col2 is field 20 and is shown second, and col3 is field 1
-            ' and is shown third.
-            Dim col0 As DevExpress.XtraGrid.Columns.GridColumn = GridView1.Columns(0)
-            col0.VisibleIndex = 0
-            col0.Width = 200
-            col0.OptionsColumn.AllowEdit = False
+            ' Each variable is named after the field its Columns(n) index picks. For example,
+            ' colActive is field 20 and is shown second, and colConstruction is field 1 and is
+            ' shown third.
+            Dim colName As DevExpress.XtraGrid.Columns.GridColumn = GridView1.Columns(0)
+            colName.VisibleIndex = 0
+            colName.Width = 200
+            colName.OptionsColumn.AllowEdit = False
             ' No initial sort. AllowSort above still lets the user sort by clicking a header.
-            col0.SortOrder = DevExpress.Data.ColumnSortOrder.None
-            col0.AppearanceCell.TextOptions.HAlignment = DevExpress.Utils.HorzAlignment.Center
-            col0.AppearanceHeader.TextOptions.HAlignment = DevExpress.Utils.HorzAlignment.Center
+            colName.SortOrder = DevExpress.Data.ColumnSortOrder.None
+            colName.AppearanceCell.TextOptions.HAlignment = DevExpress.Utils.HorzAlignment.Center
+            colName.AppearanceHeader.TextOptions.HAlignment = DevExpress.Utils.HorzAlignment.Center
             ' Makes a copy of the current header font with the style set to regular, so the
             ' headers are not bold.
-            col0.AppearanceHeader.Font = New Font(col0.AppearanceHeader.Font, FontStyle.Regular)
+            colName.AppearanceHeader.Font = New Font(colName.AppearanceHeader.Font, FontStyle.Regular)
             ' In each block, Visible is set after VisibleIndex. Setting a VisibleIndex of 0 or
             ' more makes a column visible, so if the order were reversed, a column the settings
             ' turn off would reappear.
-            col0.Visible = True
+            colName.Visible = True
 
-            Dim col2 As DevExpress.XtraGrid.Columns.GridColumn = GridView1.Columns(20)
-            col2.VisibleIndex = 1
-            col2.Width = 75
-            col2.OptionsColumn.AllowEdit = True
-            col2.SortOrder = DevExpress.Data.ColumnSortOrder.None
-            col2.AppearanceCell.TextOptions.HAlignment = DevExpress.Utils.HorzAlignment.Center
-            col2.AppearanceHeader.TextOptions.HAlignment = DevExpress.Utils.HorzAlignment.Center
-            col2.AppearanceHeader.Font = New Font(col2.AppearanceHeader.Font, FontStyle.Regular)
-            col2.Visible = True
+            Dim colActive As DevExpress.XtraGrid.Columns.GridColumn = GridView1.Columns(20)
+            colActive.VisibleIndex = 1
+            colActive.Width = 75
+            colActive.OptionsColumn.AllowEdit = True
+            colActive.SortOrder = DevExpress.Data.ColumnSortOrder.None
+            colActive.AppearanceCell.TextOptions.HAlignment = DevExpress.Utils.HorzAlignment.Center
+            colActive.AppearanceHeader.TextOptions.HAlignment = DevExpress.Utils.HorzAlignment.Center
+            colActive.AppearanceHeader.Font = New Font(colActive.AppearanceHeader.Font, FontStyle.Regular)
+            colActive.Visible = True
 
-            Dim col3 As DevExpress.XtraGrid.Columns.GridColumn = GridView1.Columns(1)
-            col3.VisibleIndex = 2
-            col3.Width = 85
-            col3.OptionsColumn.AllowEdit = True
-            col3.SortOrder = DevExpress.Data.ColumnSortOrder.None
-            col3.AppearanceCell.TextOptions.HAlignment = DevExpress.Utils.HorzAlignment.Center
-            col3.AppearanceHeader.TextOptions.HAlignment = DevExpress.Utils.HorzAlignment.Center
-            col3.AppearanceHeader.Font = New Font(col3.AppearanceHeader.Font, FontStyle.Regular)
+            Dim colConstruction As DevExpress.XtraGrid.Columns.GridColumn = GridView1.Columns(1)
+            colConstruction.VisibleIndex = 2
+            colConstruction.Width = 85
+            colConstruction.OptionsColumn.AllowEdit = True
+            colConstruction.SortOrder = DevExpress.Data.ColumnSortOrder.None
+            colConstruction.AppearanceCell.TextOptions.HAlignment = DevExpress.Utils.HorzAlignment.Center
+            colConstruction.AppearanceHeader.TextOptions.HAlignment = DevExpress.Utils.HorzAlignment.Center
+            colConstruction.AppearanceHeader.Font = New Font(colConstruction.AppearanceHeader.Font, FontStyle.Regular)
             ' Each optional column takes its visibility from the user's saved fabric column
             ' settings.
-            col3.Visible = udtFabricSettings.Construction
-            col3.ColumnEdit = comboConstruction
+            colConstruction.Visible = udtFabricSettings.Construction
+            colConstruction.ColumnEdit = comboConstruction
             ' Shows the dropdown button in every row, not only in the focused cell.
-            col3.ShowButtonMode = DevExpress.XtraGrid.Views.Base.ShowButtonModeEnum.ShowAlways
+            colConstruction.ShowButtonMode = DevExpress.XtraGrid.Views.Base.ShowButtonModeEnum.ShowAlways
 
-            Dim col4 As DevExpress.XtraGrid.Columns.GridColumn = GridView1.Columns(2)
-            col4.VisibleIndex = 3
-            col4.Width = 75
-            col4.OptionsColumn.AllowEdit = True
-            col4.SortOrder = DevExpress.Data.ColumnSortOrder.None
-            col4.AppearanceCell.TextOptions.HAlignment = DevExpress.Utils.HorzAlignment.Center
-            col4.AppearanceHeader.TextOptions.HAlignment = DevExpress.Utils.HorzAlignment.Center
-            col4.AppearanceHeader.Font = New Font(col4.AppearanceHeader.Font, FontStyle.Regular)
-            col4.Visible = udtFabricSettings.Direction
-            col4.ColumnEdit = comboDirection
-            col4.ShowButtonMode = DevExpress.XtraGrid.Views.Base.ShowButtonModeEnum.ShowAlways
+            Dim colDirection As DevExpress.XtraGrid.Columns.GridColumn = GridView1.Columns(2)
+            colDirection.VisibleIndex = 3
+            colDirection.Width = 75
+            colDirection.OptionsColumn.AllowEdit = True
+            colDirection.SortOrder = DevExpress.Data.ColumnSortOrder.None
+            colDirection.AppearanceCell.TextOptions.HAlignment = DevExpress.Utils.HorzAlignment.Center
+            colDirection.AppearanceHeader.TextOptions.HAlignment = DevExpress.Utils.HorzAlignment.Center
+            colDirection.AppearanceHeader.Font = New Font(colDirection.AppearanceHeader.Font, FontStyle.Regular)
+            colDirection.Visible = udtFabricSettings.Direction
+            colDirection.ColumnEdit = comboDirection
+            colDirection.ShowButtonMode = DevExpress.XtraGrid.Views.Base.ShowButtonModeEnum.ShowAlways
 
             ' Field 26 is the highest position used here, which is where the 27-field minimum
             ' comes from.
@@ -205,140 +205,140 @@ Partial Public Class frmStash
             colLayout.ColumnEdit = comboLayout
             colLayout.ShowButtonMode = DevExpress.XtraGrid.Views.Base.ShowButtonModeEnum.ShowAlways
 
-            Dim col7 As DevExpress.XtraGrid.Columns.GridColumn = GridView1.Columns(9)
-            col7.VisibleIndex = 6
-            col7.Width = 75
-            col7.OptionsColumn.AllowEdit = True
-            col7.SortOrder = DevExpress.Data.ColumnSortOrder.None
-            col7.AppearanceCell.TextOptions.HAlignment = DevExpress.Utils.HorzAlignment.Center
-            col7.AppearanceHeader.TextOptions.HAlignment = DevExpress.Utils.HorzAlignment.Center
-            col7.AppearanceHeader.Font = New Font(col7.AppearanceHeader.Font, FontStyle.Regular)
-            col7.Visible = udtFabricSettings.Storage
+            Dim colStorage As DevExpress.XtraGrid.Columns.GridColumn = GridView1.Columns(9)
+            colStorage.VisibleIndex = 6
+            colStorage.Width = 75
+            colStorage.OptionsColumn.AllowEdit = True
+            colStorage.SortOrder = DevExpress.Data.ColumnSortOrder.None
+            colStorage.AppearanceCell.TextOptions.HAlignment = DevExpress.Utils.HorzAlignment.Center
+            colStorage.AppearanceHeader.TextOptions.HAlignment = DevExpress.Utils.HorzAlignment.Center
+            colStorage.AppearanceHeader.Font = New Font(colStorage.AppearanceHeader.Font, FontStyle.Regular)
+            colStorage.Visible = udtFabricSettings.Storage
 
-            Dim col8 As DevExpress.XtraGrid.Columns.GridColumn = GridView1.Columns(12)
-            col8.VisibleIndex = 7
-            col8.Width = 50
-            col8.OptionsColumn.AllowEdit = True
-            col8.SortOrder = DevExpress.Data.ColumnSortOrder.None
-            col8.AppearanceCell.TextOptions.HAlignment = DevExpress.Utils.HorzAlignment.Center
-            col8.AppearanceHeader.TextOptions.HAlignment = DevExpress.Utils.HorzAlignment.Center
-            col8.AppearanceHeader.Font = New Font(col8.AppearanceHeader.Font, FontStyle.Regular)
-            col8.Visible = udtFabricSettings.Width
+            Dim colWidth As DevExpress.XtraGrid.Columns.GridColumn = GridView1.Columns(12)
+            colWidth.VisibleIndex = 7
+            colWidth.Width = 50
+            colWidth.OptionsColumn.AllowEdit = True
+            colWidth.SortOrder = DevExpress.Data.ColumnSortOrder.None
+            colWidth.AppearanceCell.TextOptions.HAlignment = DevExpress.Utils.HorzAlignment.Center
+            colWidth.AppearanceHeader.TextOptions.HAlignment = DevExpress.Utils.HorzAlignment.Center
+            colWidth.AppearanceHeader.Font = New Font(colWidth.AppearanceHeader.Font, FontStyle.Regular)
+            colWidth.Visible = udtFabricSettings.Width
 
-            Dim col9 As DevExpress.XtraGrid.Columns.GridColumn = GridView1.Columns(13)
-            col9.VisibleIndex = 8
-            col9.Width = 50
-            col9.OptionsColumn.AllowEdit = True
-            col9.SortOrder = DevExpress.Data.ColumnSortOrder.None
-            col9.AppearanceCell.TextOptions.HAlignment = DevExpress.Utils.HorzAlignment.Center
-            col9.AppearanceHeader.TextOptions.HAlignment = DevExpress.Utils.HorzAlignment.Center
-            col9.AppearanceHeader.Font = New Font(col9.AppearanceHeader.Font, FontStyle.Regular)
-            col9.Visible = udtFabricSettings.Weight
+            Dim colWeight As DevExpress.XtraGrid.Columns.GridColumn = GridView1.Columns(13)
+            colWeight.VisibleIndex = 8
+            colWeight.Width = 50
+            colWeight.OptionsColumn.AllowEdit = True
+            colWeight.SortOrder = DevExpress.Data.ColumnSortOrder.None
+            colWeight.AppearanceCell.TextOptions.HAlignment = DevExpress.Utils.HorzAlignment.Center
+            colWeight.AppearanceHeader.TextOptions.HAlignment = DevExpress.Utils.HorzAlignment.Center
+            colWeight.AppearanceHeader.Font = New Font(colWeight.AppearanceHeader.Font, FontStyle.Regular)
+            colWeight.Visible = udtFabricSettings.Weight
 
-            Dim col10 As DevExpress.XtraGrid.Columns.GridColumn = GridView1.Columns(14)
-            col10.VisibleIndex = 9
-            col10.Width = 100
-            col10.OptionsColumn.AllowEdit = True
-            col10.SortOrder = DevExpress.Data.ColumnSortOrder.None
-            col10.AppearanceCell.TextOptions.HAlignment = DevExpress.Utils.HorzAlignment.Center
-            col10.AppearanceHeader.TextOptions.HAlignment = DevExpress.Utils.HorzAlignment.Center
-            col10.AppearanceHeader.Font = New Font(col10.AppearanceHeader.Font, FontStyle.Regular)
-            col10.Visible = udtFabricSettings.TopSelvage
+            Dim colTopSelvage As DevExpress.XtraGrid.Columns.GridColumn = GridView1.Columns(14)
+            colTopSelvage.VisibleIndex = 9
+            colTopSelvage.Width = 100
+            colTopSelvage.OptionsColumn.AllowEdit = True
+            colTopSelvage.SortOrder = DevExpress.Data.ColumnSortOrder.None
+            colTopSelvage.AppearanceCell.TextOptions.HAlignment = DevExpress.Utils.HorzAlignment.Center
+            colTopSelvage.AppearanceHeader.TextOptions.HAlignment = DevExpress.Utils.HorzAlignment.Center
+            colTopSelvage.AppearanceHeader.Font = New Font(colTopSelvage.AppearanceHeader.Font, FontStyle.Regular)
+            colTopSelvage.Visible = udtFabricSettings.TopSelvage
 
-            Dim col11 As DevExpress.XtraGrid.Columns.GridColumn = GridView1.Columns(15)
-            col11.VisibleIndex = 10
-            col11.Width = 100
-            col11.OptionsColumn.AllowEdit = True
-            col11.SortOrder = DevExpress.Data.ColumnSortOrder.None
-            col11.AppearanceCell.TextOptions.HAlignment = DevExpress.Utils.HorzAlignment.Center
-            col11.AppearanceHeader.TextOptions.HAlignment = DevExpress.Utils.HorzAlignment.Center
-            col11.AppearanceHeader.Font = New Font(col11.AppearanceHeader.Font, FontStyle.Regular)
-            col11.Visible = udtFabricSettings.BottomSelvage
+            Dim colBottomSelvage As DevExpress.XtraGrid.Columns.GridColumn = GridView1.Columns(15)
+            colBottomSelvage.VisibleIndex = 10
+            colBottomSelvage.Width = 100
+            colBottomSelvage.OptionsColumn.AllowEdit = True
+            colBottomSelvage.SortOrder = DevExpress.Data.ColumnSortOrder.None
+            colBottomSelvage.AppearanceCell.TextOptions.HAlignment = DevExpress.Utils.HorzAlignment.Center
+            colBottomSelvage.AppearanceHeader.TextOptions.HAlignment = DevExpress.Utils.HorzAlignment.Center
+            colBottomSelvage.AppearanceHeader.Font = New Font(colBottomSelvage.AppearanceHeader.Font, FontStyle.Regular)
+            colBottomSelvage.Visible = udtFabricSettings.BottomSelvage
 
-            Dim col12 As DevExpress.XtraGrid.Columns.GridColumn = GridView1.Columns(10)
-            col12.VisibleIndex = 11
-            col12.Width = 100
-            col12.OptionsColumn.AllowEdit = True
-            col12.SortOrder = DevExpress.Data.ColumnSortOrder.None
-            col12.AppearanceCell.TextOptions.HAlignment = DevExpress.Utils.HorzAlignment.Center
-            col12.AppearanceHeader.TextOptions.HAlignment = DevExpress.Utils.HorzAlignment.Center
-            col12.AppearanceHeader.Font = New Font(col12.AppearanceHeader.Font, FontStyle.Regular)
-            col12.Visible = udtFabricSettings.HStretch
+            Dim colHorzStretch As DevExpress.XtraGrid.Columns.GridColumn = GridView1.Columns(10)
+            colHorzStretch.VisibleIndex = 11
+            colHorzStretch.Width = 100
+            colHorzStretch.OptionsColumn.AllowEdit = True
+            colHorzStretch.SortOrder = DevExpress.Data.ColumnSortOrder.None
+            colHorzStretch.AppearanceCell.TextOptions.HAlignment = DevExpress.Utils.HorzAlignment.Center
+            colHorzStretch.AppearanceHeader.TextOptions.HAlignment = DevExpress.Utils.HorzAlignment.Center
+            colHorzStretch.AppearanceHeader.Font = New Font(colHorzStretch.AppearanceHeader.Font, FontStyle.Regular)
+            colHorzStretch.Visible = udtFabricSettings.HStretch
 
-            Dim col13 As DevExpress.XtraGrid.Columns.GridColumn = GridView1.Columns(11)
-            col13.VisibleIndex = 12
-            col13.Width = 100
-            col13.OptionsColumn.AllowEdit = True
-            col13.SortOrder = DevExpress.Data.ColumnSortOrder.None
-            col13.AppearanceCell.TextOptions.HAlignment = DevExpress.Utils.HorzAlignment.Center
-            col13.AppearanceHeader.TextOptions.HAlignment = DevExpress.Utils.HorzAlignment.Center
-            col13.AppearanceHeader.Font = New Font(col13.AppearanceHeader.Font, FontStyle.Regular)
-            col13.Visible = udtFabricSettings.VStretch
+            Dim colVertStretch As DevExpress.XtraGrid.Columns.GridColumn = GridView1.Columns(11)
+            colVertStretch.VisibleIndex = 12
+            colVertStretch.Width = 100
+            colVertStretch.OptionsColumn.AllowEdit = True
+            colVertStretch.SortOrder = DevExpress.Data.ColumnSortOrder.None
+            colVertStretch.AppearanceCell.TextOptions.HAlignment = DevExpress.Utils.HorzAlignment.Center
+            colVertStretch.AppearanceHeader.TextOptions.HAlignment = DevExpress.Utils.HorzAlignment.Center
+            colVertStretch.AppearanceHeader.Font = New Font(colVertStretch.AppearanceHeader.Font, FontStyle.Regular)
+            colVertStretch.Visible = udtFabricSettings.VStretch
 
-            Dim col14 As DevExpress.XtraGrid.Columns.GridColumn = GridView1.Columns(5)
-            col14.VisibleIndex = 13
-            col14.Width = 75
-            col14.OptionsColumn.AllowEdit = True
-            col14.SortOrder = DevExpress.Data.ColumnSortOrder.None
-            col14.AppearanceCell.TextOptions.HAlignment = DevExpress.Utils.HorzAlignment.Center
-            col14.AppearanceHeader.TextOptions.HAlignment = DevExpress.Utils.HorzAlignment.Center
-            col14.AppearanceHeader.Font = New Font(col14.AppearanceHeader.Font, FontStyle.Regular)
-            col14.Visible = udtFabricSettings.Description
+            Dim colDescription As DevExpress.XtraGrid.Columns.GridColumn = GridView1.Columns(5)
+            colDescription.VisibleIndex = 13
+            colDescription.Width = 75
+            colDescription.OptionsColumn.AllowEdit = True
+            colDescription.SortOrder = DevExpress.Data.ColumnSortOrder.None
+            colDescription.AppearanceCell.TextOptions.HAlignment = DevExpress.Utils.HorzAlignment.Center
+            colDescription.AppearanceHeader.TextOptions.HAlignment = DevExpress.Utils.HorzAlignment.Center
+            colDescription.AppearanceHeader.Font = New Font(colDescription.AppearanceHeader.Font, FontStyle.Regular)
+            colDescription.Visible = udtFabricSettings.Description
 
-            Dim col15 As DevExpress.XtraGrid.Columns.GridColumn = GridView1.Columns(4)
-            col15.Caption = "Fibers"
-            col15.VisibleIndex = 14
-            col15.Width = 75
-            col15.OptionsColumn.AllowEdit = True
-            col15.SortOrder = DevExpress.Data.ColumnSortOrder.None
-            col15.AppearanceCell.TextOptions.HAlignment = DevExpress.Utils.HorzAlignment.Center
-            col15.AppearanceHeader.TextOptions.HAlignment = DevExpress.Utils.HorzAlignment.Center
-            col15.AppearanceHeader.Font = New Font(col15.AppearanceHeader.Font, FontStyle.Regular)
-            col15.Visible = udtFabricSettings.Fibers
+            Dim colFiber As DevExpress.XtraGrid.Columns.GridColumn = GridView1.Columns(4)
+            colFiber.Caption = "Fibers"
+            colFiber.VisibleIndex = 14
+            colFiber.Width = 75
+            colFiber.OptionsColumn.AllowEdit = True
+            colFiber.SortOrder = DevExpress.Data.ColumnSortOrder.None
+            colFiber.AppearanceCell.TextOptions.HAlignment = DevExpress.Utils.HorzAlignment.Center
+            colFiber.AppearanceHeader.TextOptions.HAlignment = DevExpress.Utils.HorzAlignment.Center
+            colFiber.AppearanceHeader.Font = New Font(colFiber.AppearanceHeader.Font, FontStyle.Regular)
+            colFiber.Visible = udtFabricSettings.Fibers
 
-            Dim col16 As DevExpress.XtraGrid.Columns.GridColumn = GridView1.Columns(6)
-            col16.VisibleIndex = 15
-            col16.Width = 75
-            col16.OptionsColumn.AllowEdit = True
-            col16.SortOrder = DevExpress.Data.ColumnSortOrder.None
-            col16.AppearanceCell.TextOptions.HAlignment = DevExpress.Utils.HorzAlignment.Center
-            col16.AppearanceHeader.TextOptions.HAlignment = DevExpress.Utils.HorzAlignment.Center
-            col16.AppearanceHeader.Font = New Font(col16.AppearanceHeader.Font, FontStyle.Regular)
-            col16.Visible = udtFabricSettings.Colors
+            Dim colColors As DevExpress.XtraGrid.Columns.GridColumn = GridView1.Columns(6)
+            colColors.VisibleIndex = 15
+            colColors.Width = 75
+            colColors.OptionsColumn.AllowEdit = True
+            colColors.SortOrder = DevExpress.Data.ColumnSortOrder.None
+            colColors.AppearanceCell.TextOptions.HAlignment = DevExpress.Utils.HorzAlignment.Center
+            colColors.AppearanceHeader.TextOptions.HAlignment = DevExpress.Utils.HorzAlignment.Center
+            colColors.AppearanceHeader.Font = New Font(colColors.AppearanceHeader.Font, FontStyle.Regular)
+            colColors.Visible = udtFabricSettings.Colors
 
-            Dim col21 As DevExpress.XtraGrid.Columns.GridColumn = GridView1.Columns(19)
-            col21.VisibleIndex = 16
-            col21.Width = 100
-            col21.OptionsColumn.AllowEdit = True
-            col21.SortOrder = DevExpress.Data.ColumnSortOrder.None
-            col21.AppearanceCell.TextOptions.HAlignment = DevExpress.Utils.HorzAlignment.Center
-            col21.AppearanceHeader.TextOptions.HAlignment = DevExpress.Utils.HorzAlignment.Center
-            col21.AppearanceHeader.Font = New Font(col21.AppearanceHeader.Font, FontStyle.Regular)
-            col21.Visible = udtFabricSettings.Care
+            Dim colCare As DevExpress.XtraGrid.Columns.GridColumn = GridView1.Columns(19)
+            colCare.VisibleIndex = 16
+            colCare.Width = 100
+            colCare.OptionsColumn.AllowEdit = True
+            colCare.SortOrder = DevExpress.Data.ColumnSortOrder.None
+            colCare.AppearanceCell.TextOptions.HAlignment = DevExpress.Utils.HorzAlignment.Center
+            colCare.AppearanceHeader.TextOptions.HAlignment = DevExpress.Utils.HorzAlignment.Center
+            colCare.AppearanceHeader.Font = New Font(colCare.AppearanceHeader.Font, FontStyle.Regular)
+            colCare.Visible = udtFabricSettings.Care
 
-            Dim col17 As DevExpress.XtraGrid.Columns.GridColumn = GridView1.Columns(7)
-            col17.VisibleIndex = 17
-            col17.Width = 100
-            col17.OptionsColumn.AllowEdit = True
-            col17.SortOrder = DevExpress.Data.ColumnSortOrder.None
-            col17.AppearanceCell.TextOptions.HAlignment = DevExpress.Utils.HorzAlignment.Center
-            col17.AppearanceHeader.TextOptions.HAlignment = DevExpress.Utils.HorzAlignment.Center
-            col17.AppearanceHeader.Font = New Font(col17.AppearanceHeader.Font, FontStyle.Regular)
-            col17.Visible = udtFabricSettings.Source
+            Dim colSource As DevExpress.XtraGrid.Columns.GridColumn = GridView1.Columns(7)
+            colSource.VisibleIndex = 17
+            colSource.Width = 100
+            colSource.OptionsColumn.AllowEdit = True
+            colSource.SortOrder = DevExpress.Data.ColumnSortOrder.None
+            colSource.AppearanceCell.TextOptions.HAlignment = DevExpress.Utils.HorzAlignment.Center
+            colSource.AppearanceHeader.TextOptions.HAlignment = DevExpress.Utils.HorzAlignment.Center
+            colSource.AppearanceHeader.Font = New Font(colSource.AppearanceHeader.Font, FontStyle.Regular)
+            colSource.Visible = udtFabricSettings.Source
             ' The vendor list feeds the Source column.
-            col17.ColumnEdit = comboVendor
-            col17.ShowButtonMode = DevExpress.XtraGrid.Views.Base.ShowButtonModeEnum.ShowAlways
+            colSource.ColumnEdit = comboVendor
+            colSource.ShowButtonMode = DevExpress.XtraGrid.Views.Base.ShowButtonModeEnum.ShowAlways
 
-            Dim col18 As DevExpress.XtraGrid.Columns.GridColumn = GridView1.Columns(16)
-            col18.Caption = "Qty Bought"
-            col18.VisibleIndex = 18
-            col18.Width = 75
-            col18.OptionsColumn.AllowEdit = True
-            col18.SortOrder = DevExpress.Data.ColumnSortOrder.None
-            col18.AppearanceCell.TextOptions.HAlignment = DevExpress.Utils.HorzAlignment.Center
-            col18.AppearanceHeader.TextOptions.HAlignment = DevExpress.Utils.HorzAlignment.Center
-            col18.AppearanceHeader.Font = New Font(col18.AppearanceHeader.Font, FontStyle.Regular)
-            col18.Visible = udtFabricSettings.Quantity
+            Dim colQuantity As DevExpress.XtraGrid.Columns.GridColumn = GridView1.Columns(16)
+            colQuantity.Caption = "Qty Bought"
+            colQuantity.VisibleIndex = 18
+            colQuantity.Width = 75
+            colQuantity.OptionsColumn.AllowEdit = True
+            colQuantity.SortOrder = DevExpress.Data.ColumnSortOrder.None
+            colQuantity.AppearanceCell.TextOptions.HAlignment = DevExpress.Utils.HorzAlignment.Center
+            colQuantity.AppearanceHeader.TextOptions.HAlignment = DevExpress.Utils.HorzAlignment.Center
+            colQuantity.AppearanceHeader.Font = New Font(colQuantity.AppearanceHeader.Font, FontStyle.Regular)
+            colQuantity.Visible = udtFabricSettings.Quantity
 
             ' Uses the same Quantity setting as Qty Bought, so the amount and its units are always
             ' shown or hidden together.
@@ -353,76 +353,76 @@ Partial Public Class frmStash
             colUnits.AppearanceHeader.Font = New Font(colUnits.AppearanceHeader.Font, FontStyle.Regular)
             colUnits.Visible = udtFabricSettings.Quantity
 
-            Dim col19 As DevExpress.XtraGrid.Columns.GridColumn = GridView1.Columns(17)
-            col19.VisibleIndex = 20
-            col19.Width = 75
-            col19.OptionsColumn.AllowEdit = True
-            col19.SortOrder = DevExpress.Data.ColumnSortOrder.None
-            col19.AppearanceCell.TextOptions.HAlignment = DevExpress.Utils.HorzAlignment.Center
-            col19.AppearanceHeader.TextOptions.HAlignment = DevExpress.Utils.HorzAlignment.Center
-            col19.AppearanceHeader.Font = New Font(col19.AppearanceHeader.Font, FontStyle.Regular)
-            col19.Visible = udtFabricSettings.QuantityLeft
+            Dim colQtyLeft As DevExpress.XtraGrid.Columns.GridColumn = GridView1.Columns(17)
+            colQtyLeft.VisibleIndex = 20
+            colQtyLeft.Width = 75
+            colQtyLeft.OptionsColumn.AllowEdit = True
+            colQtyLeft.SortOrder = DevExpress.Data.ColumnSortOrder.None
+            colQtyLeft.AppearanceCell.TextOptions.HAlignment = DevExpress.Utils.HorzAlignment.Center
+            colQtyLeft.AppearanceHeader.TextOptions.HAlignment = DevExpress.Utils.HorzAlignment.Center
+            colQtyLeft.AppearanceHeader.Font = New Font(colQtyLeft.AppearanceHeader.Font, FontStyle.Regular)
+            colQtyLeft.Visible = udtFabricSettings.QuantityLeft
 
-            Dim col20 As DevExpress.XtraGrid.Columns.GridColumn = GridView1.Columns(18)
-            col20.VisibleIndex = 21
-            col20.Width = 75
-            col20.OptionsColumn.AllowEdit = True
-            col20.SortOrder = DevExpress.Data.ColumnSortOrder.None
-            col20.AppearanceCell.TextOptions.HAlignment = DevExpress.Utils.HorzAlignment.Center
-            col20.AppearanceHeader.TextOptions.HAlignment = DevExpress.Utils.HorzAlignment.Center
-            col20.AppearanceHeader.Font = New Font(col20.AppearanceHeader.Font, FontStyle.Regular)
-            col20.Visible = udtFabricSettings.Price
+            Dim colPrice As DevExpress.XtraGrid.Columns.GridColumn = GridView1.Columns(18)
+            colPrice.VisibleIndex = 21
+            colPrice.Width = 75
+            colPrice.OptionsColumn.AllowEdit = True
+            colPrice.SortOrder = DevExpress.Data.ColumnSortOrder.None
+            colPrice.AppearanceCell.TextOptions.HAlignment = DevExpress.Utils.HorzAlignment.Center
+            colPrice.AppearanceHeader.TextOptions.HAlignment = DevExpress.Utils.HorzAlignment.Center
+            colPrice.AppearanceHeader.Font = New Font(colPrice.AppearanceHeader.Font, FontStyle.Regular)
+            colPrice.Visible = udtFabricSettings.Price
 
-            Dim col5 As DevExpress.XtraGrid.Columns.GridColumn = GridView1.Columns(8)
-            col5.VisibleIndex = 22
-            col5.Width = 75
-            col5.OptionsColumn.AllowEdit = True
-            col5.SortOrder = DevExpress.Data.ColumnSortOrder.None
-            col5.AppearanceCell.TextOptions.HAlignment = DevExpress.Utils.HorzAlignment.Center
-            col5.AppearanceHeader.TextOptions.HAlignment = DevExpress.Utils.HorzAlignment.Center
-            col5.AppearanceHeader.Font = New Font(col5.AppearanceHeader.Font, FontStyle.Regular)
-            col5.Visible = udtFabricSettings.DatePurchased
+            Dim colDate As DevExpress.XtraGrid.Columns.GridColumn = GridView1.Columns(8)
+            colDate.VisibleIndex = 22
+            colDate.Width = 75
+            colDate.OptionsColumn.AllowEdit = True
+            colDate.SortOrder = DevExpress.Data.ColumnSortOrder.None
+            colDate.AppearanceCell.TextOptions.HAlignment = DevExpress.Utils.HorzAlignment.Center
+            colDate.AppearanceHeader.TextOptions.HAlignment = DevExpress.Utils.HorzAlignment.Center
+            colDate.AppearanceHeader.Font = New Font(colDate.AppearanceHeader.Font, FontStyle.Regular)
+            colDate.Visible = udtFabricSettings.DatePurchased
 
-            Dim col22 As DevExpress.XtraGrid.Columns.GridColumn = GridView1.Columns(21)
-            col22.VisibleIndex = 23
-            col22.Width = 100
-            col22.OptionsColumn.AllowEdit = True
-            col22.SortOrder = DevExpress.Data.ColumnSortOrder.None
-            col22.AppearanceCell.TextOptions.HAlignment = DevExpress.Utils.HorzAlignment.Center
-            col22.AppearanceHeader.TextOptions.HAlignment = DevExpress.Utils.HorzAlignment.Center
-            col22.AppearanceHeader.Font = New Font(col22.AppearanceHeader.Font, FontStyle.Regular)
+            Dim colColorName As DevExpress.XtraGrid.Columns.GridColumn = GridView1.Columns(21)
+            colColorName.VisibleIndex = 23
+            colColorName.Width = 100
+            colColorName.OptionsColumn.AllowEdit = True
+            colColorName.SortOrder = DevExpress.Data.ColumnSortOrder.None
+            colColorName.AppearanceCell.TextOptions.HAlignment = DevExpress.Utils.HorzAlignment.Center
+            colColorName.AppearanceHeader.TextOptions.HAlignment = DevExpress.Utils.HorzAlignment.Center
+            colColorName.AppearanceHeader.Font = New Font(colColorName.AppearanceHeader.Font, FontStyle.Regular)
             ' Field 21 is always hidden, whatever the settings say. It still gets display position
             ' 23.
-            col22.Visible = False
+            colColorName.Visible = False
 
-            Dim col23 As DevExpress.XtraGrid.Columns.GridColumn = GridView1.Columns(23)
-            col23.Caption = "Front Image"
-            col23.VisibleIndex = 24
-            col23.Width = 100
+            Dim colImage1 As DevExpress.XtraGrid.Columns.GridColumn = GridView1.Columns(23)
+            colImage1.Caption = "Front Image"
+            colImage1.VisibleIndex = 24
+            colImage1.Width = 100
             ' The image columns are read-only in the grid.
-            col23.OptionsColumn.AllowEdit = False
-            col23.SortOrder = DevExpress.Data.ColumnSortOrder.None
-            col23.AppearanceCell.TextOptions.HAlignment = DevExpress.Utils.HorzAlignment.Center
-            col23.AppearanceHeader.TextOptions.HAlignment = DevExpress.Utils.HorzAlignment.Center
-            col23.AppearanceHeader.Font = New Font(col23.AppearanceHeader.Font, FontStyle.Regular)
-            col23.Visible = udtFabricSettings.Image1
+            colImage1.OptionsColumn.AllowEdit = False
+            colImage1.SortOrder = DevExpress.Data.ColumnSortOrder.None
+            colImage1.AppearanceCell.TextOptions.HAlignment = DevExpress.Utils.HorzAlignment.Center
+            colImage1.AppearanceHeader.TextOptions.HAlignment = DevExpress.Utils.HorzAlignment.Center
+            colImage1.AppearanceHeader.Font = New Font(colImage1.AppearanceHeader.Font, FontStyle.Regular)
+            colImage1.Visible = udtFabricSettings.Image1
 
-            Dim colBack As DevExpress.XtraGrid.Columns.GridColumn = GridView1.Columns(24)
-            colBack.Caption = "Back Image"
-            colBack.VisibleIndex = 25
-            colBack.Width = 100
-            colBack.OptionsColumn.AllowEdit = False
-            colBack.SortOrder = DevExpress.Data.ColumnSortOrder.None
-            colBack.AppearanceCell.TextOptions.HAlignment = DevExpress.Utils.HorzAlignment.Center
-            colBack.AppearanceHeader.TextOptions.HAlignment = DevExpress.Utils.HorzAlignment.Center
-            colBack.AppearanceHeader.Font = New Font(colBack.AppearanceHeader.Font, FontStyle.Regular)
-            colBack.Visible = udtFabricSettings.Image2
+            Dim colImage2 As DevExpress.XtraGrid.Columns.GridColumn = GridView1.Columns(24)
+            colImage2.Caption = "Back Image"
+            colImage2.VisibleIndex = 25
+            colImage2.Width = 100
+            colImage2.OptionsColumn.AllowEdit = False
+            colImage2.SortOrder = DevExpress.Data.ColumnSortOrder.None
+            colImage2.AppearanceCell.TextOptions.HAlignment = DevExpress.Utils.HorzAlignment.Center
+            colImage2.AppearanceHeader.TextOptions.HAlignment = DevExpress.Utils.HorzAlignment.Center
+            colImage2.AppearanceHeader.Font = New Font(colImage2.AppearanceHeader.Font, FontStyle.Regular)
+            colImage2.Visible = udtFabricSettings.Image2
 
             ' Field 25 is always hidden. It only gets a display position so that every display
             ' slot from 0 to 26 is filled.
-            Dim col24 As DevExpress.XtraGrid.Columns.GridColumn = GridView1.Columns(25)
-            col24.VisibleIndex = 26
-            col24.Visible = False
+            Dim colUpgraded As DevExpress.XtraGrid.Columns.GridColumn = GridView1.Columns(25)
+            colUpgraded.VisibleIndex = 26
+            colUpgraded.Visible = False
 
             tblStash.MainView = GridView1
             ' Multi-select is on, so any selection made while the grid was being set up is cleared

@@ -104,48 +104,48 @@ Partial Public Class frmStash
             GridView1.OptionsCustomization.AllowColumnResizing = True
             GridView1.OptionsCustomization.AllowSort = True
 
-            ' The ID column is pinned first and is read-only, so users cannot edit the key.
-            Dim colStashID As DevExpress.XtraGrid.Columns.GridColumn = GridView1.Columns.Item(0)
-            colStashID.VisibleIndex = 0
-            colStashID.Width = 200
-            colStashID.OptionsColumn.AllowEdit = False
+            ' The Name column is pinned first and is read-only, so users cannot edit the key.
+            Dim colName As DevExpress.XtraGrid.Columns.GridColumn = GridView1.Columns.Item(0)
+            colName.VisibleIndex = 0
+            colName.Width = 200
+            colName.OptionsColumn.AllowEdit = False
             ' Clearing the sort order means the grid opens in data source order until the user
             ' clicks a header.
-            colStashID.SortOrder = ColumnSortOrder.None
-            colStashID.AppearanceCell.TextOptions.HAlignment = HorzAlignment.Center
-            colStashID.AppearanceHeader.TextOptions.HAlignment = HorzAlignment.Center
+            colName.SortOrder = ColumnSortOrder.None
+            colName.AppearanceCell.TextOptions.HAlignment = HorzAlignment.Center
+            colName.AppearanceHeader.TextOptions.HAlignment = HorzAlignment.Center
             ' Each header gets a new Font based on its current one, so only the style changes to
             ' Regular and the family and size are kept.
-            colStashID.AppearanceHeader.Font = New Font(colStashID.AppearanceHeader.Font, FontStyle.Regular)
-            colStashID.Visible = True
+            colName.AppearanceHeader.Font = New Font(colName.AppearanceHeader.Font, FontStyle.Regular)
+            colName.Visible = True
 
             ' Data position and display position differ. Field 15 appears second on screen, just
-            ' after the ID at field 0.
-            Dim colQuantity As DevExpress.XtraGrid.Columns.GridColumn = GridView1.Columns.Item(15)
-            colQuantity.VisibleIndex = 1
-            colQuantity.Width = 50
-            colQuantity.OptionsColumn.AllowEdit = True
-            colQuantity.SortOrder = ColumnSortOrder.None
-            colQuantity.AppearanceCell.TextOptions.HAlignment = HorzAlignment.Center
-            colQuantity.AppearanceHeader.TextOptions.HAlignment = HorzAlignment.Center
-            colQuantity.AppearanceHeader.Font = New Font(colQuantity.AppearanceHeader.Font, FontStyle.Regular)
-            colQuantity.Visible = True
+            ' after the Name at field 0.
+            Dim colActive As DevExpress.XtraGrid.Columns.GridColumn = GridView1.Columns.Item(15)
+            colActive.VisibleIndex = 1
+            colActive.Width = 50
+            colActive.OptionsColumn.AllowEdit = True
+            colActive.SortOrder = ColumnSortOrder.None
+            colActive.AppearanceCell.TextOptions.HAlignment = HorzAlignment.Center
+            colActive.AppearanceHeader.TextOptions.HAlignment = HorzAlignment.Center
+            colActive.AppearanceHeader.Font = New Font(colActive.AppearanceHeader.Font, FontStyle.Regular)
+            colActive.Visible = True
 
             ' This column is shown by the Construction setting and edited with the fixed
-            ' Construction list, not by any quantity setting.
-            Dim colQuantityDesc As DevExpress.XtraGrid.Columns.GridColumn = GridView1.Columns.Item(1)
-            colQuantityDesc.VisibleIndex = 2
-            colQuantityDesc.Width = 85
-            colQuantityDesc.OptionsColumn.AllowEdit = True
-            colQuantityDesc.SortOrder = ColumnSortOrder.None
-            colQuantityDesc.AppearanceCell.TextOptions.HAlignment = HorzAlignment.Center
-            colQuantityDesc.AppearanceHeader.TextOptions.HAlignment = HorzAlignment.Center
-            colQuantityDesc.AppearanceHeader.Font = New Font(colQuantityDesc.AppearanceHeader.Font, FontStyle.Regular)
-            colQuantityDesc.Visible = udtNotionSettings.Construction
-            colQuantityDesc.ColumnEdit = Construction
+            ' Construction list.
+            Dim colConstruction As DevExpress.XtraGrid.Columns.GridColumn = GridView1.Columns.Item(1)
+            colConstruction.VisibleIndex = 2
+            colConstruction.Width = 85
+            colConstruction.OptionsColumn.AllowEdit = True
+            colConstruction.SortOrder = ColumnSortOrder.None
+            colConstruction.AppearanceCell.TextOptions.HAlignment = HorzAlignment.Center
+            colConstruction.AppearanceHeader.TextOptions.HAlignment = HorzAlignment.Center
+            colConstruction.AppearanceHeader.Font = New Font(colConstruction.AppearanceHeader.Font, FontStyle.Regular)
+            colConstruction.Visible = udtNotionSettings.Construction
+            colConstruction.ColumnEdit = Construction
             ' ShowAlways draws the drop-down button in every row, not only in the focused cell.
             ' That makes it clear which columns are pick lists.
-            colQuantityDesc.ShowButtonMode = DevExpress.XtraGrid.Views.Base.ShowButtonModeEnum.ShowAlways
+            colConstruction.ShowButtonMode = DevExpress.XtraGrid.Views.Base.ShowButtonModeEnum.ShowAlways
 
             Dim colType As DevExpress.XtraGrid.Columns.GridColumn = GridView1.Columns.Item(7)
             colType.Caption = "Type"
@@ -243,15 +243,15 @@ Partial Public Class frmStash
             colFibers.AppearanceHeader.Font = New Font(colFibers.AppearanceHeader.Font, FontStyle.Regular)
             colFibers.Visible = udtNotionSettings.Fibers
 
-            Dim colUPC As DevExpress.XtraGrid.Columns.GridColumn = GridView1.Columns.Item(3)
-            colUPC.VisibleIndex = 12
-            colUPC.Width = 75
-            colUPC.OptionsColumn.AllowEdit = True
-            colUPC.SortOrder = ColumnSortOrder.None
-            colUPC.AppearanceCell.TextOptions.HAlignment = HorzAlignment.Center
-            colUPC.AppearanceHeader.TextOptions.HAlignment = HorzAlignment.Center
-            colUPC.AppearanceHeader.Font = New Font(colUPC.AppearanceHeader.Font, FontStyle.Regular)
-            colUPC.Visible = udtNotionSettings.Colors
+            Dim colColors As DevExpress.XtraGrid.Columns.GridColumn = GridView1.Columns.Item(3)
+            colColors.VisibleIndex = 12
+            colColors.Width = 75
+            colColors.OptionsColumn.AllowEdit = True
+            colColors.SortOrder = ColumnSortOrder.None
+            colColors.AppearanceCell.TextOptions.HAlignment = HorzAlignment.Center
+            colColors.AppearanceHeader.TextOptions.HAlignment = HorzAlignment.Center
+            colColors.AppearanceHeader.Font = New Font(colColors.AppearanceHeader.Font, FontStyle.Regular)
+            colColors.Visible = udtNotionSettings.Colors
 
             Dim colCare As DevExpress.XtraGrid.Columns.GridColumn = GridView1.Columns.Item(19)
             colCare.VisibleIndex = 13
@@ -329,16 +329,16 @@ Partial Public Class frmStash
             colDateBought.AppearanceHeader.Font = New Font(colDateBought.AppearanceHeader.Font, FontStyle.Regular)
             colDateBought.Visible = udtNotionSettings.DatePurchased
 
-            Dim colNotes As DevExpress.XtraGrid.Columns.GridColumn = GridView1.Columns.Item(17)
-            colNotes.VisibleIndex = 20
-            colNotes.Width = 100
-            colNotes.OptionsColumn.AllowEdit = True
-            colNotes.SortOrder = ColumnSortOrder.None
-            colNotes.AppearanceCell.TextOptions.HAlignment = HorzAlignment.Center
-            colNotes.AppearanceHeader.TextOptions.HAlignment = HorzAlignment.Center
-            colNotes.AppearanceHeader.Font = New Font(colNotes.AppearanceHeader.Font, FontStyle.Regular)
-            ' Notes stays hidden whatever the saved notion settings say.
-            colNotes.Visible = False
+            Dim colColorName As DevExpress.XtraGrid.Columns.GridColumn = GridView1.Columns.Item(17)
+            colColorName.VisibleIndex = 20
+            colColorName.Width = 100
+            colColorName.OptionsColumn.AllowEdit = True
+            colColorName.SortOrder = ColumnSortOrder.None
+            colColorName.AppearanceCell.TextOptions.HAlignment = HorzAlignment.Center
+            colColorName.AppearanceHeader.TextOptions.HAlignment = HorzAlignment.Center
+            colColorName.AppearanceHeader.Font = New Font(colColorName.AppearanceHeader.Font, FontStyle.Regular)
+            ' ColorName stays hidden whatever the saved notion settings say.
+            colColorName.Visible = False
 
             Dim colImage1 As DevExpress.XtraGrid.Columns.GridColumn = GridView1.Columns.Item(20)
             colImage1.Caption = "Front Image"
@@ -363,10 +363,10 @@ Partial Public Class frmStash
             colImage2.AppearanceHeader.Font = New Font(colImage2.AppearanceHeader.Font, FontStyle.Regular)
             colImage2.Visible = udtNotionSettings.Image2
 
-            ' The update date keeps a position in the order but is always hidden.
-            Dim colDateUpdate As DevExpress.XtraGrid.Columns.GridColumn = GridView1.Columns.Item(22)
-            colDateUpdate.VisibleIndex = 23
-            colDateUpdate.Visible = False
+            ' The Upgraded flag keeps a position in the order but is always hidden.
+            Dim colUpgraded As DevExpress.XtraGrid.Columns.GridColumn = GridView1.Columns.Item(22)
+            colUpgraded.VisibleIndex = 23
+            colUpgraded.Visible = False
 
             ' Every column is configured before this view is made the main view. The selection is
             ' then cleared so no rows start out selected, even with multi-select on.

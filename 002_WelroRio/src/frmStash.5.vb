@@ -120,80 +120,80 @@ Partial Public Class frmStash
             Me.GridView1.OptionsCustomization.AllowColumnResizing = True
             Me.GridView1.OptionsCustomization.AllowSort = True
 
-            'ID
+            'name
             'set the column widths and captions here
-            Dim colType As DevExpress.XtraGrid.Columns.GridColumn
+            Dim colName As DevExpress.XtraGrid.Columns.GridColumn
             ' Each column is found by its position in the data source, not by its field name. If
             ' the source fields are reordered, added or removed, every index here points at the
             ' wrong field. A source with fewer than 18 fields makes the later lookups fail, and
             ' the routine stops at the catch.
-            colType = GridView1.Columns(0)
+            colName = GridView1.Columns(0)
 
             ' VisibleIndex sets the display order, which is different from the source position. In
             ' this example, source field 13 is shown second.
-            colType.VisibleIndex = 0
-            colType.Width = 200
-            ' The ID column is the only data column that the user cannot edit.
-            colType.OptionsColumn.AllowEdit = False
-            colType.SortOrder = DevExpress.Data.ColumnSortOrder.None
+            colName.VisibleIndex = 0
+            colName.Width = 200
+            ' The Name column is the only data column that the user cannot edit.
+            colName.OptionsColumn.AllowEdit = False
+            colName.SortOrder = DevExpress.Data.ColumnSortOrder.None
             'align the text
-            colType.AppearanceCell.TextOptions.HAlignment = HorzAlignment.Center        'set the values of this column to be centered
+            colName.AppearanceCell.TextOptions.HAlignment = HorzAlignment.Center        'set the values of this column to be centered
 
             'align the column caption to the center
-            colType.AppearanceHeader.TextOptions.HAlignment = HorzAlignment.Center
+            colName.AppearanceHeader.TextOptions.HAlignment = HorzAlignment.Center
 
             'make the column caption non bold
-            colType.AppearanceHeader.Font = New Font(colType.AppearanceHeader.Font, FontStyle.Regular)
+            colName.AppearanceHeader.Font = New Font(colName.AppearanceHeader.Font, FontStyle.Regular)
 
-            ' ID and design text are always shown. The other columns follow the saved preferences
+            ' Name and Active are always shown. The other columns follow the saved preferences
             ' in udtEmbroiderySettings.
-            colType.Visible = True
+            colName.Visible = True
 
-            'design text
-            Dim colLogin As DevExpress.XtraGrid.Columns.GridColumn
-            ' Source position 13 is shown second, right after the ID.
-            colLogin = GridView1.Columns(13)
+            'active
+            Dim colActive As DevExpress.XtraGrid.Columns.GridColumn
+            ' Source position 13 is shown second, right after the Name.
+            colActive = GridView1.Columns(13)
 
-            colLogin.VisibleIndex = 1
-            colLogin.Width = 50
-            colLogin.OptionsColumn.AllowEdit = True
-            colLogin.SortOrder = DevExpress.Data.ColumnSortOrder.None
+            colActive.VisibleIndex = 1
+            colActive.Width = 50
+            colActive.OptionsColumn.AllowEdit = True
+            colActive.SortOrder = DevExpress.Data.ColumnSortOrder.None
             'align the text
-            colLogin.AppearanceCell.TextOptions.HAlignment = HorzAlignment.Center        'set the values of this column to be centered
+            colActive.AppearanceCell.TextOptions.HAlignment = HorzAlignment.Center        'set the values of this column to be centered
 
             'align the column caption to the center
-            colLogin.AppearanceHeader.TextOptions.HAlignment = HorzAlignment.Center
+            colActive.AppearanceHeader.TextOptions.HAlignment = HorzAlignment.Center
 
             'make the column caption non bold
-            colLogin.AppearanceHeader.Font = New Font(colLogin.AppearanceHeader.Font, FontStyle.Regular)
+            colActive.AppearanceHeader.Font = New Font(colActive.AppearanceHeader.Font, FontStyle.Regular)
 
-            colLogin.Visible = True
+            colActive.Visible = True
 
             'category
-            Dim colLastname As DevExpress.XtraGrid.Columns.GridColumn
-            colLastname = GridView1.Columns(1)
+            Dim colCategory As DevExpress.XtraGrid.Columns.GridColumn
+            colCategory = GridView1.Columns(1)
 
-            colLastname.VisibleIndex = 2
-            colLastname.Width = 85
-            colLastname.OptionsColumn.AllowEdit = True
-            colLastname.SortOrder = DevExpress.Data.ColumnSortOrder.None
+            colCategory.VisibleIndex = 2
+            colCategory.Width = 85
+            colCategory.OptionsColumn.AllowEdit = True
+            colCategory.SortOrder = DevExpress.Data.ColumnSortOrder.None
             'align the text
-            colLastname.AppearanceCell.TextOptions.HAlignment = HorzAlignment.Center        'set the values of this column to be centered
+            colCategory.AppearanceCell.TextOptions.HAlignment = HorzAlignment.Center        'set the values of this column to be centered
 
             'align the column caption to the center
-            colLastname.AppearanceHeader.TextOptions.HAlignment = HorzAlignment.Center
+            colCategory.AppearanceHeader.TextOptions.HAlignment = HorzAlignment.Center
 
             'make the column caption non bold
-            colLastname.AppearanceHeader.Font = New Font(colLastname.AppearanceHeader.Font, FontStyle.Regular)
+            colCategory.AppearanceHeader.Font = New Font(colCategory.AppearanceHeader.Font, FontStyle.Regular)
 
             ' Visible is assigned after VisibleIndex so that the saved preference decides last
             ' whether the column appears.
-            colLastname.Visible = udtEmbroiderySettings.Category
+            colCategory.Visible = udtEmbroiderySettings.Category
 
             'use the combobox
-            colLastname.ColumnEdit = itmComboCategory       'category combo
+            colCategory.ColumnEdit = itmComboCategory       'category combo
             'display combobox down arrow button
-            colLastname.ShowButtonMode = DevExpress.XtraGrid.Views.Base.ShowButtonModeEnum.ShowAlways
+            colCategory.ShowButtonMode = DevExpress.XtraGrid.Views.Base.ShowButtonModeEnum.ShowAlways
 
             'company
             Dim colCompany As DevExpress.XtraGrid.Columns.GridColumn
@@ -420,26 +420,26 @@ Partial Public Class frmStash
 
             colNotes.Visible = udtEmbroiderySettings.Notes
 
-            'location
-            Dim colLocation As DevExpress.XtraGrid.Columns.GridColumn
-            colLocation = GridView1.Columns(15)
+            'color name
+            Dim colColorName As DevExpress.XtraGrid.Columns.GridColumn
+            colColorName = GridView1.Columns(15)
 
-            colLocation.VisibleIndex = 14
-            colLocation.Width = 100
-            colLocation.OptionsColumn.AllowEdit = True
+            colColorName.VisibleIndex = 14
+            colColorName.Width = 100
+            colColorName.OptionsColumn.AllowEdit = True
 
-            colLocation.SortOrder = DevExpress.Data.ColumnSortOrder.None
+            colColorName.SortOrder = DevExpress.Data.ColumnSortOrder.None
             'align the text
-            colLocation.AppearanceCell.TextOptions.HAlignment = HorzAlignment.Center        'set the values of this column to be centered
+            colColorName.AppearanceCell.TextOptions.HAlignment = HorzAlignment.Center        'set the values of this column to be centered
 
             'align the column caption to the center
-            colLocation.AppearanceHeader.TextOptions.HAlignment = HorzAlignment.Center
+            colColorName.AppearanceHeader.TextOptions.HAlignment = HorzAlignment.Center
 
             'make the column caption non bold
-            colLocation.AppearanceHeader.Font = New Font(colLocation.AppearanceHeader.Font, FontStyle.Regular)
+            colColorName.AppearanceHeader.Font = New Font(colColorName.AppearanceHeader.Font, FontStyle.Regular)
 
-            ' Location is hidden whatever the saved settings say.
-            colLocation.Visible = False
+            ' ColorName is hidden whatever the saved settings say.
+            colColorName.Visible = False
 
             'image 1
             Dim colImage2 As DevExpress.XtraGrid.Columns.GridColumn
@@ -467,61 +467,61 @@ Partial Public Class frmStash
             colImage2.Visible = udtEmbroiderySettings.Image2
 
             'image 2
-            Dim colImage As DevExpress.XtraGrid.Columns.GridColumn
+            Dim colImage1 As DevExpress.XtraGrid.Columns.GridColumn
             ' Source position 14 gets the caption Image 2, and its visibility follows the Image1
             ' preference.
-            colImage = GridView1.Columns(14)
+            colImage1 = GridView1.Columns(14)
 
             'change the caption
-            colImage.Caption = "Image 2"
+            colImage1.Caption = "Image 2"
 
-            colImage.VisibleIndex = 16
-            colImage.Width = 100
-            colImage.OptionsColumn.AllowEdit = False      'make the column value not editable by the user
-            colImage.SortOrder = DevExpress.Data.ColumnSortOrder.None
+            colImage1.VisibleIndex = 16
+            colImage1.Width = 100
+            colImage1.OptionsColumn.AllowEdit = False      'make the column value not editable by the user
+            colImage1.SortOrder = DevExpress.Data.ColumnSortOrder.None
             'align the text
-            colImage.AppearanceCell.TextOptions.HAlignment = HorzAlignment.Center        'set the values of this column to be centered
+            colImage1.AppearanceCell.TextOptions.HAlignment = HorzAlignment.Center        'set the values of this column to be centered
 
             'align the column caption to the center
-            colImage.AppearanceHeader.TextOptions.HAlignment = HorzAlignment.Center
+            colImage1.AppearanceHeader.TextOptions.HAlignment = HorzAlignment.Center
 
             'make the column caption non bold
-            colImage.AppearanceHeader.Font = New Font(colImage.AppearanceHeader.Font, FontStyle.Regular)
+            colImage1.AppearanceHeader.Font = New Font(colImage1.AppearanceHeader.Font, FontStyle.Regular)
 
             ' This pairs the Image 2 caption with the Image1 setting.
-            colImage.Visible = udtEmbroiderySettings.Image1
+            colImage1.Visible = udtEmbroiderySettings.Image1
 
-            'origin of embroidery
-            Dim colOrigin As DevExpress.XtraGrid.Columns.GridColumn
-            ' Origin is set up in full but always hidden.
-            colOrigin = GridView1.Columns(11)
+            'price
+            Dim colPrice As DevExpress.XtraGrid.Columns.GridColumn
+            ' Price is set up in full but always hidden.
+            colPrice = GridView1.Columns(11)
 
-            colOrigin.VisibleIndex = 17
-            colOrigin.Width = 100
-            colOrigin.OptionsColumn.AllowEdit = True
-            colOrigin.SortOrder = DevExpress.Data.ColumnSortOrder.None
+            colPrice.VisibleIndex = 17
+            colPrice.Width = 100
+            colPrice.OptionsColumn.AllowEdit = True
+            colPrice.SortOrder = DevExpress.Data.ColumnSortOrder.None
             'align the text
-            colOrigin.AppearanceCell.TextOptions.HAlignment = HorzAlignment.Center        'set the values of this column to be centered
+            colPrice.AppearanceCell.TextOptions.HAlignment = HorzAlignment.Center        'set the values of this column to be centered
 
             'align the column caption to the center
-            colOrigin.AppearanceHeader.TextOptions.HAlignment = HorzAlignment.Center
+            colPrice.AppearanceHeader.TextOptions.HAlignment = HorzAlignment.Center
 
             'make the column caption non bold
-            colOrigin.AppearanceHeader.Font = New Font(colOrigin.AppearanceHeader.Font, FontStyle.Regular)
+            colPrice.AppearanceHeader.Font = New Font(colPrice.AppearanceHeader.Font, FontStyle.Regular)
 
-            ' Origin is hidden whatever the saved settings say.
-            colOrigin.Visible = False
+            ' Price is hidden whatever the saved settings say.
+            colPrice.Visible = False
 
-            'meterage
-            Dim colMeters As DevExpress.XtraGrid.Columns.GridColumn
-            ' Meterage only gets an order slot and is then hidden. It keeps its default width,
+            'upgraded
+            Dim colUpgraded As DevExpress.XtraGrid.Columns.GridColumn
+            ' Upgraded only gets an order slot and is then hidden. It keeps its default width,
             ' alignment and edit settings.
-            colMeters = GridView1.Columns(17)
+            colUpgraded = GridView1.Columns(17)
 
             ' 18 is the last display slot, so hidden columns take the end positions 14, 17 and 18.
-            colMeters.VisibleIndex = 18
+            colUpgraded.VisibleIndex = 18
 
-            colMeters.Visible = False
+            colUpgraded.Visible = False
 
             ' The view is attached only after every column has been configured.
             Me.tblStash.MainView = GridView1

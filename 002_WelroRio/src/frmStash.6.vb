@@ -71,36 +71,36 @@ Partial Public Class frmStash
             GridView1.OptionsCustomization.AllowColumnResizing = True
             GridView1.OptionsCustomization.AllowSort = True
 
-            Dim colID As DevExpress.XtraGrid.Columns.GridColumn
+            Dim colName As DevExpress.XtraGrid.Columns.GridColumn
             With GridView1
                 ' The first field is always shown and is read-only, whatever the user settings
                 ' hold.
-                colID = GridView1.Columns(0)
-                colID.VisibleIndex = 0
-                colID.Width = 200
-                colID.OptionsColumn.AllowEdit = False
+                colName = GridView1.Columns(0)
+                colName.VisibleIndex = 0
+                colName.Width = 200
+                colName.OptionsColumn.AllowEdit = False
                 ' No column starts sorted. Users can still sort by header because AllowSort is on.
-                colID.SortOrder = DevExpress.Data.ColumnSortOrder.None
-                colID.AppearanceCell.TextOptions.HAlignment = HorzAlignment.Center
-                colID.AppearanceHeader.TextOptions.HAlignment = HorzAlignment.Center
-                colID.AppearanceHeader.Font = New Font(colID.AppearanceHeader.Font, FontStyle.Regular)
-                colID.Visible = True
+                colName.SortOrder = DevExpress.Data.ColumnSortOrder.None
+                colName.AppearanceCell.TextOptions.HAlignment = HorzAlignment.Center
+                colName.AppearanceHeader.TextOptions.HAlignment = HorzAlignment.Center
+                colName.AppearanceHeader.Font = New Font(colName.AppearanceHeader.Font, FontStyle.Regular)
+                colName.Visible = True
             End With
 
             With GridView1
-                Dim colEquipmentID As DevExpress.XtraGrid.Columns.GridColumn
+                Dim colActive As DevExpress.XtraGrid.Columns.GridColumn
                 ' Display order differs from field order. For example, field 14 shows second and
                 ' field 18 shows eighth, so the visible sequence is fields 0, 14, 1–5, 18, 6–13,
                 ' 16, 17, 15.
-                colEquipmentID = GridView1.Columns(14) 'EquipmentID 
-                colEquipmentID.VisibleIndex = 1
-                colEquipmentID.Width = 50
-                colEquipmentID.OptionsColumn.AllowEdit = True
-                colEquipmentID.SortOrder = DevExpress.Data.ColumnSortOrder.None
-                colEquipmentID.AppearanceCell.TextOptions.HAlignment = HorzAlignment.Center
-                colEquipmentID.AppearanceHeader.TextOptions.HAlignment = HorzAlignment.Center
-                colEquipmentID.AppearanceHeader.Font = New Font(colEquipmentID.AppearanceHeader.Font, FontStyle.Regular)
-                colEquipmentID.Visible = True
+                colActive = GridView1.Columns(14) 'Active 
+                colActive.VisibleIndex = 1
+                colActive.Width = 50
+                colActive.OptionsColumn.AllowEdit = True
+                colActive.SortOrder = DevExpress.Data.ColumnSortOrder.None
+                colActive.AppearanceCell.TextOptions.HAlignment = HorzAlignment.Center
+                colActive.AppearanceHeader.TextOptions.HAlignment = HorzAlignment.Center
+                colActive.AppearanceHeader.Font = New Font(colActive.AppearanceHeader.Font, FontStyle.Regular)
+                colActive.Visible = True
             End With
 
             With GridView1
@@ -339,11 +339,11 @@ Partial Public Class frmStash
                 colNotes.AppearanceHeader.Font = New Font(colNotes.AppearanceHeader.Font, FontStyle.Regular)
                 colNotes.Visible = udtEquipmentSettings.Notes
             End With
-            'Image Column Cannot be used with cell editor.
-            Dim colBytes As DevExpress.XtraGrid.Columns.GridColumn
-            colBytes = GridView1.Columns(19)
-            colBytes.VisibleIndex = 19
-            colBytes.Visible = False
+            'Upgraded is always hidden.
+            Dim colUpgraded As DevExpress.XtraGrid.Columns.GridColumn
+            colUpgraded = GridView1.Columns(19)
+            colUpgraded.VisibleIndex = 19
+            colUpgraded.Visible = False
             ' The view is made the grid's main view only after all columns are configured.
             tblStash.MainView = GridView1
             ' Clears any selection so that no rows start out selected, even with multi-select

@@ -108,32 +108,32 @@ Partial Public Class frmStash
             '===============================================
             '            Pattern Maker Settings
             '===============================================
-            Dim colFitLv As GridColumn = GridView1.Columns(0)                           'LevelName
-            ' The level name is always column 0, always shown and read-only. Unlike most columns,
+            Dim colName As GridColumn = GridView1.Columns(0)                            'Name
+            ' The name is always column 0, always shown and read-only. Unlike most columns,
             ' it does not depend on the saved settings.
-            colFitLv.VisibleIndex = 0 : colFitLv.Width = 200                            'Size
-            colFitLv.OptionsColumn.AllowEdit = False                                    'Disallow editing in grid
+            colName.VisibleIndex = 0 : colName.Width = 200                              'Size
+            colName.OptionsColumn.AllowEdit = False                                     'Disallow editing in grid
             ' Clears any sort on this column. The grid still allows sorting by header click,
             ' because AllowSort is on.
-            colFitLv.SortOrder = ColumnSortOrder.None                                   'Sort
-            colFitLv.AppearanceCell.TextOptions.HAlignment = HorzAlignment.Center       'Align
-            colFitLv.AppearanceHeader.TextOptions.HAlignment = HorzAlignment.Center
+            colName.SortOrder = ColumnSortOrder.None                                    'Sort
+            colName.AppearanceCell.TextOptions.HAlignment = HorzAlignment.Center        'Align
+            colName.AppearanceHeader.TextOptions.HAlignment = HorzAlignment.Center
             ' Builds a new font from the header's current one but in Regular style, so this header
             ' is not shown bold. The same is done for every column.
-            colFitLv.AppearanceHeader.Font = New Font(colFitLv.AppearanceHeader.Font, FontStyle.Regular)
-            colFitLv.Visible = True                                                     'Show
+            colName.AppearanceHeader.Font = New Font(colName.AppearanceHeader.Font, FontStyle.Regular)
+            colName.Visible = True                                                      'Show
 
-            'Col.1 - Pattern Number
-            Dim colPattern As GridColumn = GridView1.Columns(21)                        'PatternNo
-            ' The pattern number comes from source index 21 but always shows in the second place.
-            ' Like the level name, it ignores the saved settings.
-            colPattern.VisibleIndex = 1 : colPattern.Width = 50                         'Size
-            colPattern.OptionsColumn.AllowEdit = True                                   'Allow editing in grid
-            colPattern.SortOrder = ColumnSortOrder.None                                 'Sort
-            colPattern.AppearanceCell.TextOptions.HAlignment = HorzAlignment.Center     'Align
-            colPattern.AppearanceHeader.TextOptions.HAlignment = HorzAlignment.Center
-            colPattern.AppearanceHeader.Font = New Font(colPattern.AppearanceHeader.Font, FontStyle.Regular)
-            colPattern.Visible = True                                                   'Show
+            'Col.1 - Active
+            Dim colActive As GridColumn = GridView1.Columns(21)                         'Active
+            ' The Active flag comes from source index 21 but always shows in the second place.
+            ' Like the name, it ignores the saved settings.
+            colActive.VisibleIndex = 1 : colActive.Width = 50                           'Size
+            colActive.OptionsColumn.AllowEdit = True                                    'Allow editing in grid
+            colActive.SortOrder = ColumnSortOrder.None                                  'Sort
+            colActive.AppearanceCell.TextOptions.HAlignment = HorzAlignment.Center      'Align
+            colActive.AppearanceHeader.TextOptions.HAlignment = HorzAlignment.Center
+            colActive.AppearanceHeader.Font = New Font(colActive.AppearanceHeader.Font, FontStyle.Regular)
+            colActive.Visible = True                                                    'Show
 
             'Col.2 - Num
             Dim colNum As GridColumn = GridView1.Columns(1)                             'Num
@@ -407,10 +407,10 @@ Partial Public Class frmStash
             colImage4.Visible = udtPatternSettings.Image4                               'Show
 
             'Hide last column of grid.
-            Dim colRef As GridColumn = GridView1.Columns(24)                            'LvRef
+            Dim colUpgraded As GridColumn = GridView1.Columns(24)                       'Upgraded
             ' Its VisibleIndex of 26 puts it after Image 2 (25), but Visible False takes it out of
             ' view whatever the saved settings say.
-            colRef.VisibleIndex = 26 : colRef.Visible = False                           'Visible
+            colUpgraded.VisibleIndex = 26 : colUpgraded.Visible = False                 'Visible
 
             'Init Grid
             tblStash.MainView = GridView1                                           'Need stacked into Source Grid

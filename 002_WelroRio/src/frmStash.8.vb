@@ -150,31 +150,31 @@ Partial Public Class frmStash
             grdBook.AppearanceHeader.Font = New Font(grdBook.AppearanceHeader.Font, FontStyle.Regular)
             grdBook.Visible = True
 
-            Dim grdBookID As GridColumn
-            grdBookID = GridView1.Columns.Item(12) 'Primary key of Child in tblBooksStash table
-            grdBookID.VisibleIndex = 1
-            grdBookID.Width = 50
-            grdBookID.OptionsColumn.AllowEdit = True
-            grdBookID.SortOrder = DevExpress.Data.ColumnSortOrder.None
-            grdBookID.AppearanceCell.TextOptions.HAlignment = DevExpress.Utils.HorzAlignment.Center
-            grdBookID.AppearanceHeader.TextOptions.HAlignment = DevExpress.Utils.HorzAlignment.Center
-            grdBookID.AppearanceHeader.Font = New Font(grdBookID.AppearanceHeader.Font, FontStyle.Regular)
-            grdBookID.Visible = True
+            Dim grdActive As GridColumn
+            grdActive = GridView1.Columns.Item(12) 'Active flag
+            grdActive.VisibleIndex = 1
+            grdActive.Width = 50
+            grdActive.OptionsColumn.AllowEdit = True
+            grdActive.SortOrder = DevExpress.Data.ColumnSortOrder.None
+            grdActive.AppearanceCell.TextOptions.HAlignment = DevExpress.Utils.HorzAlignment.Center
+            grdActive.AppearanceHeader.TextOptions.HAlignment = DevExpress.Utils.HorzAlignment.Center
+            grdActive.AppearanceHeader.Font = New Font(grdActive.AppearanceHeader.Font, FontStyle.Regular)
+            grdActive.Visible = True
 
-            Dim grdBookTitel As GridColumn
-            grdBookTitel = GridView1.Columns.Item(1) 'Title of Book
-            grdBookTitel.Caption = "Title"
-            grdBookTitel.VisibleIndex = 2
-            grdBookTitel.Width = 85
-            grdBookTitel.OptionsColumn.AllowEdit = True
-            grdBookTitel.SortOrder = DevExpress.Data.ColumnSortOrder.None
-            grdBookTitel.AppearanceCell.TextOptions.HAlignment = DevExpress.Utils.HorzAlignment.Center
-            grdBookTitel.AppearanceHeader.TextOptions.HAlignment = DevExpress.Utils.HorzAlignment.Center
-            grdBookTitel.AppearanceHeader.Font = New Font(grdBookTitel.AppearanceHeader.Font, FontStyle.Regular)
+            Dim grdTitle2 As GridColumn
+            grdTitle2 = GridView1.Columns.Item(1) 'Second line of the title
+            grdTitle2.Caption = "Title"
+            grdTitle2.VisibleIndex = 2
+            grdTitle2.Width = 85
+            grdTitle2.OptionsColumn.AllowEdit = True
+            grdTitle2.SortOrder = DevExpress.Data.ColumnSortOrder.None
+            grdTitle2.AppearanceCell.TextOptions.HAlignment = DevExpress.Utils.HorzAlignment.Center
+            grdTitle2.AppearanceHeader.TextOptions.HAlignment = DevExpress.Utils.HorzAlignment.Center
+            grdTitle2.AppearanceHeader.Font = New Font(grdTitle2.AppearanceHeader.Font, FontStyle.Regular)
             ' Visible is assigned after VisibleIndex because a non-negative VisibleIndex shows a
             ' column again. In this order a false user setting still hides the column; swapped,
             ' every setting-driven column would show.
-            grdBookTitel.Visible = udtBookSettings.Name2
+            grdTitle2.Visible = udtBookSettings.Name2
 
             Dim grdCategory As GridColumn
             grdCategory = GridView1.Columns.Item(8)
@@ -378,23 +378,23 @@ Partial Public Class frmStash
             grdImage4.Visible = udtBookSettings.Image4
 
             'This is moved to the very bottom of the grid for appearance, and it is hidden
-            Dim grdTrueBookID As GridColumn
-            grdTrueBookID = GridView1.Columns.Item(13) 'Primary key of Parent tblStash
+            Dim grdUpgraded As GridColumn
+            grdUpgraded = GridView1.Columns.Item(13) 'Upgraded flag
             ' A VisibleIndex is assigned, but Visible = False below hides the column anyway. It
-            ' keeps the parent key in the row data without showing it.
-            grdTrueBookID.VisibleIndex = 20
-            grdTrueBookID.Width = 100
-            grdTrueBookID.OptionsColumn.AllowEdit = False
-            grdTrueBookID.SortOrder = DevExpress.Data.ColumnSortOrder.None
-            grdTrueBookID.AppearanceCell.TextOptions.HAlignment = DevExpress.Utils.HorzAlignment.Center
-            grdTrueBookID.AppearanceHeader.TextOptions.HAlignment = DevExpress.Utils.HorzAlignment.Center
-            grdTrueBookID.AppearanceHeader.Font = New Font(grdTrueBookID.AppearanceHeader.Font, FontStyle.Regular)
-            grdTrueBookID.Visible = False 'This is the True Primary key.
+            ' keeps the Upgraded flag in the row data without showing it.
+            grdUpgraded.VisibleIndex = 20
+            grdUpgraded.Width = 100
+            grdUpgraded.OptionsColumn.AllowEdit = False
+            grdUpgraded.SortOrder = DevExpress.Data.ColumnSortOrder.None
+            grdUpgraded.AppearanceCell.TextOptions.HAlignment = DevExpress.Utils.HorzAlignment.Center
+            grdUpgraded.AppearanceHeader.TextOptions.HAlignment = DevExpress.Utils.HorzAlignment.Center
+            grdUpgraded.AppearanceHeader.Font = New Font(grdUpgraded.AppearanceHeader.Font, FontStyle.Regular)
+            grdUpgraded.Visible = False
 
             'The remaining column is placed at the end of the grid and hidden.
             Dim grdRowIndex As GridColumn
             grdRowIndex = GridView1.Columns.Item(21)
-            ' Same as the parent key: it gets a position, then is hidden by the next line.
+            ' Same as Upgraded: it gets a position, then is hidden by the next line.
             grdRowIndex.VisibleIndex = 21
             grdRowIndex.Visible = False
 

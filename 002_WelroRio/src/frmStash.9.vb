@@ -85,7 +85,7 @@ Partial Public Class frmStash
                 .Visible = True
             End With
 
-            With GridView1.Columns(11) '11=ImageNo
+            With GridView1.Columns(11) '11=Active
                 .VisibleIndex = 1
                 .Width = 50
                 .OptionsColumn.AllowEdit = True
@@ -305,8 +305,8 @@ Partial Public Class frmStash
                 .Visible = udtProjectSettings.Image4
             End With
 
-            ' ID stays in the view so its value travels with the row, but it is never shown.
-            With GridView1.Columns(19) '19=ID
+            ' Upgraded stays in the view so its value travels with the row, but it is never shown.
+            With GridView1.Columns(19) '19=Upgraded
                 .VisibleIndex = 19
                 .Visible = False
             End With
