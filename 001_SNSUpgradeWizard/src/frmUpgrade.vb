@@ -27,7 +27,7 @@ Public Class frmUpgrade
 
     End Sub
 
-    Private Sub btnImport_Click(sender As System.Object, e As System.EventArgs) Handles btnUpgrade.Click
+    Private Sub btnUpgrade_Click(sender As System.Object, e As System.EventArgs) Handles btnUpgrade.Click
 
         'determine if Stitch-n-Stash files are found in the directory
 

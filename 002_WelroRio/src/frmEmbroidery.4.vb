@@ -438,7 +438,7 @@ Partial Public Class frmEmbroidery
         LoadEmbroideryListBox()
 
     End Sub
-    Private Sub cboShowType_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cboShowCompany.SelectedIndexChanged
+    Private Sub cboShowCompany_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cboShowCompany.SelectedIndexChanged
 
         If bIsLoading = True Then Exit Sub
         ' The company filter is kept in udtShow.ShowCompany, which LoadEmbroideryListBox filters on.
@@ -453,7 +453,7 @@ Partial Public Class frmEmbroidery
         LoadEmbroideryListBox()
 
     End Sub
-    Private Sub cboConstruction_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cboCategory.SelectedIndexChanged
+    Private Sub cboCategory_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cboCategory.SelectedIndexChanged
 
         If bIsLoading = True Then Exit Sub
 
@@ -478,7 +478,7 @@ Partial Public Class frmEmbroidery
         cboCompany.Text = udtEmbroidery.Company
 
     End Sub
-    Private Sub btnExport_ItemClick(sender As Object, e As ItemClickEventArgs) Handles btnPrint.ItemClick
+    Private Sub btnPrint_ItemClick(sender As Object, e As ItemClickEventArgs) Handles btnPrint.ItemClick
 
         ' A report needs a record that has been opened or saved on this form.
         If Not bEmbroiderySaved Then
@@ -674,7 +674,7 @@ Partial Public Class frmEmbroidery
         DeleteEmbroideryCompanyRecord()
 
     End Sub
-    Private Sub cboAddCategory_Click(sender As Object, e As EventArgs) Handles btnAddCategory.Click
+    Private Sub btnAddCategory_Click(sender As Object, e As EventArgs) Handles btnAddCategory.Click
 
         If cboCategory.Text = "" Then
             sMsg = "Please enter a category."
@@ -698,7 +698,7 @@ Partial Public Class frmEmbroidery
         End If
 
     End Sub
-    Private Sub cboDeleteCategory_Click(sender As Object, e As EventArgs) Handles btnDeleteCategory.Click
+    Private Sub btnDeleteCategory_Click(sender As Object, e As EventArgs) Handles btnDeleteCategory.Click
 
         If cboCategory.Text = "" Then
             sMsg = "Please select a category."

@@ -26,7 +26,7 @@ Partial Public Class frmEmbroidery
 
     End Sub
 
-    Private Sub tabMain_Click(sender As Object, e As DevExpress.XtraTab.TabPageChangedEventArgs) Handles tabMain.SelectedPageChanged
+    Private Sub tabMain_SelectedPageChanged(sender As Object, e As DevExpress.XtraTab.TabPageChangedEventArgs) Handles tabMain.SelectedPageChanged
 
         Const FOLDER_NAME As String = "Embroidery"
 

@@ -49,7 +49,7 @@ Public Class frmEmbroideryViews
         Dispose()
     End Sub
 
-    Private Sub cboShowType_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cboShowCompany.SelectedIndexChanged
+    Private Sub cboShowCompany_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cboShowCompany.SelectedIndexChanged
         If bIsLoading Then Exit Sub
         udtShow.ShowCompany = cboShowCompany.Text
     End Sub

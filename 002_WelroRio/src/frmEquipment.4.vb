@@ -671,7 +671,7 @@ Partial Public Class frmEquipment
         Clipboard.SetText(rtfNotes.Text)
     End Sub
 
-    Private Sub tabMain_Click(sender As Object, e As TabPageChangedEventArgs) Handles tabMain.SelectedPageChanged
+    Private Sub tabMain_SelectedPageChanged(sender As Object, e As TabPageChangedEventArgs) Handles tabMain.SelectedPageChanged
 
         ' The preview is rebuilt from scratch on every visit to the second tab.
         If e.Page Is tabMain.TabPages(1) Then

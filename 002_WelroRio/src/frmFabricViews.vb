@@ -5,7 +5,7 @@ Public Class frmFabricViews
     Private bIsLoading As Boolean = False
     Private udtShowAtOpen As NewShowSetting
 
-    Private Sub frmFilter_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
+    Private Sub frmFabricViews_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
 
         Try
 

@@ -7,7 +7,7 @@ Imports Microsoft.VisualBasic.FileIO.FileSystem
 Partial Public Class frmFabrics
     Inherits DevExpress.XtraEditors.XtraForm
 
-    Private Sub frmMaterials_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub frmFabrics_Load(sender As Object, e As EventArgs) Handles MyBase.Load
 
         Dim bResult As Boolean = True
 

@@ -209,7 +209,7 @@ Partial Public Class frmFabrics
 
     End Sub
 
-    Private Sub tabMain_Click(sender As Object, e As DevExpress.XtraTab.TabPageChangedEventArgs) Handles tabMain.SelectedPageChanged
+    Private Sub tabMain_SelectedPageChanged(sender As Object, e As DevExpress.XtraTab.TabPageChangedEventArgs) Handles tabMain.SelectedPageChanged
         ' The second tab holds the print page, which is rebuilt each time it is opened so that it
         ' shows the current record.
         If e.Page Is tabMain.TabPages(1) Then

@@ -9,7 +9,7 @@ Partial Public Class frmGallery
     ''' Builds every filter combo, then the first catalog: all kinds, all items, medium thumbnails,
     ''' wide layout.
     ''' </summary>
-    Private Sub frmViewer_Load(ByVal sender As Object, ByVal e As EventArgs) Handles MyBase.Load
+    Private Sub frmGallery_Load(ByVal sender As Object, ByVal e As EventArgs) Handles MyBase.Load
 
         Try
             ' While this is True, the combo handlers leave udtShow alone and chkActive ignores
@@ -284,7 +284,7 @@ Partial Public Class frmGallery
 
     End Sub
 
-    Private Sub cboEMBShowType_SelectedIndexChanged(ByVal sender As Object, ByVal e As EventArgs) Handles cboEMBShowCompany.SelectedIndexChanged
+    Private Sub cboEMBShowCompany_SelectedIndexChanged(ByVal sender As Object, ByVal e As EventArgs) Handles cboEMBShowCompany.SelectedIndexChanged
 
         If bIsLoading = False Then udtShow.ShowCompany = cboEMBShowCompany.Text
         GenerateCatalogHTML(sStashType, sView, sSize, sWidth)

@@ -44,7 +44,7 @@ Public Class frmHelp
         End Try
     End Sub
 
-    Private Sub frmHelpView_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
+    Private Sub frmHelp_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
         gbShowHelp = False
         Me.Dispose()
     End Sub

@@ -58,7 +58,7 @@ Public Class frmNotionViews
 
     End Sub
 
-    Private Sub cboShowConstruction_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cboShowNConstruction.SelectedIndexChanged
+    Private Sub cboShowNConstruction_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cboShowNConstruction.SelectedIndexChanged
 
         ' Each change goes into udtShow at once; Select only closes the form, and Cancel puts back
         ' the filters it opened with.

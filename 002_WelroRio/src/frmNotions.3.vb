@@ -500,7 +500,7 @@ Partial Public Class frmNotions
             Call LoadNotionsListBox()
         End If
     End Sub
-    Private Sub cboShowConstruction_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboShowNConstruction.SelectedIndexChanged
+    Private Sub cboShowNConstruction_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboShowNConstruction.SelectedIndexChanged
         If Not bIsLoading Then
             udtShow.ShowConstruction = cboShowNConstruction.Text
             Call LoadNotionsListBox()

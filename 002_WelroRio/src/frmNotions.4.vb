@@ -105,7 +105,7 @@ Partial Public Class frmNotions
     End Sub
 
     ' printing   #########################################################################################
-    Private Sub tabMain_Click(sender As Object, e As TabPageChangedEventArgs) Handles tabMain.SelectedPageChanged
+    Private Sub tabMain_SelectedPageChanged(sender As Object, e As TabPageChangedEventArgs) Handles tabMain.SelectedPageChanged
         ' TabPages is zero-based, so index 1 is the second tab. The print view is rebuilt on every
         ' visit so it shows the current record.
         If e.Page Is tabMain.TabPages(1) Then

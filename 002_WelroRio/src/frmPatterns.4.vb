@@ -289,7 +289,7 @@ Partial Public Class frmPatterns
 #End Region
 
 #Region "Tab Control Changed"
-    Private Sub tabMain_Click(sender As Object, e As DevExpress.XtraTab.TabPageChangedEventArgs) Handles tabMain.SelectedPageChanged
+    Private Sub tabMain_SelectedPageChanged(sender As Object, e As DevExpress.XtraTab.TabPageChangedEventArgs) Handles tabMain.SelectedPageChanged
         ' TabPages is zero-based, so index 1 is the second tab. The report is rebuilt each time
         ' that tab opens, so it follows the current record.
         If e.Page Is tabMain.TabPages(1) Then   'navigate to Report page

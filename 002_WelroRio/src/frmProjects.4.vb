@@ -521,7 +521,7 @@ Partial Public Class frmProjects
         Clipboard.SetText(Me.rtfNotes.Text)
     End Sub
 
-    Private Sub tabMain_Click(sender As Object, e As TabPageChangedEventArgs) Handles tabMain.SelectedPageChanged
+    Private Sub tabMain_SelectedPageChanged(sender As Object, e As TabPageChangedEventArgs) Handles tabMain.SelectedPageChanged
 
         ' TabPages(1) is the second tab. The preview is rebuilt on every switch to it, so it
         ' reflects the current udtProject values.

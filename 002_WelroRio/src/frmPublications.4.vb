@@ -430,7 +430,7 @@ Partial Public Class frmPublications
 
 #Region "Tab Page Changed"
 
-    Private Sub tabMain_Click(sender As Object, e As DevExpress.XtraTab.TabPageChangedEventArgs) Handles tabMain.SelectedPageChanged
+    Private Sub tabMain_SelectedPageChanged(sender As Object, e As DevExpress.XtraTab.TabPageChangedEventArgs) Handles tabMain.SelectedPageChanged
         ' TabPages is zero-based, so index 1 is the second tab. The single-record HTML is rebuilt
         ' each time that tab is selected, so it always reflects the current udtBook.
         If e.Page Is tabMain.TabPages(1) Then

@@ -6,7 +6,7 @@ Partial Public Class frmStash
     Inherits DevExpress.XtraEditors.XtraForm
 
 
-    Private Sub frmGrid_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub frmStash_Load(sender As Object, e As EventArgs) Handles MyBase.Load
 
         Try
 

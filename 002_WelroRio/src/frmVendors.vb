@@ -181,7 +181,7 @@ Public Class frmVendors
 
     End Sub
 
-    Private Sub tsNew_ItemClick(sender As System.Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles btnNew.ItemClick
+    Private Sub btnNew_ItemClick(sender As System.Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles btnNew.ItemClick
         'Create a new entry
 
         'if user is revising a current record
@@ -196,7 +196,7 @@ Public Class frmVendors
 
     End Sub
 
-    Private Sub tsOpen_ItemClick(sender As System.Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles btnOpen.ItemClick
+    Private Sub btnOpen_ItemClick(sender As System.Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles btnOpen.ItemClick
         'get current selected record
         GetHTMLPath("Source", sHTMLName)
 
@@ -217,7 +217,7 @@ Public Class frmVendors
 
     End Sub
 
-    Private Sub tsSave_ItemClick(sender As System.Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles btnSave.ItemClick
+    Private Sub btnSave_ItemClick(sender As System.Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles btnSave.ItemClick
         SaveVendor()
 
     End Sub
@@ -288,7 +288,7 @@ Public Class frmVendors
 
     End Sub
 
-    Private Sub tsDelete_ItemClick(sender As System.Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles btnDelete.ItemClick
+    Private Sub btnDelete_ItemClick(sender As System.Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles btnDelete.ItemClick
         'delete record from databases and clear the controls
         sMsg = "This command CANNOT be undone.  Delete vendor record " & udtVendor.Name & "?"
         iResponse = CustomBox(sMsg, 2)
@@ -321,7 +321,7 @@ Public Class frmVendors
 
     End Sub
 
-    Private Sub tsHelp_ItemClick(sender As System.Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles btnHelp.ItemClick
+    Private Sub btnHelp_ItemClick(sender As System.Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles btnHelp.ItemClick
         'show help data
         frmHelp.Show()
 

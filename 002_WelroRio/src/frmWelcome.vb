@@ -52,7 +52,7 @@ Public Class frmWelcome
         frmPatterns.Show()
     End Sub
 
-    Private Sub btnBooks_Click(sender As Object, e As EventArgs) Handles btnPublications.Click
+    Private Sub btnPublications_Click(sender As Object, e As EventArgs) Handles btnPublications.Click
         giWelcomeFlag = 3
         Me.Dispose()
 
@@ -100,7 +100,7 @@ Public Class frmWelcome
         frmStash.Show()
     End Sub
 
-    Private Sub btnGallery_Click(sender As Object, e As EventArgs) Handles btnImages.Click
+    Private Sub btnImages_Click(sender As Object, e As EventArgs) Handles btnImages.Click
         giWelcomeFlag = 9
         Me.Dispose()
 
@@ -108,7 +108,7 @@ Public Class frmWelcome
         frmGallery.Show()
     End Sub
 
-    Private Sub btnReports_Click(sender As Object, e As EventArgs) Handles btnEditor.Click
+    Private Sub btnEditor_Click(sender As Object, e As EventArgs) Handles btnEditor.Click
         giWelcomeFlag = 10
         Me.Dispose()
 
