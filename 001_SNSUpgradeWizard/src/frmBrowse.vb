@@ -185,7 +185,7 @@ Public Class frmBrowse
         ' The folder is accepted only if it holds Databases\SNS.sdf.
         If Not IO.File.Exists(gsSNSPath & "\Databases\SNS.sdf") Then
             sMsg = "The Stitch-n-Stash v2 files are not located in this folder.  Please browse to the location of the Stitch-n-Stash v2 files."
-            iResponse = CustomBox(sMsg, 1)
+            iResponse = CustomBox(sMsg, MsgBoxOk)
             Exit Sub
         Else
             ' The folder is passed back before the form is disposed.

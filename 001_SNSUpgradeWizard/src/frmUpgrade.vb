@@ -37,17 +37,17 @@ Public Class frmUpgrade
             ' browse elsewhere first.
             sMsg = "The Stitch-n-Stash v2 files are not located in this folder.  " &
                 "Please browse to the location of the Stitch-n-Stash v2 files."
-            iResponse = CustomBox(sMsg, 1)
+            iResponse = CustomBox(sMsg, MsgBoxOk)
 
             Exit Sub
         End If
 
 
         sMsg = "This process may take several minutes.  Press Yes to continue."
-        iResponse = CustomBox(sMsg, 2)
+        iResponse = CustomBox(sMsg, MsgBoxYesNo)
         ' Only a CustomBox result of 2 goes on to the upgrade; any other answer leaves without
         ' changes.
-        If iResponse <> 2 Then
+        If iResponse <> MsgYes Then
             Exit Sub
         End If
 

@@ -23,7 +23,7 @@ Module modUpgrade
 			frmUpgrade.ProgressBar1.Update()
 
 			sMsg = "The upgrade to Stitch-n-Stash v7 has been completed."
-			iResponse = CustomBox(sMsg, 1)
+			iResponse = CustomBox(sMsg, MsgBoxOk)
             frmUpgrade.ProgressBar1.Visible = False
 			' Reached only after FieldUpdate and the message box have returned without an
 			' exception.

@@ -25,7 +25,7 @@ Module modUpgradeErrorCodes
         sMsg = sMsg & "Source: " & theError.Source & vbCrLf
 
         msg = vbCrLf & "Please record this error and contact technical support."
-        answer = CustomBox(sMsg & msg, 1)
+        answer = CustomBox(sMsg & msg, MsgBoxOk)
         sMsg = sMsg & vbCrLf & "*****************************************"
 
         ErrorLog(sMsg, False)

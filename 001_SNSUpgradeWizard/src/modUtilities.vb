@@ -159,19 +159,19 @@ Module modUtilities
     ''' </summary>
     Friend Function CustomBox(ByVal sInfo As String, ByVal bStyle As Integer) As Integer
         Select Case bStyle
-            Case 1
+            Case MsgBoxOk
                 frmDialog.btn0.Visible = True
                 frmDialog.btn1.Visible = False
                 frmDialog.btn2.Visible = False
                 frmDialog.btn3.Visible = False
 
-            Case 2
+            Case MsgBoxYesNo
                 frmDialog.btn0.Visible = False
                 frmDialog.btn1.Visible = True
                 frmDialog.btn2.Visible = True
                 frmDialog.btn3.Visible = False
 
-            Case 3
+            Case MsgBoxYesNoCancel
                 frmDialog.btn0.Visible = False
                 frmDialog.btn1.Visible = True
                 frmDialog.btn2.Visible = True

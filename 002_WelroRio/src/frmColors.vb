@@ -45,7 +45,7 @@ Public Class frmColors
                 ' valid count is entered.
                 If CInt(txtNumColors.Text) < 1 Or CInt(txtNumColors.Text) > 10 Then
                     sMsg = "Please enter a number between 1 and 10."
-                    iResponse = CustomBox(sMsg, 1)
+                    iResponse = CustomBox(sMsg, MsgBoxOk)
                     txtNumColors.Text = ""
                     udtColor.NumColors = 0
 
@@ -73,9 +73,9 @@ Public Class frmColors
 
     Private Sub btnNew_ItemClick(sender As System.Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles btnNew.ItemClick
         sMsg = "This command cannot be undone.  Clear colors?"
-        iResponse = CustomBox(sMsg, 2)
+        iResponse = CustomBox(sMsg, MsgBoxYesNo)
         ' CustomBox returns 2 when the user confirms.
-        If iResponse = 2 Then
+        If iResponse = MsgYes Then
             txtName.Text = ""
             txtNumColors.Text = ""
             For iCtr As Integer = 0 To 9
@@ -100,7 +100,7 @@ Public Class frmColors
         ' palette is highlighted.
         If udtColor.Name = "" Then
             sMsg = "Please select the color palette to open."
-            iResponse = CustomBox(sMsg, 1)
+            iResponse = CustomBox(sMsg, MsgBoxOk)
             Exit Sub
         Else
             ' All ten slots are cleared before loading, so slots past the loaded palette's count
@@ -137,12 +137,12 @@ Public Class frmColors
 
         If txtName.Text = "" Then
             sMsg = "Please enter a name for the color palette."
-            iResponse = CustomBox(sMsg, 1)
+            iResponse = CustomBox(sMsg, MsgBoxOk)
             Exit Sub
         End If
         If txtNumColors.Text = "" Then
             sMsg = "Please enter the number of colors for the palette."
-            iResponse = CustomBox(sMsg, 1)
+            iResponse = CustomBox(sMsg, MsgBoxOk)
             Exit Sub
         Else
             ' Save checks slots up to udtColor.NumColors, which is set when the user leaves
@@ -152,14 +152,14 @@ Public Class frmColors
                 ' picked yet.
                 If cboColor(i).Color = Color.Transparent Then
                     sMsg = "Please select the colors for the palette."
-                    iResponse = CustomBox(sMsg, 1)
+                    iResponse = CustomBox(sMsg, MsgBoxOk)
                     Exit Sub
                 End If
             Next
             For i = 0 To udtColor.NumColors - 1
                 If txtColorCodes(i).Text = "" Then
                     sMsg = "Please enter the color code for each color."
-                    iResponse = CustomBox(sMsg, 1)
+                    iResponse = CustomBox(sMsg, MsgBoxOk)
                     Exit Sub
                 Else
                     udtColor.ColorCode(i) = txtColorCodes(i).Text
@@ -169,7 +169,7 @@ Public Class frmColors
             For i = 0 To udtColor.NumColors - 1
                 If txtColorNames(i).Text = "" Then
                     sMsg = "Please enter the color name for each color."
-                    iResponse = CustomBox(sMsg, 1)
+                    iResponse = CustomBox(sMsg, MsgBoxOk)
                     Exit Sub
                 Else
                     udtColor.ColorName(i) = txtColorNames(i).Text
@@ -195,8 +195,8 @@ Public Class frmColors
         ' Nothing happens when no palette is selected.
         If udtColor.Name = "" Then Exit Sub
         sMsg = "This command cannot be undone. Delete color palette " & udtColor.Name & "?"
-        iResponse = CustomBox(sMsg, 2)
-        If iResponse = 2 Then
+        iResponse = CustomBox(sMsg, MsgBoxYesNo)
+        If iResponse = MsgYes Then
             DeleteColorPalette()
         End If
 

@@ -87,9 +87,9 @@ Partial Public Class frmEmbroidery
 
     Private Sub btnNew_Click(sender As System.Object, e As System.EventArgs) Handles btnNew.ItemClick
         sMsg = "This command CANNOT be undone.  Clear the screen?"
-        iResponse = CustomBox(sMsg, 2)
+        iResponse = CustomBox(sMsg, MsgBoxYesNo)
         ' Only a response of 2 clears the record. Any other answer leaves the screen untouched.
-        If iResponse = 2 Then
+        If iResponse = MsgYes Then
             ClearEmbroideryRecord()
             ' The cleared screen holds a record that has not been saved yet.
             bEmbroiderySaved = False

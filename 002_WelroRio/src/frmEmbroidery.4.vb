@@ -24,7 +24,7 @@ Partial Public Class frmEmbroidery
 
         If udtEmbroidery.Name = "" Then
             sMsg = "Please select a record to open."
-            iResponse = CustomBox(sMsg, 1)
+            iResponse = CustomBox(sMsg, MsgBoxOk)
 
             Exit Sub
         End If
@@ -136,7 +136,7 @@ Partial Public Class frmEmbroidery
             If GetEmbroideryRecordCount() = 3 Then
 
                 sMsg = "This program is running in evaluation mode.  You may not save more than three embroidery records."
-                iResponse = CustomBox(sMsg, 1)
+                iResponse = CustomBox(sMsg, MsgBoxOk)
 
                 Exit Sub
             End If
@@ -159,7 +159,7 @@ Partial Public Class frmEmbroidery
 
         If txtName.Text = "" Then
             sMsg = "Please enter an embroidery name."
-            iResponse = CustomBox(sMsg, 1)
+            iResponse = CustomBox(sMsg, MsgBoxOk)
 
             txtName.Focus()
         Else
@@ -171,7 +171,7 @@ Partial Public Class frmEmbroidery
 
             If cboCategory.Text = "" Then
                 sMsg = "Please enter category type."
-                iResponse = CustomBox(sMsg, 1)
+                iResponse = CustomBox(sMsg, MsgBoxOk)
 
                 cboCategory.Focus()
             Else
@@ -181,7 +181,7 @@ Partial Public Class frmEmbroidery
                 'company
                 If cboCompany.Text = "" Then
                     sMsg = "Please enter a company."
-                    iResponse = CustomBox(sMsg, 1)
+                    iResponse = CustomBox(sMsg, MsgBoxOk)
 
                     cboCompany.Focus()
                     Exit Sub
@@ -249,10 +249,10 @@ Partial Public Class frmEmbroidery
         ' udtEmbroidery.Name is set by a single click in the tree, so the record deleted is the
         ' last one clicked, whether or not it is the one on the form.
         sMsg = "This command CANNOT be undone.  Delete embroidery record " & udtEmbroidery.Name & "?"
-        iResponse = CustomBox(sMsg, 2)
+        iResponse = CustomBox(sMsg, MsgBoxYesNo)
 
         ' Only a result of 2 from the confirm box goes ahead.
-        If iResponse <> 2 Then Exit Sub
+        If iResponse <> MsgYes Then Exit Sub
 
         'delete record from library
         LoadEmbroideryRecord()
@@ -357,9 +357,9 @@ Partial Public Class frmEmbroidery
     Private Sub btnClearColors_Click(sender As Object, e As EventArgs) Handles btnClearColors.Click
 
         sMsg = "This command cannot be undone.  Clear colors?"
-        iResponse = CustomBox(sMsg, 2)
+        iResponse = CustomBox(sMsg, MsgBoxYesNo)
 
-        If iResponse <> 2 Then Exit Sub
+        If iResponse <> MsgYes Then Exit Sub
 
         'clear embroidery color fields and reset picture boxes back to white
         txtColors.Text = ""
@@ -483,7 +483,7 @@ Partial Public Class frmEmbroidery
         ' A report needs a record that has been opened or saved on this form.
         If Not bEmbroiderySaved Then
             sMsg = "Please load or save the embroidery record and then choose Report."
-            iResponse = CustomBox(sMsg, 1)
+            iResponse = CustomBox(sMsg, MsgBoxOk)
 
             Exit Sub
         End If
@@ -546,7 +546,7 @@ Partial Public Class frmEmbroidery
         iNum = CInt(CType(sender, SimpleButton).Tag)
         If txtName.Text = "" Then
             sMsg = "Please enter an embroidery name."
-            iResponse = CustomBox(sMsg, 1)
+            iResponse = CustomBox(sMsg, MsgBoxOk)
 
             Exit Sub
         Else
@@ -572,7 +572,7 @@ Partial Public Class frmEmbroidery
                         End Select
                     Else
                         sMsg = "Selected file is not a valid image file.  Please select a jpg, bmp, gif, or png file."
-                        iResponse = CustomBox(sMsg, 1)
+                        iResponse = CustomBox(sMsg, MsgBoxOk)
                     End If
                 End If
             End With
@@ -635,7 +635,7 @@ Partial Public Class frmEmbroidery
 
         If cboCompany.Text = "" Then
             sMsg = "Please enter a company."
-            iResponse = CustomBox(sMsg, 1)
+            iResponse = CustomBox(sMsg, MsgBoxOk)
 
             Exit Sub
         Else
@@ -659,7 +659,7 @@ Partial Public Class frmEmbroidery
 
         If cboCompany.Text = "" Then
             sMsg = "Please select a company."
-            iResponse = CustomBox(sMsg, 1)
+            iResponse = CustomBox(sMsg, MsgBoxOk)
 
             Exit Sub
         End If
@@ -667,9 +667,9 @@ Partial Public Class frmEmbroidery
         ' The name shown is udtEmbroidery.Company, last set by the combo handler, a save or an
         ' add, not read from cboCompany.Text here.
         sMsg = "This command CANNOT be undone.  Delete company " & udtEmbroidery.Company & "?"
-        iResponse = CustomBox(sMsg, 2)
+        iResponse = CustomBox(sMsg, MsgBoxYesNo)
 
-        If iResponse <> 2 Then Exit Sub
+        If iResponse <> MsgYes Then Exit Sub
 
         DeleteEmbroideryCompanyRecord()
 
@@ -678,7 +678,7 @@ Partial Public Class frmEmbroidery
 
         If cboCategory.Text = "" Then
             sMsg = "Please enter a category."
-            iResponse = CustomBox(sMsg, 1)
+            iResponse = CustomBox(sMsg, MsgBoxOk)
 
             Exit Sub
         Else
@@ -702,7 +702,7 @@ Partial Public Class frmEmbroidery
 
         If cboCategory.Text = "" Then
             sMsg = "Please select a category."
-            iResponse = CustomBox(sMsg, 1)
+            iResponse = CustomBox(sMsg, MsgBoxOk)
 
             Exit Sub
         End If
@@ -710,9 +710,9 @@ Partial Public Class frmEmbroidery
         ' The name shown is udtEmbroidery.Category, last set by the combo handler, a save or an
         ' add.
         sMsg = "This command CANNOT be undone.  Delete category " & udtEmbroidery.Category & "?"
-        iResponse = CustomBox(sMsg, 2)
+        iResponse = CustomBox(sMsg, MsgBoxYesNo)
 
-        If iResponse <> 2 Then Exit Sub
+        If iResponse <> MsgYes Then Exit Sub
 
         DeleteEmbroideryCategoryRecord()
 
@@ -738,7 +738,7 @@ Partial Public Class frmEmbroidery
 
         If cboColorFamily.Text = "" Then
             sMsg = "Please enter a color family."
-            iResponse = CustomBox(sMsg, 1)
+            iResponse = CustomBox(sMsg, MsgBoxOk)
 
             Exit Sub
         Else

@@ -11,14 +11,14 @@ Partial Public Class frmEmbroidery
 
         If cboColorFamily.Text = "" Then
             sMsg = "Please select a color family."
-            iResponse = CustomBox(sMsg, 1)
+            iResponse = CustomBox(sMsg, MsgBoxOk)
         Else
 
             sMsg = "This command CANNOT be undone.  Delete color family " & udtEmbroidery.ColorFamily & "?"
 
-            iResponse = CustomBox(sMsg, 2)
+            iResponse = CustomBox(sMsg, MsgBoxYesNo)
             ' Only a response of 2 deletes; any other answer keeps the record.
-            If iResponse = 2 Then
+            If iResponse = MsgYes Then
                 DeleteEmbroideryColorFamilyRecord()
             End If
 

@@ -60,7 +60,7 @@ Partial Public Class frmEquipment
         iResponse = CustomBox(sMsg, CustomBoxStyle.YesNoOnly)
         ' Only a response of 2 clears the screen; any other answer leaves the current entry as it
         ' is.
-        If iResponse = 2 Then
+        If iResponse = MsgYes Then
             ClearEquipmentRecord()
             ' The cleared screen counts as unsaved until SaveEquipment runs.
             bEquipmentSaved = False

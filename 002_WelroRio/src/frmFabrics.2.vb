@@ -84,9 +84,9 @@ Partial Public Class frmFabrics
 
     Private Sub btnNew_Click(sender As Object, e As EventArgs) Handles btnNew.ItemClick
         sMsg = "This command CANNOT be undone.  Clear the fabric record?"
-        iResponse = CustomBox(sMsg, 2)
+        iResponse = CustomBox(sMsg, MsgBoxYesNo)
         ' Style 2 asks for confirmation; only a result of 2 goes ahead.
-        If iResponse = 2 Then
+        If iResponse = MsgYes Then
             ClearFabricRecord()
             ' Reports are blocked until this record is saved; udtFabric.Name is not cleared, so
             ' Open reloads the record last selected.
@@ -98,7 +98,7 @@ Partial Public Class frmFabrics
     Private Sub OpenFabricRecord()
         If udtFabric.Name = "" Then
             sMsg = "Please select a material record to load."
-            iResponse = CustomBox(sMsg, 1)
+            iResponse = CustomBox(sMsg, MsgBoxOk)
             Exit Sub
         End If
 
@@ -197,7 +197,7 @@ Partial Public Class frmFabrics
             ' evaluation mode, edits to an existing record are refused as well as new ones.
             If GetFabricRecordCount() = 3 Then
                 sMsg = "This program is running in evaluation mode.  You may not save more than three fabric records."
-                iResponse = CustomBox(sMsg, 1)
+                iResponse = CustomBox(sMsg, MsgBoxOk)
                 Exit Sub
             End If
         End If
@@ -228,7 +228,7 @@ Partial Public Class frmFabrics
         ' controls still hold the user's entries.
         If txtName.Text = "" Then
             sMsg = "Please enter fabric name."
-            iResponse = CustomBox(sMsg, 1)
+            iResponse = CustomBox(sMsg, MsgBoxOk)
             txtName.Focus()
             Exit Sub
         Else
@@ -239,7 +239,7 @@ Partial Public Class frmFabrics
 
         If cboConstruction.Text = "" Then
             sMsg = "Please enter construction type."
-            iResponse = CustomBox(sMsg, 1)
+            iResponse = CustomBox(sMsg, MsgBoxOk)
             cboConstruction.Focus()
             Exit Sub
         Else
@@ -248,7 +248,7 @@ Partial Public Class frmFabrics
 
         If txtWidth.Text = "" Then
             sMsg = "Please enter fabric width."
-            iResponse = CustomBox(sMsg, 1)
+            iResponse = CustomBox(sMsg, MsgBoxOk)
             txtWidth.Focus()
             Exit Sub
         Else
@@ -349,8 +349,8 @@ Partial Public Class frmFabrics
 
     Private Sub btnDelete_Click(sender As Object, e As EventArgs) Handles btnDelete.ItemClick
         sMsg = "This command CANNOT be undone.  Delete fabric record " & udtFabric.Name & "?"
-        iResponse = CustomBox(sMsg, 2)
-        If iResponse = 2 Then
+        iResponse = CustomBox(sMsg, MsgBoxYesNo)
+        If iResponse = MsgYes Then
             ' Delete fabric record from database 
             LoadFabricRecord()
             DeleteFabricRecord()
@@ -460,10 +460,10 @@ Partial Public Class frmFabrics
 
     Private Sub btnClearColors_Click(sender As Object, e As EventArgs) Handles btnClearColors.Click
         sMsg = "This command cannot be undone.  Clear colors?"
-        iResponse = CustomBox(sMsg, 2)
+        iResponse = CustomBox(sMsg, MsgBoxYesNo)
         ' Only the swatches and color count are cleared; udtColor.Name and udtFabric.ColorName are
         ' left as they are.
-        If iResponse = 2 Then
+        If iResponse = MsgYes Then
             txtColors.Text = ""
             udtColor.NumColors = 0
 
@@ -617,7 +617,7 @@ Partial Public Class frmFabrics
         ' bMaterialSaved is set by opening or saving a record and cleared by New.
         If Not bMaterialSaved Then
             sMsg = "Please load or save the fabric record and then choose Report."
-            iResponse = CustomBox(sMsg, 1)
+            iResponse = CustomBox(sMsg, MsgBoxOk)
             Exit Sub
         End If
 

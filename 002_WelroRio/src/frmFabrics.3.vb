@@ -54,7 +54,7 @@ Partial Public Class frmFabrics
         ' before the file dialog opens.
         If txtName.Text = "" Then
             sMsg = "Please enter a fabric name."
-            iResponse = CustomBox(sMsg, 1)
+            iResponse = CustomBox(sMsg, MsgBoxOk)
             Exit Sub
         Else
             udtFabric.Name = txtName.Text
@@ -75,7 +75,7 @@ Partial Public Class frmFabrics
         ' Validation is done on the full file path rather than on sExtension.
         If Not IsFileExtensionValid(sInFilespec) Then
             sMsg = "Selected file is not a valid image file.  Please select a jpg, bmp, gif, or png file."
-            iResponse = CustomBox(sMsg, 1)
+            iResponse = CustomBox(sMsg, MsgBoxOk)
             Exit Sub
         End If
 
@@ -139,7 +139,7 @@ Partial Public Class frmFabrics
 
         If cboConstruction.Text = "" Then
             sMsg = "Please enter construction type."
-            iResponse = CustomBox(sMsg, 1)
+            iResponse = CustomBox(sMsg, MsgBoxOk)
         Else
             ' The text is cleaned and written back, so the box shows exactly what will be stored.
             udtFabric.Construction = ReplaceInvalidSearchChars(cboConstruction.Text)
@@ -154,12 +154,12 @@ Partial Public Class frmFabrics
     Private Sub btnDeleteType_Click(sender As Object, e As EventArgs) Handles btnDeleteType.Click
         If cboConstruction.Text = "" Then
             sMsg = "Please select construction type."
-            iResponse = CustomBox(sMsg, 1)
+            iResponse = CustomBox(sMsg, MsgBoxOk)
         Else
             sMsg = "This command CANNOT be undone.  Delete construction type " & udtFabric.Construction & "?"
-            iResponse = CustomBox(sMsg, 2)
+            iResponse = CustomBox(sMsg, MsgBoxYesNo)
             ' Only a response of 2 from the confirmation box deletes the record.
-            If iResponse = 2 Then DeleteConstructionTypeRecord()
+            If iResponse = MsgYes Then DeleteConstructionTypeRecord()
         End If
 
     End Sub
@@ -187,7 +187,7 @@ Partial Public Class frmFabrics
 
         If cboColorFamily.Text = "" Then
             sMsg = "Please enter a color family."
-            iResponse = CustomBox(sMsg, 1)
+            iResponse = CustomBox(sMsg, MsgBoxOk)
         Else
             udtFabric.ColorFamily = ReplaceInvalidSearchChars(cboColorFamily.Text)
             cboColorFamily.Text = udtFabric.ColorFamily
@@ -200,11 +200,11 @@ Partial Public Class frmFabrics
     Private Sub btnDeleteColorFamily_Click(sender As Object, e As EventArgs) Handles btnDeleteColorFamily.Click
         If cboColorFamily.Text = "" Then
             sMsg = "Please select a color family."
-            iResponse = CustomBox(sMsg, 1)
+            iResponse = CustomBox(sMsg, MsgBoxOk)
         Else
             sMsg = "This command CANNOT be undone.  Delete color family " & udtFabric.ColorFamily & "?"
-            iResponse = CustomBox(sMsg, 2)
-            If iResponse = 2 Then DeleteFabricColorFamilyRecord()
+            iResponse = CustomBox(sMsg, MsgBoxYesNo)
+            If iResponse = MsgYes Then DeleteFabricColorFamilyRecord()
         End If
 
     End Sub

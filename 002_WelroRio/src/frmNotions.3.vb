@@ -99,11 +99,11 @@ Partial Public Class frmNotions
 
         sMsg = "This command CANNOT be undone.  Clear the screen?"
 
-        iResponse = CustomBox(sMsg, 2)
+        iResponse = CustomBox(sMsg, MsgBoxYesNo)
 
         ' Only a response of 2 goes ahead. Clearing bNotionSaved makes Report refuse until the new
         ' record is saved or another is loaded.
-        If iResponse = 2 Then
+        If iResponse = MsgYes Then
             Call ClearNotionRecord()
             bNotionSaved = False
         End If
@@ -125,9 +125,9 @@ Partial Public Class frmNotions
 
         sMsg = "This command CANNOT be undone.  Delete notion record " & udtNotion.Name & "?"
 
-        iResponse = CustomBox(sMsg, 2)
+        iResponse = CustomBox(sMsg, MsgBoxYesNo)
 
-        If iResponse = 2 Then
+        If iResponse = MsgYes Then
 
             Call LoadNotionsRecord()
             Call DeleteNotionsRecord()
@@ -162,7 +162,7 @@ Partial Public Class frmNotions
         ' udtNotion.Name is set by clicking a tree node and is the key LoadNotionsRecord loads.
         If udtNotion.Name = "" Then
             sMsg = "Please select a record to load."
-            iResponse = CustomBox(sMsg, 1)
+            iResponse = CustomBox(sMsg, MsgBoxOk)
             Exit Sub
         End If
 
@@ -251,7 +251,7 @@ Partial Public Class frmNotions
             'Running in evaluation mode
             If GetNotionsRecordCount() = 3 Then
                 sMsg = "This program is running in evaluation mode.  You may not save more than three notions records."
-                iResponse = CustomBox(sMsg, 1)
+                iResponse = CustomBox(sMsg, MsgBoxOk)
                 Exit Sub
             End If
         End If
@@ -281,7 +281,7 @@ Partial Public Class frmNotions
         ' gets focus and ends the save.
         If txtName.Text = "" Then
             sMsg = "Please enter notion name."
-            iResponse = CustomBox(sMsg, 1)
+            iResponse = CustomBox(sMsg, MsgBoxOk)
             txtName.Focus()
             Exit Sub
         End If
@@ -292,7 +292,7 @@ Partial Public Class frmNotions
 
         If cboConstruction.Text = "" Then
             sMsg = "Please enter construction type."
-            iResponse = CustomBox(sMsg, 1)
+            iResponse = CustomBox(sMsg, MsgBoxOk)
             cboConstruction.Focus()
             Exit Sub
         End If
@@ -301,7 +301,7 @@ Partial Public Class frmNotions
 
         If cboType.Text = "" Then
             sMsg = "Please enter notion type."
-            iResponse = CustomBox(sMsg, 1)
+            iResponse = CustomBox(sMsg, MsgBoxOk)
             cboType.Focus()
             Exit Sub
         End If
@@ -412,9 +412,9 @@ Partial Public Class frmNotions
     Private Sub btnClearColors_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnClearColors.Click
 
         sMsg = "This command cannot be undone.  Clear colors?"
-        iResponse = CustomBox(sMsg, 2)
+        iResponse = CustomBox(sMsg, MsgBoxYesNo)
 
-        If iResponse = 2 Then
+        If iResponse = MsgYes Then
 
             'Clear color display
             txtColors.Text = ""
@@ -539,7 +539,7 @@ Partial Public Class frmNotions
         If cboColorFamily.Text = "" Then
 
             sMsg = "Please enter a color family."
-            iResponse = CustomBox(sMsg, 1)
+            iResponse = CustomBox(sMsg, MsgBoxOk)
             Exit Sub
 
         End If
@@ -558,7 +558,7 @@ Partial Public Class frmNotions
 
         If cboColorFamily.Text = "" Then
             sMsg = "Please select a color family."
-            iResponse = CustomBox(sMsg, 1)
+            iResponse = CustomBox(sMsg, MsgBoxOk)
             Exit Sub
         End If
 
@@ -566,9 +566,9 @@ Partial Public Class frmNotions
         ' step with the box.
         sMsg = "This command CANNOT be undone.  Delete color family " & udtNotion.ColorFamily & "?"
 
-        iResponse = CustomBox(sMsg, 2)
+        iResponse = CustomBox(sMsg, MsgBoxYesNo)
 
-        If iResponse = 2 Then
+        If iResponse = MsgYes Then
             DeleteNotionsColorFamilyRecord()
         End If
     End Sub
@@ -600,7 +600,7 @@ Partial Public Class frmNotions
         ' Reports use the stored record, so one must have been loaded or saved since the last New.
         If Not bNotionSaved Then
             sMsg = "Please load or save the notion record and then choose Report."
-            iResponse = CustomBox(sMsg, 1)
+            iResponse = CustomBox(sMsg, MsgBoxOk)
             Exit Sub
         End If
 
@@ -665,7 +665,7 @@ Partial Public Class frmNotions
         If cboType.Text = "" Then
 
             sMsg = "Please enter a notion type."
-            iResponse = CustomBox(sMsg, 1)
+            iResponse = CustomBox(sMsg, MsgBoxOk)
             Exit Sub
 
         End If

@@ -8,14 +8,14 @@ Partial Public Class frmNotions
     Private Sub btnDeleteNType_Click(sender As Object, e As EventArgs) Handles btnDeleteType.Click
         If cboType.Text = "" Then
             sMsg = "Please select a notion type."
-            iResponse = CustomBox(sMsg, 1)
+            iResponse = CustomBox(sMsg, MsgBoxOk)
             Exit Sub
         End If
 
         sMsg = "This command CANNOT be undone.  Delete notion type " & udtNotion.Type & "?"
-        iResponse = CustomBox(sMsg, 2)
+        iResponse = CustomBox(sMsg, MsgBoxYesNo)
         ' Only a response of 2 goes on to the delete. Any other answer leaves the record alone.
-        If iResponse <> 2 Then Exit Sub
+        If iResponse <> MsgYes Then Exit Sub
 
         'delete notions type
         DeleteNotionsTypeRecord()
@@ -32,7 +32,7 @@ Partial Public Class frmNotions
         'validate
         If txtName.Text = "" Then
             sMsg = "Please enter a notion name."
-            iResponse = CustomBox(sMsg, 1)
+            iResponse = CustomBox(sMsg, MsgBoxOk)
             Exit Sub
         End If
 
@@ -54,7 +54,7 @@ Partial Public Class frmNotions
         'validate file extension
         If Not IsFileExtensionValid(sFileName) Then
             sMsg = "Selected file is not a valid image file.  Please select a jpg, bmp, gif, or png file."
-            iResponse = CustomBox(sMsg, 1)
+            iResponse = CustomBox(sMsg, MsgBoxOk)
             Exit Sub
         End If
 

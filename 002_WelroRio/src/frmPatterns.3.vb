@@ -92,8 +92,8 @@ Partial Public Class frmPatterns
         ' Only a response of 2 continues; any other answer leaves the form and the record
         ' untouched.
         sMsg = "This command CANNOT be undone.  Clear the pattern record?"
-        iResponse = CustomBox(sMsg, 2)
-        If iResponse <> 2 Then Exit Sub
+        iResponse = CustomBox(sMsg, MsgBoxYesNo)
+        If iResponse <> MsgYes Then Exit Sub
         Call ClearPatternRecord()
         bPatternSaved = False
 
@@ -108,7 +108,7 @@ Partial Public Class frmPatterns
         If udtPattern.Name = "" Then
 
             sMsg = "Please select a pattern record to load."
-            iResponse = CustomBox(sMsg, 1)
+            iResponse = CustomBox(sMsg, MsgBoxOk)
             Exit Sub
 
         End If
@@ -218,7 +218,7 @@ Partial Public Class frmPatterns
             ' udtPattern and the form as they were.
             If GetPatternsRecordCount() = 3 Then
                 sMsg = "This program is running in evaluation mode.  You may not save more than three pattern records."
-                iResponse = CustomBox(sMsg, 1)
+                iResponse = CustomBox(sMsg, MsgBoxOk)
                 Exit Sub
             End If
         End If
@@ -250,7 +250,7 @@ Partial Public Class frmPatterns
         ' blank one gets focus and the save stops there.
         If txtName.Text = "" Then
             sMsg = "Please enter pattern name."
-            iResponse = CustomBox(sMsg, 1)
+            iResponse = CustomBox(sMsg, MsgBoxOk)
             txtName.Focus()
             Exit Sub
         Else
@@ -260,7 +260,7 @@ Partial Public Class frmPatterns
         End If
         If cboCompany.Text = "" Then
             sMsg = "Please enter a company."
-            iResponse = CustomBox(sMsg, 1)
+            iResponse = CustomBox(sMsg, MsgBoxOk)
             cboCompany.Focus()
             Exit Sub
         Else
@@ -268,7 +268,7 @@ Partial Public Class frmPatterns
         End If
         If cboCategory.Text = "" Then
             sMsg = "Please enter a category."
-            iResponse = CustomBox(sMsg, 1)
+            iResponse = CustomBox(sMsg, MsgBoxOk)
             cboCategory.Focus()
             Exit Sub
         Else
@@ -276,7 +276,7 @@ Partial Public Class frmPatterns
         End If
         If cboBodyType.Text = "" Then
             sMsg = "Please enter a body type."
-            iResponse = CustomBox(sMsg, 1)
+            iResponse = CustomBox(sMsg, MsgBoxOk)
             cboBodyType.Focus()
             Exit Sub
         Else
@@ -338,8 +338,8 @@ Partial Public Class frmPatterns
         ' Only a response of 2 continues; the record name is shown so the user can confirm the
         ' right one.
         sMsg = "This command CANNOT be undone.  Delete Pattern record " & udtPattern.Name & "?"
-        iResponse = CustomBox(sMsg, 2)
-        If iResponse <> 2 Then Exit Sub
+        iResponse = CustomBox(sMsg, MsgBoxYesNo)
+        If iResponse <> MsgYes Then Exit Sub
 
         ' The database row goes first, then the form is cleared.
         Call LoadPatternRecord()

@@ -28,7 +28,7 @@ Partial Public Class frmPatterns
         ' saved first.
         If bPatternSaved = False Then
             sMsg = "Please load or save the pattern record and then choose Report."
-            iResponse = CustomBox(sMsg, 1)
+            iResponse = CustomBox(sMsg, MsgBoxOk)
         Else
             ' 0 marks a single-pattern report. The all-active and blank handlers set 1 and 2.
             giReportType = 0
@@ -90,7 +90,7 @@ Partial Public Class frmPatterns
 
         If txtName.Text = "" Then
             sMsg = "Please enter a pattern name."
-            iResponse = CustomBox(sMsg, 1)
+            iResponse = CustomBox(sMsg, MsgBoxOk)
             Exit Sub
         Else
             ' A blank name stops here, before any dialog opens. Otherwise the name is copied onto
@@ -126,7 +126,7 @@ Partial Public Class frmPatterns
                 End Select
             Else
                 sMsg = "Selected file is not a valid image file.  Please select a jpg, bmp, gif, or png file."
-                iResponse = CustomBox(sMsg, 1)
+                iResponse = CustomBox(sMsg, MsgBoxOk)
             End If
         End If
     End Sub
@@ -196,7 +196,7 @@ Partial Public Class frmPatterns
     Private Sub btnAddCompany_Click(sender As Object, e As EventArgs) Handles btnAddCompany.Click
         If Me.cboCompany.Text = "" Then
             sMsg = "Please enter a company."
-            iResponse = CustomBox(sMsg, 1)
+            iResponse = CustomBox(sMsg, MsgBoxOk)
             Exit Sub
         Else
             ' Write the cleaned text back so the combo shows exactly what gets stored.
@@ -212,14 +212,14 @@ Partial Public Class frmPatterns
     Private Sub btnDeleteCompany_Click(sender As Object, e As EventArgs) Handles btnDeleteCompany.Click
         If Me.cboCompany.Text = "" Then
             sMsg = "Please select a company."
-            iResponse = CustomBox(sMsg, 1)
+            iResponse = CustomBox(sMsg, MsgBoxOk)
             Exit Sub
         Else
             sMsg = "This command CANNOT be undone.  Delete company " & udtPattern.Company & "?"
-            iResponse = CustomBox(sMsg, 2)
+            iResponse = CustomBox(sMsg, MsgBoxYesNo)
             ' Only a response of 2 from the confirm box deletes. Any other answer leaves the
             ' record.
-            If iResponse = 2 Then
+            If iResponse = MsgYes Then
                 DeletePatternCompanyRecord()
             End If
         End If
@@ -227,7 +227,7 @@ Partial Public Class frmPatterns
     Private Sub btnAddCategory_Click(sender As Object, e As EventArgs) Handles btnAddCategory.Click
         If Me.cboCategory.Text = "" Then
             sMsg = "Please enter a category."
-            iResponse = CustomBox(sMsg, 1)
+            iResponse = CustomBox(sMsg, MsgBoxOk)
             Exit Sub
         Else
             udtPattern.Category = ReplaceInvalidSearchChars(cboCategory.Text)
@@ -241,12 +241,12 @@ Partial Public Class frmPatterns
     Private Sub btnDeleteCategory_Click(sender As Object, e As EventArgs) Handles btnDeleteCategory.Click
         If Me.cboCategory.Text = "" Then
             sMsg = "Please select a Category."
-            iResponse = CustomBox(sMsg, 1)
+            iResponse = CustomBox(sMsg, MsgBoxOk)
             Exit Sub
         Else
             sMsg = "This command CANNOT be undone.  Delete Category " & udtPattern.Category & "?"
-            iResponse = CustomBox(sMsg, 2)
-            If iResponse = 2 Then
+            iResponse = CustomBox(sMsg, MsgBoxYesNo)
+            If iResponse = MsgYes Then
                 DeletePatternCategoryRecord()
             End If
         End If
@@ -254,7 +254,7 @@ Partial Public Class frmPatterns
     Private Sub btnAddBodyType_Click(sender As Object, e As EventArgs) Handles btnAddType.Click
         If Me.cboBodyType.Text = "" Then
             sMsg = "Please enter a body type."
-            iResponse = CustomBox(sMsg, 1)
+            iResponse = CustomBox(sMsg, MsgBoxOk)
             Exit Sub
         Else
             udtPattern.BodyType = ReplaceInvalidSearchChars(cboBodyType.Text)
@@ -268,12 +268,12 @@ Partial Public Class frmPatterns
     Private Sub btnDeleteBodyType_Click(sender As Object, e As EventArgs) Handles btnDeleteType.Click
         If Me.cboBodyType.Text = "" Then
             sMsg = "Please select a body type."
-            iResponse = CustomBox(sMsg, 1)
+            iResponse = CustomBox(sMsg, MsgBoxOk)
             Exit Sub
         Else
             sMsg = "This command CANNOT be undone.  Delete body type " & udtPattern.BodyType & "?"
-            iResponse = CustomBox(sMsg, 2)
-            If iResponse = 2 Then
+            iResponse = CustomBox(sMsg, MsgBoxYesNo)
+            If iResponse = MsgYes Then
                 DeletePatternBodyTypeRecord()
             End If
         End If

@@ -82,9 +82,9 @@ Partial Public Class frmProjects
     ''' </summary>
     Private Sub btnNew_Click(sender As Object, e As EventArgs) Handles btnNew.ItemClick
         sMsg = "This command CANNOT be undone.  Clear the pattern record?"
-        iResponse = CustomBox(sMsg, 2)
+        iResponse = CustomBox(sMsg, MsgBoxYesNo)
         ' Only a response of 2 clears the record; any other answer leaves it untouched.
-        If iResponse <> 2 Then Exit Sub
+        If iResponse <> MsgYes Then Exit Sub
 
         ClearProjectRecord()
         '*** mark as data not saved (new record) ***

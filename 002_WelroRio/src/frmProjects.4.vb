@@ -11,7 +11,7 @@ Partial Public Class frmProjects
     Private Sub OpenProjectRecord()
         If udtProject.Name = "" Then
             sMsg = "Please select a project record to load."
-            iResponse = CustomBox(sMsg, 1)
+            iResponse = CustomBox(sMsg, MsgBoxOk)
         Else
             ' ClearProjectRecord blanks every udtProject field except Name, so it must run before
             ' LoadProjectRecord and leave Name as the key for the load.
@@ -92,7 +92,7 @@ Partial Public Class frmProjects
             ' too.
             If GetProjectsRecordCount() = 3 Then
                 sMsg = "This program is running in evaluation mode.  You may not save more than three project records."
-                iResponse = CustomBox(sMsg, 1)
+                iResponse = CustomBox(sMsg, MsgBoxOk)
                 Exit Sub
             End If
         End If
@@ -118,7 +118,7 @@ Partial Public Class frmProjects
 
         If txtName.Text = "" Then
             sMsg = "Please enter project name."
-            iResponse = CustomBox(sMsg, 1)
+            iResponse = CustomBox(sMsg, MsgBoxOk)
             txtName.Focus()
             Exit Sub
         Else
@@ -129,7 +129,7 @@ Partial Public Class frmProjects
 
         If cboType.Text = "" Then
             sMsg = "Please enter project type."
-            iResponse = CustomBox(sMsg, 1)
+            iResponse = CustomBox(sMsg, MsgBoxOk)
             cboType.Focus()
             Exit Sub
         Else
@@ -178,8 +178,8 @@ Partial Public Class frmProjects
 
     Private Sub btnDelete_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnDelete.ItemClick
         sMsg = "This command CANNOT be undone.  Delete material record " & udtProject.Name & "?"
-        iResponse = CustomBox(sMsg, 2)
-        If iResponse = 2 Then
+        iResponse = CustomBox(sMsg, MsgBoxYesNo)
+        If iResponse = MsgYes Then
             Call LoadProjectRecord()
             Call DeleteProjectRecord()
             Call GetReportsFilePath("Project", sReportPath, sImagePath)
@@ -347,7 +347,7 @@ Partial Public Class frmProjects
     Private Sub btnPrint_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles btnPrint.ItemClick
         If Not bProjectSaved Then
             sMsg = "Please load or save the project record and then choose Report."
-            iResponse = CustomBox(sMsg, 1)
+            iResponse = CustomBox(sMsg, MsgBoxOk)
         Else
             ' The report type is 0 here, 1 for all active projects and 2 for the blank form.
             giReportType = 0
@@ -394,7 +394,7 @@ Partial Public Class frmProjects
     Private Sub btnAddType_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnAddType.Click
         If cboType.Text = "" Then
             sMsg = "Please enter project type."
-            iResponse = CustomBox(sMsg, 1)
+            iResponse = CustomBox(sMsg, MsgBoxOk)
             Exit Sub
         Else
             udtProject.Type = ReplaceInvalidSearchChars(cboType.Text)
@@ -409,13 +409,13 @@ Partial Public Class frmProjects
     Private Sub btnDeleteType_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnDeleteType.Click
         If cboType.Text = "" Then
             sMsg = "Please select project type."
-            iResponse = CustomBox(sMsg, 1)
+            iResponse = CustomBox(sMsg, MsgBoxOk)
             Exit Sub
         End If
 
         sMsg = "This command CANNOT be undone.  Delete project type " & udtProject.Type & "?"
-        iResponse = CustomBox(sMsg, 2)
-        If iResponse = 2 Then DeleteProjectTypeRecord()
+        iResponse = CustomBox(sMsg, MsgBoxYesNo)
+        If iResponse = MsgYes Then DeleteProjectTypeRecord()
     End Sub
 
     Private Sub btnPicOpen_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnPicOpen1.Click, btnPicOpen2.Click, btnPicOpen3.Click, btnPicOpen4.Click
@@ -429,7 +429,7 @@ Partial Public Class frmProjects
 
         If txtName.Text = "" Then
             sMsg = "Please enter a project name."
-            iResponse = CustomBox(sMsg, 1)
+            iResponse = CustomBox(sMsg, MsgBoxOk)
         Else
             ' The typed name is copied into udtProject.Name before the image is opened.
             udtProject.Name = txtName.Text
@@ -455,7 +455,7 @@ Partial Public Class frmProjects
                     End Select
                 Else
                     sMsg = "Selected file is not a valid image file.  Please select a jpg, bmp, gif, or png file."
-                    iResponse = CustomBox(sMsg, 1)
+                    iResponse = CustomBox(sMsg, MsgBoxOk)
                 End If
             End If
         End If

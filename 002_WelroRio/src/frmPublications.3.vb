@@ -105,8 +105,8 @@ Partial Public Class frmPublications
 
         ' The record is cleared only when CustomBox returns 2. Any other answer leaves the form
         ' untouched.
-        iResponse = CustomBox(sMsg, 2)
-        If iResponse = 2 Then
+        iResponse = CustomBox(sMsg, MsgBoxYesNo)
+        If iResponse = MsgYes Then
             ClearBookRecord()
             ' The form now holds no saved record.
             bBookSaved = False
@@ -119,7 +119,7 @@ Partial Public Class frmPublications
         ' udtBook.Name is set by clicking a tree node, and empty means nothing is selected.
         If udtBook.Name = "" Then
             sMsg = "Please select a publication record to load."
-            iResponse = CustomBox(sMsg, 1)
+            iResponse = CustomBox(sMsg, MsgBoxOk)
         Else
 
             ' clear the record
@@ -213,7 +213,7 @@ Partial Public Class frmPublications
             ' existing record is refused as well as a new one.
             If GetBookRecordCount() = 3 Then
                 sMsg = "This program is running in evaluation mode.  You may not save more than three publication records."
-                iResponse = CustomBox(sMsg, 1)
+                iResponse = CustomBox(sMsg, MsgBoxOk)
                 Exit Sub
             End If
         End If
@@ -241,7 +241,7 @@ Partial Public Class frmPublications
         ' format. The first empty one gets focus and nothing is written.
         If txtTitle1.Text = "" Then
             sMsg = "Please enter a publication title."
-            iResponse = CustomBox(sMsg, 1)
+            iResponse = CustomBox(sMsg, MsgBoxOk)
             txtTitle1.Focus()
         Else
             ' The cleaned title is written back so the form shows the stored form. Required fields
@@ -252,35 +252,35 @@ Partial Public Class frmPublications
 
             If cboCategory.Text = "" Then
                 sMsg = "Please enter a category."
-                iResponse = CustomBox(sMsg, 1)
+                iResponse = CustomBox(sMsg, MsgBoxOk)
                 cboCategory.Focus()
             Else
                 udtBook.Category = ReplaceInvalidSearchChars(cboCategory.Text)
 
                 If cboPublisher.Text = "" Then
                     sMsg = "Please enter a publisher."
-                    iResponse = CustomBox(sMsg, 1)
+                    iResponse = CustomBox(sMsg, MsgBoxOk)
                     cboPublisher.Focus()
                 Else
                     udtBook.Publisher = ReplaceInvalidSearchChars(cboPublisher.Text)
 
                     If cboAuthor.Text = "" Then
                         sMsg = "Please enter an author."
-                        iResponse = CustomBox(sMsg, 1)
+                        iResponse = CustomBox(sMsg, MsgBoxOk)
                         cboAuthor.Focus()
                     Else
                         udtBook.Authors = ReplaceInvalidSearchChars(cboAuthor.Text)
 
                         If cboSubject.Text = "" Then
                             sMsg = "Please enter a subject."
-                            iResponse = CustomBox(sMsg, 1)
+                            iResponse = CustomBox(sMsg, MsgBoxOk)
                             cboSubject.Focus()
                         Else
                             udtBook.Subject = ReplaceInvalidSearchChars(cboSubject.Text)
 
                             If cboFormat.Text = "" Then
                                 sMsg = "Please enter a format."
-                                iResponse = CustomBox(sMsg, 1)
+                                iResponse = CustomBox(sMsg, MsgBoxOk)
                                 cboFormat.Focus()
                             Else
                                 udtBook.Format = ReplaceInvalidSearchChars(cboFormat.Text)
@@ -326,8 +326,8 @@ Partial Public Class frmPublications
         ' The name shown is the record currently selected in the tree.
         sMsg = "This command CANNOT be undone.  Delete publication record " & udtBook.Name & "?"
 
-        iResponse = CustomBox(sMsg, 2)
-        If iResponse = 2 Then
+        iResponse = CustomBox(sMsg, MsgBoxYesNo)
+        If iResponse = MsgYes Then
 
             ' delete the publication record
             LoadBookRecord()

@@ -83,7 +83,7 @@ Partial Public Class frmPublications
         ' cannot be reported.
         If bBookSaved = False Then
             sMsg = "Please load or save the publication record and then choose Report."
-            iResponse = CustomBox(sMsg, 1)
+            iResponse = CustomBox(sMsg, MsgBoxOk)
             Exit Sub
         End If
 
@@ -155,7 +155,7 @@ Partial Public Class frmPublications
 
         If txtTitle1.Text = "" Then
             sMsg = "Please enter a publication name."
-            iResponse = CustomBox(sMsg, 1)
+            iResponse = CustomBox(sMsg, MsgBoxOk)
             Exit Sub
         Else
             ' The title is copied into udtBook before OpenImage runs, so the image is filed under
@@ -192,7 +192,7 @@ Partial Public Class frmPublications
                 End Select
             Else
                 sMsg = "Selected file is not a valid image file.  Please select a jpg, bmp, gif, or png file."
-                iResponse = CustomBox(sMsg, 1)
+                iResponse = CustomBox(sMsg, MsgBoxOk)
                 Exit Sub
             End If
         End If
@@ -258,7 +258,7 @@ Partial Public Class frmPublications
     Private Sub btnAddCategory_Click(sender As Object, e As EventArgs) Handles btnAddCategory.Click
         If cboCategory.Text = "" Then
             sMsg = "Please enter a category."
-            iResponse = CustomBox(sMsg, 1)
+            iResponse = CustomBox(sMsg, MsgBoxOk)
             Exit Sub
         Else
             ' The cleaned value is written back to the combo, so what the user sees matches what
@@ -277,16 +277,16 @@ Partial Public Class frmPublications
     Private Sub btnDeleteCategory_Click(sender As Object, e As EventArgs) Handles btnDeleteCategory.Click
         If cboCategory.Text = "" Then
             sMsg = "Please select a Category."
-            iResponse = CustomBox(sMsg, 1)
+            iResponse = CustomBox(sMsg, MsgBoxOk)
             Exit Sub
         Else
             ' The message names udtBook.Category, not the combo text. After a selection change
             ' these match, but typed text that was never added does not.
             sMsg = "This command CANNOT be undone.  Delete Category " & udtBook.Category & "?"
-            iResponse = CustomBox(sMsg, 2)
+            iResponse = CustomBox(sMsg, MsgBoxYesNo)
             ' Only a response of 2 from the confirm box deletes. Any other answer leaves the
             ' record in place.
-            If iResponse = 2 Then
+            If iResponse = MsgYes Then
                 DeleteBookCategoryRecord()
             End If
         End If
@@ -295,7 +295,7 @@ Partial Public Class frmPublications
     Private Sub btnAddAuthor_Click(sender As Object, e As EventArgs) Handles btnAddAuthor.Click
         If cboAuthor.Text = "" Then
             sMsg = "Please enter an author."
-            iResponse = CustomBox(sMsg, 1)
+            iResponse = CustomBox(sMsg, MsgBoxOk)
             Exit Sub
         Else
             udtBook.Authors = ReplaceInvalidSearchChars(cboAuthor.Text)
@@ -310,12 +310,12 @@ Partial Public Class frmPublications
     Private Sub btnDeleteAuthor_Click(sender As Object, e As EventArgs) Handles btnDeleteAuthor.Click
         If cboAuthor.Text = "" Then
             sMsg = "Please select an author."
-            iResponse = CustomBox(sMsg, 1)
+            iResponse = CustomBox(sMsg, MsgBoxOk)
             Exit Sub
         Else
             sMsg = "This command CANNOT be undone.  Delete company " & udtBook.Authors & "?"
-            iResponse = CustomBox(sMsg, 2)
-            If iResponse = 2 Then
+            iResponse = CustomBox(sMsg, MsgBoxYesNo)
+            If iResponse = MsgYes Then
                 DeleteBookAuthorRecord()
             End If
         End If
@@ -324,7 +324,7 @@ Partial Public Class frmPublications
     Private Sub btnAddPublisher_Click(sender As Object, e As EventArgs) Handles btnAddPublisher.Click
         If cboPublisher.Text = "" Then
             sMsg = "Please enter a publisher."
-            iResponse = CustomBox(sMsg, 1)
+            iResponse = CustomBox(sMsg, MsgBoxOk)
             Exit Sub
         Else
             udtBook.Publisher = ReplaceInvalidSearchChars(cboPublisher.Text)
@@ -339,12 +339,12 @@ Partial Public Class frmPublications
     Private Sub btnDeletePublisher_Click(sender As Object, e As EventArgs) Handles btnDeletePublisher.Click
         If cboPublisher.Text = "" Then
             sMsg = "Please select a publisher."
-            iResponse = CustomBox(sMsg, 1)
+            iResponse = CustomBox(sMsg, MsgBoxOk)
             Exit Sub
         Else
             sMsg = "This command CANNOT be undone.  Delete publisher " & udtBook.Publisher & "?"
-            iResponse = CustomBox(sMsg, 2)
-            If iResponse = 2 Then
+            iResponse = CustomBox(sMsg, MsgBoxYesNo)
+            If iResponse = MsgYes Then
                 DeleteBookPublisherRecord()
             End If
         End If
@@ -353,7 +353,7 @@ Partial Public Class frmPublications
     Private Sub btnAddSubject_Click(sender As Object, e As EventArgs) Handles btnAddSubject.Click
         If cboSubject.Text = "" Then
             sMsg = "Please enter a subject."
-            iResponse = CustomBox(sMsg, 1)
+            iResponse = CustomBox(sMsg, MsgBoxOk)
             Exit Sub
         Else
             udtBook.Subject = ReplaceInvalidSearchChars(cboSubject.Text)
@@ -368,12 +368,12 @@ Partial Public Class frmPublications
     Private Sub btnDeleteSubject_Click(sender As Object, e As EventArgs) Handles btnDeleteSubject.Click
         If cboSubject.Text = "" Then
             sMsg = "Please select a subject."
-            iResponse = CustomBox(sMsg, 1)
+            iResponse = CustomBox(sMsg, MsgBoxOk)
             Exit Sub
         Else
             sMsg = "This command CANNOT be undone.  Delete subject " & udtBook.Subject & "?"
-            iResponse = CustomBox(sMsg, 2)
-            If iResponse = 2 Then
+            iResponse = CustomBox(sMsg, MsgBoxYesNo)
+            If iResponse = MsgYes Then
                 DeleteBookSubjectsRecord()
             End If
         End If
@@ -382,7 +382,7 @@ Partial Public Class frmPublications
     Private Sub btnAddFormat_Click(sender As Object, e As EventArgs) Handles btnAddFormat.Click
         If cboFormat.Text = "" Then
             sMsg = "Please enter a format."
-            iResponse = CustomBox(sMsg, 1)
+            iResponse = CustomBox(sMsg, MsgBoxOk)
             Exit Sub
         Else
             udtBook.Format = ReplaceInvalidSearchChars(cboFormat.Text)
@@ -397,12 +397,12 @@ Partial Public Class frmPublications
     Private Sub btnDeleteFormat_Click(sender As Object, e As EventArgs) Handles btnDeleteFormat.Click
         If cboFormat.Text = "" Then
             sMsg = "Please select a format."
-            iResponse = CustomBox(sMsg, 1)
+            iResponse = CustomBox(sMsg, MsgBoxOk)
             Exit Sub
         Else
             sMsg = "This command CANNOT be undone.  Delete format " & udtBook.Format & "?"
-            iResponse = CustomBox(sMsg, 2)
-            If iResponse = 2 Then
+            iResponse = CustomBox(sMsg, MsgBoxYesNo)
+            If iResponse = MsgYes Then
                 DeleteBookFormatRecord()
             End If
         End If

@@ -191,11 +191,11 @@ Public Class frmReport
 
             sMsg = "The document has been saved as an RTF file to " & gsReportDocSave & vbCrLf & vbCrLf
             sMsg1 = "Open Report in Word?"
-            iResponse = CustomBox(sMsg & sMsg1, 2)
+            iResponse = CustomBox(sMsg & sMsg1, MsgBoxYesNo)
 
             ' A response of 2 opens the saved file through Process.Start, using the program
             ' associated with the extension.
-            If iResponse = 2 Then
+            If iResponse = MsgYes Then
                 Process.Start(gsReportDocSave & ".rtf")
             End If
         End If
@@ -209,9 +209,9 @@ Public Class frmReport
 
             sMsg = "The document has been saved as a PDF file to " & gsReportDocSave & vbCrLf & vbCrLf
             sMsg1 = "Open Report in Acrobat Reader?"
-            iResponse = CustomBox(sMsg & sMsg1, 2)
+            iResponse = CustomBox(sMsg & sMsg1, MsgBoxYesNo)
 
-            If iResponse = 2 Then
+            If iResponse = MsgYes Then
                 Process.Start(gsReportDocSave & ".pdf")
             End If
 
@@ -225,7 +225,7 @@ Public Class frmReport
             Me.rtfEdit.SaveDocument(gsReportDocSave & ".rpt", DevExpress.XtraRichEdit.DocumentFormat.Html)
 
             sMsg = "The document has been saved as a Stitch-n-Stash Report .RPT file to " & gsReportDocSave
-            iResponse = CustomBox(sMsg, 1)
+            iResponse = CustomBox(sMsg, MsgBoxOk)
         End If
 
     End Sub

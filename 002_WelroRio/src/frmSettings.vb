@@ -8,7 +8,7 @@ Public Class frmSettings
 
         cboUnits.Properties.Items.Add("Yards")
         cboUnits.Properties.Items.Add("Meters")
-        cboUnits.SelectedIndex = If(udtGlobal.iUnits = 1, 1, 0)
+        cboUnits.SelectedIndex = If(udtGlobal.iUnits = PrintUnit.Metric, 1, 0)
 
         cboSkin.Properties.Items.Add("Metropolis")
         If udtGlobal.SkinName <> "Metropolis" Then cboSkin.Properties.Items.Add(udtGlobal.SkinName)

@@ -245,7 +245,7 @@ Partial Public Class frmStash
     Private Sub btnSave_ItemClick(sender As Object, e As ItemClickEventArgs) Handles btnSave.ItemClick
         SaveGrid()
         sMsg = "The table has been saved."
-        iResponse = CustomBox(sMsg, 1)
+        iResponse = CustomBox(sMsg, MsgBoxOk)
     End Sub
     Private Sub SaveGrid()
         ' PostEditor pushes the value in an open cell editor, and UpdateCurrentRow commits the

@@ -186,9 +186,9 @@ Public Class frmVendors
 
         'if user is revising a current record
         sMsg = "This command cannot be undone. Clear Vendor information?"
-        iResponse = CustomBox(sMsg, 2)
+        iResponse = CustomBox(sMsg, MsgBoxYesNo)
         ' Only a response of 2 clears the record and the browser.
-        If iResponse = 2 Then
+        If iResponse = MsgYes Then
             ClearSourceRecord()
             bVendorSaved = False
             webPrint.Navigate("about:blank")
@@ -229,7 +229,7 @@ Public Class frmVendors
             ' existing vendor is refused in evaluation mode.
             If GetVendorRecordCount() = 3 Then
                 sMsg = "This program is running in evaluation mode.  You may not save more than three vendor records."
-                iResponse = CustomBox(sMsg, 1)
+                iResponse = CustomBox(sMsg, MsgBoxOk)
                 Exit Sub
             End If
         End If
@@ -237,7 +237,7 @@ Public Class frmVendors
         'make sure a vendor name was entered
         If txtVendorName.Text = "" Then
             sMsg = "Please enter the vendor name."
-            iResponse = CustomBox(sMsg, 1)
+            iResponse = CustomBox(sMsg, MsgBoxOk)
             Exit Sub
         End If
 
@@ -291,8 +291,8 @@ Public Class frmVendors
     Private Sub btnDelete_ItemClick(sender As System.Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles btnDelete.ItemClick
         'delete record from databases and clear the controls
         sMsg = "This command CANNOT be undone.  Delete vendor record " & udtVendor.Name & "?"
-        iResponse = CustomBox(sMsg, 2)
-        If iResponse = 2 Then
+        iResponse = CustomBox(sMsg, MsgBoxYesNo)
+        If iResponse = MsgYes Then
             ' The name is kept before deleting because ClearSourceRecord blanks udtVendor.Name,
             ' and the report file paths below are built from it.
             Dim sDeletedName As String = udtVendor.Name
@@ -331,7 +331,7 @@ Public Class frmVendors
         ' bVendorSaved is set by open, double-click and save, and is reset by delete.
         If bVendorSaved = False Then
             sMsg = "Please load or save the vendor record and then choose Report."
-            iResponse = CustomBox(sMsg, 1)
+            iResponse = CustomBox(sMsg, MsgBoxOk)
             Exit Sub
         End If
 

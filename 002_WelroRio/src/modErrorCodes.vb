@@ -22,7 +22,7 @@ Module modErrorCodes
         sErrMsg &= gsWinVer & vbNewLine
 
         ' The units line is added only when iUnits is 1 and gbCommaSep is set.
-        If udtGlobal.iUnits = 1 And gbCommaSep Then sErrMsg &= "Units: " & udtGlobal.sUnits & " Decimal Setting: Comma" & vbNewLine
+        If udtGlobal.iUnits = PrintUnit.Metric And gbCommaSep Then sErrMsg &= "Units: " & udtGlobal.sUnits & " Decimal Setting: Comma" & vbNewLine
         sErrMsg &= "Date: " & DateString & " Time: " & TimeString & vbNewLine
         sErrMsg &= vbNewLine
 
@@ -33,7 +33,7 @@ Module modErrorCodes
 
         sHelpMsg = vbNewLine & "Please record this error and contact technical support."
 
-        iReturn = modUtilities.CustomBox(sErrMsg & sHelpMsg, 1)
+        iReturn = modUtilities.CustomBox(sErrMsg & sHelpMsg, MsgBoxOk)
 
         'Record error in an error log.
         sErrMsg &= vbNewLine & "*****************************************"
@@ -56,7 +56,7 @@ Module modErrorCodes
         sErrMsg &= "Update: " & udtGlobal.LastUpdate & vbNewLine
         sErrMsg &= gsWinVer & vbNewLine
 
-        If udtGlobal.iUnits = 1 And gbCommaSep Then sErrMsg &= "Decimal Setting: Comma" & vbNewLine
+        If udtGlobal.iUnits = PrintUnit.Metric And gbCommaSep Then sErrMsg &= "Decimal Setting: Comma" & vbNewLine
         sErrMsg &= "Date: " & DateString & " Time: " & TimeString & vbNewLine
         sErrMsg &= vbNewLine
 

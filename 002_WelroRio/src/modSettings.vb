@@ -35,7 +35,7 @@ Module modSettings
 
         ' Uses the value iUnits holds when this runs; the Units column is read further down. A
         ' value of 1 gives 2.5 with rounding 1, and any other value gives 1.0 with rounding 3.
-        If udtGlobal.iUnits = 1 Then
+        If udtGlobal.iUnits = PrintUnit.Metric Then
             udtGlobal.dUnits = 2.5
             udtGlobal.RoundUnits = 1
         Else

@@ -249,7 +249,7 @@ Module modUtilities
 
             If crln > 0 Then
                 Dim msg As String = "The folder name contains an apostrophe which is an illegal character.  Please remove all apostrophes in the folder name before proceeding."
-                Dim iMsg As Integer = CustomBox(msg, 1)
+                Dim iMsg As Integer = CustomBox(msg, MsgBoxOk)
                 CheckIllegalChars = True
                 Exit Function
             End If
@@ -259,7 +259,7 @@ Module modUtilities
 
             If crln > 0 Then
                 Dim msg As String = "The folder name contains ? character which is an illegal character.  Please remove the ? in the folder name before proceeding."
-                Dim iMsg As Integer = CustomBox(msg, 1)
+                Dim iMsg As Integer = CustomBox(msg, MsgBoxOk)
                 CheckIllegalChars = True
                 Exit Function
             End If
@@ -269,7 +269,7 @@ Module modUtilities
 
             If crln > 0 Then
                 Dim msg As String = "The folder name contains # character which is an illegal character.  Please remove the # in the folder name before proceeding."
-                Dim iMsg As Integer = CustomBox(msg, 1)
+                Dim iMsg As Integer = CustomBox(msg, MsgBoxOk)
                 CheckIllegalChars = True
                 Exit Function
             End If
@@ -406,19 +406,19 @@ Module modUtilities
         ' Any other style leaves the buttons as the previous call set them.
         Select Case bStyle
 
-            Case 1
+            Case MsgBoxOk
                 frmDialog.btn0.Visible = True
                 frmDialog.btn1.Visible = False
                 frmDialog.btn2.Visible = False
                 frmDialog.btn3.Visible = False
 
-            Case 2
+            Case MsgBoxYesNo
                 frmDialog.btn0.Visible = False
                 frmDialog.btn1.Visible = True
                 frmDialog.btn2.Visible = True
                 frmDialog.btn3.Visible = False
 
-            Case 3
+            Case MsgBoxYesNoCancel
                 frmDialog.btn0.Visible = False
                 frmDialog.btn1.Visible = True
                 frmDialog.btn2.Visible = True

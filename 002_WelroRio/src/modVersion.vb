@@ -71,7 +71,7 @@ Module modVersion
             ' Other errors are logged without a dialog.
             If InstrCount(ex.ToString, sMsg) > 0 Then
                 sMsg = "This program requires an active internet connection. An active internet connection could not be found."
-                iResponse = CustomBox(sMsg, 1)
+                iResponse = CustomBox(sMsg, MsgBoxOk)
             Else
                 Dim sCurrentRoutine As String = System.Reflection.MethodBase.GetCurrentMethod.Name
                 GeneralErrorNoDialog(sCurrentRoutine, ex)
