@@ -59,10 +59,10 @@ Module modUpgradeErrorCodes
     ''' </summary>
     Friend Sub ErrorLog(ByVal ErrorMsg As String, ByVal bShowFile As Boolean)
         Dim sErrorLog As String = ""
-        Dim DleteFile As Boolean = False
+        Dim bDeleteFile As Boolean = False
 
         sErrorLog = gsSystemPath & "\error.txt"
-        If File.Exists(sErrorLog) And DleteFile Then Kill(sErrorLog)
+        If File.Exists(sErrorLog) And bDeleteFile Then Kill(sErrorLog)
         FileOpen(1, sErrorLog, OpenMode.Append)
         WriteLine(1, ErrorMsg)
         FileClose(1)

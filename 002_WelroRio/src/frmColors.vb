@@ -177,7 +177,7 @@ Public Class frmColors
                 End If
             Next
 
-            udtColor.Name = CStr(txtName.Text)
+            udtColor.Name = txtName.Text
 
             ' The palette name decides the action. An existing name updates that record, and a new
             ' name inserts one.

@@ -106,7 +106,7 @@ Module modUtilities
     End Sub
     Friend Function IsFolderEmpty(ByVal strPath As String) As Boolean
 
-        Dim untar As String()
+        Dim sFiles As String()
 
         IsFolderEmpty = False
 
@@ -114,9 +114,9 @@ Module modUtilities
 
             ' Only files are counted; a folder holding just subfolders counts as empty. A missing
             ' folder returns False.
-            untar = Directory.GetFiles(strPath)
+            sFiles = Directory.GetFiles(strPath)
 
-            If untar.Length = 0 Then
+            If sFiles.Length = 0 Then
                 IsFolderEmpty = True
             Else
                 ' Folder has files
