@@ -69,12 +69,11 @@ Partial Module modGenerateHTML
             ' All", because this test runs before the Show All check.
             If Not DBNull.Value.Equals(drNewRow("Active")) Then
                 If CBool(drNewRow("Active")) Or udtShow.ShowView = "Show All" Then
-                    ' Category, Company and ColorFamily must be non-null on every row that reaches
-                    ' here, since CStr of DBNull throws an InvalidCastException and ends the whole
-                    ' report.
-                    If (CStr(drNewRow("Category")) = udtShow.ShowCategory Or udtShow.ShowCategory = "All") Then
-                        If (CStr(drNewRow("Company")) = udtShow.ShowCompany Or udtShow.ShowCompany = "All") Then
-                            If (CStr(drNewRow("ColorFamily")) = udtShow.ShowColorFamily Or udtShow.ShowColorFamily = "All") Then
+                    ' A null Category, Company or ColorFamily reads as empty text, so such a row
+                    ' passes only a filter of "All".
+                    If (drNewRow("Category").ToString() = udtShow.ShowCategory Or udtShow.ShowCategory = "All") Then
+                        If (drNewRow("Company").ToString() = udtShow.ShowCompany Or udtShow.ShowCompany = "All") Then
+                            If (drNewRow("ColorFamily").ToString() = udtShow.ShowColorFamily Or udtShow.ShowColorFamily = "All") Then
 
                                 ' Name is the only field set before LoadEmbroideryRecord runs.
                                 ' Everything read from udtEmbroidery after this comes from that

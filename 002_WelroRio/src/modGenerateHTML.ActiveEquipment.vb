@@ -67,7 +67,7 @@ Partial Module modGenerateHTML
                 If CBool(row("Active")) Or udtShow.ShowView = "Show All" Then
                     ' A ShowType of "All" matches every type. Otherwise the row's Type must equal
                     ' ShowType exactly.
-                    If CStr(row("Type")) = udtShow.ShowType Or udtShow.ShowType = "All" Then
+                    If row("Type").ToString() = udtShow.ShowType Or udtShow.ShowType = "All" Then
                         udtEquipment.Name = CStr(row("Name"))
                         ' The load is keyed by udtEquipment.Name, so Name must be set on the line
                         ' above before this call.

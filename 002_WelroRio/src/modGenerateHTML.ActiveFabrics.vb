@@ -85,9 +85,9 @@ Partial Friend Module modGenerateHTML
                     ' row before this point.
                     If CBool(A_DR("Active")) Or (udtShow.ShowView = "Show All") Then
                         ' The filter value "All" matches every construction.
-                        If (CStr(A_DR("Construction")) = udtShow.ShowConstruction) Or (udtShow.ShowConstruction = "All") Then
+                        If (A_DR("Construction").ToString() = udtShow.ShowConstruction) Or (udtShow.ShowConstruction = "All") Then
                             ' The filter value "All" matches every colour family.
-                            If (CStr(A_DR("ColorFamily")) = udtShow.ShowColorFamily) Or (udtShow.ShowColorFamily = "All") Then
+                            If (A_DR("ColorFamily").ToString() = udtShow.ShowColorFamily) Or (udtShow.ShowColorFamily = "All") Then
                                 ' Name is set first because it is the only value handed to
                                 ' LoadFabricRecord in this code. Every udtFabric field printed
                                 ' below is read after that call.

@@ -45,8 +45,8 @@ Partial Module modGenerateHTML
         sBodyText &= "</head>" & vbCrLf
         sBodyText &= "<body>" & vbCrLf
 
-        ' Any exception in this block ends the whole loop without a message. That includes CStr on
-        ' a null Construction or ColorFamily, a failed query, or an image file Bitmap cannot read.
+        ' Any exception in this block ends the whole loop without a message. That includes a
+        ' failed query, or an image file Bitmap cannot read.
         ' The file is still written below, holding whatever was built so far and lacking the
         ' closing body and html tags added after the loop.
         Try
@@ -99,9 +99,9 @@ Partial Module modGenerateHTML
                         ' udtNotion after LoadNotionsRecord. Only the exact text "All" turns a
                         ' filter off; any other text is compared to the column as a specific
                         ' value.
-                        If CStr(NotionRow("Construction")) = udtShow.ShowConstruction Or udtShow.ShowConstruction = "All" Then
+                        If NotionRow("Construction").ToString() = udtShow.ShowConstruction Or udtShow.ShowConstruction = "All" Then
 
-                            If (CStr(NotionRow("ColorFamily")) = udtShow.ShowColorFamily Or udtShow.ShowColorFamily = "All") And (CStr(NotionRow("Type")) = udtShow.ShowType Or udtShow.ShowType = "All") Then
+                            If (NotionRow("ColorFamily").ToString() = udtShow.ShowColorFamily Or udtShow.ShowColorFamily = "All") And (NotionRow("Type").ToString() = udtShow.ShowType Or udtShow.ShowType = "All") Then
 
                                 ' LoadNotionsRecord takes no argument, so the name has to be set
                                 ' on udtNotion before the call.

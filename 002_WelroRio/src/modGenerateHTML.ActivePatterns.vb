@@ -85,12 +85,11 @@ Partial Module modGenerateHTML
             ' All".
             If Not IsDBNull(dr.Item("Active")) Then
                 If CBool(dr.Item("Active")) Or udtShow.ShowView = "Show All" Then
-                    ' CStr throws on a DBNull value. Company, Category and BodyType must therefore
-                    ' hold a value on every row that passes the Active test. "All" in the filter
-                    ' matches any value.
-                    If CStr(dr.Item("Company")) = udtShow.ShowCompany Or udtShow.ShowCompany = "All" Then
-                        If CStr(dr.Item("Category")) = udtShow.ShowCategory Or udtShow.ShowCategory = "All" Then
-                            If CStr(dr.Item("BodyType")) = udtShow.ShowBodyType Or udtShow.ShowBodyType = "All" Then
+                    ' A NULL Company, Category or BodyType reads as empty text, so such a row
+                    ' passes only a filter of "All". "All" in the filter matches any value.
+                    If dr.Item("Company").ToString() = udtShow.ShowCompany Or udtShow.ShowCompany = "All" Then
+                        If dr.Item("Category").ToString() = udtShow.ShowCategory Or udtShow.ShowCategory = "All" Then
+                            If dr.Item("BodyType").ToString() = udtShow.ShowBodyType Or udtShow.ShowBodyType = "All" Then
                                 ' Name is the only field taken from the row itself. It must be set
                                 ' before LoadPatternRecord is called.
                                 udtPattern.Name = dr.Item("Name")

@@ -77,7 +77,7 @@ Partial Module modGenerateHTML
                     ' CStr raises InvalidCastException on a null Type, so a row that passes the
                     ' Active filter with a null Type stops the whole report here. The same holds
                     ' for a null Name on the next line.
-                    If CStr(dr.Item("Type")) = udtShow.ShowType Or udtShow.ShowType = "All" Then
+                    If dr.Item("Type").ToString() = udtShow.ShowType Or udtShow.ShowType = "All" Then
                         udtProject.Name = CStr(dr.Item("Name"))
                         ' udtProject.Name is the only field set before this call. Every other
                         ' field still holds the value it was reset to above.

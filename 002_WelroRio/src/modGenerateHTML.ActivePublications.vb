@@ -90,15 +90,15 @@ Partial Module modGenerateHTML
                     ' the chosen value exactly, or when the filter holds the word "All". The
                     ' comparison is on the whole string, so a book with two authors only matches a
                     ' filter holding that same combined text.
-                    If CStr(drData.Item("Category")) = udtShow.ShowCategory Or udtShow.ShowCategory = "All" Then
+                    If drData.Item("Category").ToString() = udtShow.ShowCategory Or udtShow.ShowCategory = "All" Then
 
-                        If CStr(drData.Item("Authors")) = udtShow.ShowAuthor Or udtShow.ShowAuthor = "All" Then
+                        If drData.Item("Authors").ToString() = udtShow.ShowAuthor Or udtShow.ShowAuthor = "All" Then
 
-                            If CStr(drData.Item("Publisher")) = udtShow.ShowPublisher Or udtShow.ShowPublisher = "All" Then
+                            If drData.Item("Publisher").ToString() = udtShow.ShowPublisher Or udtShow.ShowPublisher = "All" Then
 
-                                If CStr(drData.Item("Subject")) = udtShow.ShowSubject Or udtShow.ShowSubject = "All" Then
+                                If drData.Item("Subject").ToString() = udtShow.ShowSubject Or udtShow.ShowSubject = "All" Then
 
-                                    If CStr(drData.Item("Format")) = udtShow.ShowFormats Or udtShow.ShowFormats = "All" Then
+                                    If drData.Item("Format").ToString() = udtShow.ShowFormats Or udtShow.ShowFormats = "All" Then
 
                                         ' The row's Name is placed in udtBook before
                                         ' LoadBookRecord runs. That call takes no arguments, and
