@@ -72,29 +72,7 @@ Public Class frmReport
                 ' starts blank and saving stays a no-op.
                 Me.rtfEdit.LoadDocument(gsReportDocLoad, DevExpress.XtraRichEdit.DocumentFormat.Html)
 
-                SetRTFPageStyle()
-
-                ' Reformat the footer
-                Select Case giWelcomeFlag
-                    Case 0
-                        ' The footer carries the name of the current record of the matching stash
-                        ' type.
-                        RTFAddPaginationFooter(udtFabric.Name, True)
-                    Case 1
-                        RTFAddPaginationFooter(udtNotion.Name, True)
-                    Case 2
-                        RTFAddPaginationFooter(udtPattern.Name, True)
-                    Case 3
-                        RTFAddPaginationFooter(udtBook.Name, True)
-                    Case 4
-                        RTFAddPaginationFooter(udtEmbroidery.Name, True)
-                    Case 5
-                        RTFAddPaginationFooter(udtEquipment.Name, True)
-                    Case 6
-                        RTFAddPaginationFooter(udtProject.Name, True)
-                    Case 7
-                        RTFAddPaginationFooter(udtVendor.Name, True)
-                End Select
+                SetPageStyleAndFooter()
 
                 bDocSaved = True
 
@@ -589,30 +567,40 @@ Public Class frmReport
         If gsReportDocLoad <> "" Then
             Me.rtfEdit.LoadDocument(gsReportDocLoad, DevExpress.XtraRichEdit.DocumentFormat.Html)
 
-            SetRTFPageStyle()
-
-            ' Reformat the footer
-            Select Case giWelcomeFlag
-                Case 0
-                    RTFAddPaginationFooter(udtFabric.Name, True)
-                Case 1
-                    RTFAddPaginationFooter(udtNotion.Name, True)
-                Case 2
-                    RTFAddPaginationFooter(udtPattern.Name, True)
-                Case 3
-                    RTFAddPaginationFooter(udtBook.Name, True)
-                Case 4
-                    RTFAddPaginationFooter(udtEmbroidery.Name, True)
-                Case 5
-                    RTFAddPaginationFooter(udtEquipment.Name, True)
-                Case 6
-                    RTFAddPaginationFooter(udtProject.Name, True)
-                Case 7
-                    RTFAddPaginationFooter(udtVendor.Name, True)
-            End Select
+            SetPageStyleAndFooter()
 
         End If
 
+    End Sub
+
+    ''' <summary>
+    ''' Applies the page style and the pagination footer to the document just loaded, on opening
+    ''' and on every rebuild.
+    ''' </summary>
+    Private Sub SetPageStyleAndFooter()
+        SetRTFPageStyle()
+
+        ' Reformat the footer
+        Select Case giWelcomeFlag
+            Case 0
+                ' The footer carries the name of the current record of the matching stash
+                ' type.
+                RTFAddPaginationFooter(udtFabric.Name, True)
+            Case 1
+                RTFAddPaginationFooter(udtNotion.Name, True)
+            Case 2
+                RTFAddPaginationFooter(udtPattern.Name, True)
+            Case 3
+                RTFAddPaginationFooter(udtBook.Name, True)
+            Case 4
+                RTFAddPaginationFooter(udtEmbroidery.Name, True)
+            Case 5
+                RTFAddPaginationFooter(udtEquipment.Name, True)
+            Case 6
+                RTFAddPaginationFooter(udtProject.Name, True)
+            Case 7
+                RTFAddPaginationFooter(udtVendor.Name, True)
+        End Select
     End Sub
 
     Private Sub btnPrint_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles btnPrint.ItemClick
