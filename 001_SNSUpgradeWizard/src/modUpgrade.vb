@@ -2,7 +2,6 @@ Module modUpgrade
 
 	Private sMsg As String = ""
 	Private iResponse As Integer = 0
-	Private bCopyFailed As Boolean = False
 
 	''' <summary>
 	''' CopySNSFiles reports its own errors, and a failed copy ends the upgrade before FieldUpdate
@@ -15,8 +14,7 @@ Module modUpgrade
 
 		Try
 
-			Call CopySNSFiles()
-			If bCopyFailed Then Exit Sub
+			If Not CopySNSFiles() Then Exit Sub
 			Call FieldUpdate()
 
             frmUpgrade.ProgressBar1.PerformStep()
@@ -40,11 +38,10 @@ Module modUpgrade
 	''' <summary>
 	''' Each folder is copied only if it exists under gsSNSPath, and absent ones are skipped. A
 	''' single Try covers all folders, so one error ends the routine and later folders in this list
-	''' are not copied.
+	''' are not copied. Returns False when a copy failed, after reporting the error.
 	''' </summary>
-	Friend Sub CopySNSFiles()
+	Friend Function CopySNSFiles() As Boolean
 		'This routine will copy all files from the SNS folders to the Sytem folders
-		bCopyFailed = False
 
 		Try
 
@@ -122,11 +119,12 @@ Module modUpgrade
 			End If
 
 		Catch ex As Exception
-			bCopyFailed = True
 			Dim sProcName As String = System.Reflection.MethodBase.GetCurrentMethod().Name
 			Call GeneralError(sProcName, ex)
+			Return False
 		End Try
 
-	End Sub
+		Return True
+	End Function
 
 End Module
