@@ -33,16 +33,6 @@ Module modSettings
         ReDim udtColor.ColorCode(10)
         ReDim udtColor.ColorName(10)
 
-        ' Uses the value iUnits holds when this runs; the Units column is read further down. A
-        ' value of 1 gives 2.5 with rounding 1, and any other value gives 1.0 with rounding 3.
-        If udtGlobal.iUnits = PrintUnit.Metric Then
-            udtGlobal.dUnits = 2.5
-            udtGlobal.RoundUnits = 1
-        Else
-            udtGlobal.dUnits = 1.0
-            udtGlobal.RoundUnits = 3
-        End If
-
         Dim lConnection As SqlCeConnection
         lConnection = New SqlCeConnection(gsMaterialsData)
         Dim lSQL As String = ""
@@ -99,6 +89,16 @@ Module modSettings
         Finally
             lDataTable.Dispose()
         End Try
+
+        ' Uses the Units value just read, or the one already held when the load fails. A value
+        ' of 1 gives 2.5 with rounding 1, and any other value gives 1.0 with rounding 3.
+        If udtGlobal.iUnits = PrintUnit.Metric Then
+            udtGlobal.dUnits = 2.5
+            udtGlobal.RoundUnits = 1
+        Else
+            udtGlobal.dUnits = 1.0
+            udtGlobal.RoundUnits = 3
+        End If
 
         ' This runs even when the load fails, because the error is handled above and execution
         ' continues.

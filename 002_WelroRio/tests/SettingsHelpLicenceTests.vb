@@ -29,6 +29,7 @@ Public Class SettingsHelpLicenceTests
         udtGlobal.iUnits = 0
         LoadSettings()
         Assert.Equal(1, udtGlobal.iUnits)
+        Assert.Equal(2.5, udtGlobal.dUnits)
         Forms.frmWelcome.Dispose()
     End Sub
 
