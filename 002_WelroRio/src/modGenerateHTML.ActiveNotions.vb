@@ -45,8 +45,8 @@ Partial Module modGenerateHTML
         sBodyText &= "</head>" & vbCrLf
         sBodyText &= "<body>" & vbCrLf
 
-        ' Any exception in this block ends the whole loop without a message. That includes a
-        ' failed query, or an image file Bitmap cannot read.
+        ' Any exception in this block ends the whole loop and is reported by GeneralError. That
+        ' includes a failed query, or an image file Bitmap cannot read.
         ' The file is still written below, holding whatever was built so far and lacking the
         ' closing body and html tags added after the loop.
         Try
@@ -601,7 +601,8 @@ Partial Module modGenerateHTML
             sBodyText &= "</body>" & vbCrLf
             sBodyText &= "</html>" & vbCrLf
 
-        Catch
+        Catch ex As Exception
+            GeneralError(System.Reflection.MethodBase.GetCurrentMethod().Name, ex)
         End Try
         udtNotion = udtOpenNotion
 

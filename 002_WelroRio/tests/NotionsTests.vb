@@ -113,6 +113,20 @@ Public Class NotionsTests
     End Sub
 
     <Fact>
+    Public Sub PrintSelectedViewsReportsAPhotoItCannotRead()
+        N.txtName.Text = "Zip"
+        AddPhoto(N.btnPicOpen1)
+        SaveNotion("Zip")
+        File.WriteAllText(sFolder & "/Notions/Images/Zip_1.jpg", "not a picture")
+        Using oAnswer As New DialogAnswerer()
+            N.btnPrintAll.PerformClick()
+            Pump()
+            Assert.Contains(oAnswer.Messages, Function(m) m.Contains("PrintActiveNotionRecordHTML"))
+        End Using
+        File.Delete(sFolder & "/error.txt")
+    End Sub
+
+    <Fact>
     Public Sub PrintBlankFormOpensTheReportEditor()
         N.btnBlankReport.PerformClick()
         Pump()
