@@ -242,10 +242,10 @@ Module modPrintHTML
             rtfEdit.EndUpdate()
 
             ' Section 0 already holds the footer, so later sections link to it rather than
-            ' building their own. Their 0.25 top margin is in the current document unit.
+            ' building their own. Their top margin is a quarter inch, 6.35 in millimetres.
             For i As Integer = 1 To rtfEdit.Document.Sections.Count - 1
                 Dim sec As DevExpress.XtraRichEdit.API.Native.Section = rtfEdit.Document.Sections(i)
-                sec.Margins.Top = 0.25F
+                sec.Margins.Top = If(rtfEdit.Document.Unit = DocumentUnit.Millimeter, 6.35F, 0.25F)
                 sec.LinkFooterToPrevious()
                 sec.DifferentFirstPage = False
             Next
