@@ -501,7 +501,7 @@ Partial Module modGenerateHTML
         sBodyText += "<div class=""textLabel300"">ISBN:</div>" & vbNewLine
         sBodyText += "</td>" & vbNewLine
         sBodyText += "<td>" & vbNewLine
-        sBodyText += "<div class=""textData400"">" & udtBook.ISBN & "</div>" & vbNewLine
+        sBodyText += "<div class=""textData400""></div>" & vbNewLine
         sBodyText += "</td>" & vbNewLine
         sBodyText += "</tr>" & vbNewLine
 

@@ -157,10 +157,12 @@ Public Class PublicationsTests
 
     <Fact>
     Public Sub PrintBlankFormWritesAnEmptySheet()
+        f.txtISBN.Text = "0-486-23"
         Save("Quilts")
         f.btnBlankReport.PerformClick()
         Pump(100)
         Assert.DoesNotContain("Quilts", File.ReadAllText(sDir & "/Publications/Publication.htm"))
+        Assert.DoesNotContain("0-486-23", File.ReadAllText(sDir & "/Publications/Publication.htm"))
         Assert.Contains("Publisher:", Forms.frmReport.rtfEdit.Text)
     End Sub
 
