@@ -341,16 +341,15 @@ Module modImages
             fName = (destFolder & destFileName).Replace("\", "/")
             iSourceImage = Drawing.Bitmap.FromFile(sourceFileName)
 
-            ' The match is case-sensitive. Only .jpg, .jpeg, .JPG and .JPEG are caught for JPEG,
-            ' and .gif, .bmp and .png must be lower case. Any other extension, such as ".PNG" or
-            ' ".tif", writes no resized file and raises no error.
-            If fName.EndsWith(".jpg") Or fName.EndsWith(".jpeg") Or fName.EndsWith(".JPG") Or fName.EndsWith(".JPEG") Then
+            ' The match ignores case, so ".PNG" and ".Jpg" are caught too. Any other extension,
+            ' such as ".tif", writes no resized file and raises no error.
+            If fName.EndsWith(".jpg", StringComparison.OrdinalIgnoreCase) Or fName.EndsWith(".jpeg", StringComparison.OrdinalIgnoreCase) Then
                 Call newImage.ResizePhoto(iSourceImage, New Size(x, y)).Save(fName, Drawing.Imaging.ImageFormat.Jpeg)
-            ElseIf fName.EndsWith(".gif") Then
+            ElseIf fName.EndsWith(".gif", StringComparison.OrdinalIgnoreCase) Then
                 Call newImage.ResizePhoto(iSourceImage, New Size(x, y)).Save(fName, Drawing.Imaging.ImageFormat.Gif)
-            ElseIf fName.EndsWith(".bmp") Then
+            ElseIf fName.EndsWith(".bmp", StringComparison.OrdinalIgnoreCase) Then
                 Call newImage.ResizePhoto(iSourceImage, New Size(x, y)).Save(fName, Drawing.Imaging.ImageFormat.Bmp)
-            ElseIf fName.EndsWith(".png") Then
+            ElseIf fName.EndsWith(".png", StringComparison.OrdinalIgnoreCase) Then
                 Call newImage.ResizePhoto(iSourceImage, New Size(x, y)).Save(fName, Drawing.Imaging.ImageFormat.Png)
             End If
             iSourceImage.Dispose()

@@ -197,6 +197,11 @@ Public Class PatternsTests
         Assert.Null(f.picPhoto4.Image)
         Assert.Equal("", udtPattern.Image4)
         Assert.False(File.Exists(sDir & "/Patterns/Images/Blouse_4.jpg"))
+        File.Copy(MakePhoto(), sDir & "/PHOTO.PNG")
+        Using New FileDialogAnswer(sDir & "/PHOTO.PNG")
+            f.btnPicOpen4.PerformClick()
+        End Using
+        Assert.Equal(265, WidthOf(sDir & "/Patterns/Images/Blouse_4.PNG"))
     End Sub
 
     <Fact>
