@@ -441,10 +441,10 @@ Partial Module modGenerateHTML
                                     sBodyText &= "<td>" & vbNewLine         ' start of the cell
                                     sBodyText &= "<div class=" & Chr(34) & "textImage" & Chr(34) & ">Front Image</div>" & vbNewLine
                                     sBodyText &= "</td>" & vbNewLine
-                                    ' The Back Image header depends only on Image2 being
-                                    ' non-empty. It ignores the Image2 setting and whether the
-                                    ' file exists.
-                                    If udtEmbroidery.Image2 <> "" Then
+                                    ' The Back Image header needs Image2 to be non-empty and
+                                    ' its setting on. It does not check whether the file
+                                    ' exists.
+                                    If udtEmbroidery.Image2 <> "" And udtEmbroiderySettings.Image2 Then
                                         sBodyText &= "<td>" & vbNewLine
                                         sBodyText &= "<div>&nbsp;</div>" & vbNewLine
                                         sBodyText &= "</td>" & vbNewLine
@@ -455,7 +455,7 @@ Partial Module modGenerateHTML
 
                                     'front image
                                     sImageName = sImagePath & udtEmbroidery.Image1
-                                    If IO.File.Exists(sImageName) Then
+                                    If udtEmbroiderySettings.Image1 AndAlso IO.File.Exists(sImageName) Then
                                         ' The img width and height come from the bitmap's own
                                         ' pixel size, so each image is shown at its stored
                                         ' dimensions.
@@ -473,7 +473,7 @@ Partial Module modGenerateHTML
                                     sImageName = sImagePath & udtEmbroidery.Image2
                                     ' As with the front image, an empty Image2 only yields the
                                     ' folder path, which File.Exists rejects, so nothing is added.
-                                    If IO.File.Exists(sImageName) Then
+                                    If udtEmbroiderySettings.Image2 AndAlso IO.File.Exists(sImageName) Then
                                         Dim objImage As Bitmap = New Bitmap(sImageName.Replace("\", "/"))
                                         sBodyText &= "<td>" & vbNewLine
                                         sBodyText &= "<div>&nbsp;</div>" & vbNewLine

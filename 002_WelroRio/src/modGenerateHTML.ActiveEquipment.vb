@@ -355,9 +355,9 @@ Partial Module modGenerateHTML
                             sBodyText = sBodyText & "<td>" & vbNewLine
                             sBodyText = sBodyText & "<div class=""textImage"">Image 1</div>" & vbNewLine
                             sBodyText = sBodyText & "</td>" & vbNewLine
-                            ' The Image 2 heading depends only on Image2 being non-empty. It does
-                            ' not check the Image2 setting or whether the file exists.
-                            If udtEquipment.Image2 <> "" Then
+                            ' The Image 2 heading needs Image2 to be non-empty and its setting on. It
+                            ' does not check whether the file exists.
+                            If udtEquipment.Image2 <> "" And udtEquipmentSettings.Image2 Then
                                 sBodyText = sBodyText & "<td>" & vbNewLine
                                 sBodyText = sBodyText & "<div>&nbsp;</div>" & vbNewLine
                                 sBodyText = sBodyText & "</td>" & vbNewLine
@@ -367,10 +367,10 @@ Partial Module modGenerateHTML
                             End If
 
                             ' When Image1 is empty, this names the folder itself. File.Exists
-                            ' returns False for a folder, so nothing is written. The Image1
-                            ' setting is not checked here.
+                            ' returns False for a folder, so nothing is written. Nothing is
+                            ' written either when the Image1 setting is off.
                             sImageName = sImagePath & udtEquipment.Image1
-                            If File.Exists(sImageName) Then
+                            If udtEquipmentSettings.Image1 AndAlso File.Exists(sImageName) Then
                                 ' The image is opened only to read its pixel size, so it is shown
                                 ' at its natural size. A file that is not a readable image makes
                                 ' the constructor throw, which ends the whole report.
@@ -382,10 +382,10 @@ Partial Module modGenerateHTML
                                 sBodyText = sBodyText & "</td>" & vbNewLine
                             End If
 
-                            ' The same rule applies as for Image1: an empty name or a missing file
-                            ' writes no cell, and the Image2 setting is not checked.
+                            ' The same rule applies as for Image1: an empty name, a missing file or
+                            ' the Image2 setting off writes no cell.
                             sImageName = sImagePath & udtEquipment.Image2
-                            If File.Exists(sImageName) Then
+                            If udtEquipmentSettings.Image2 AndAlso File.Exists(sImageName) Then
                                 ' The spacer cell comes first so this picture lines up under the
                                 ' "Image 2" heading column.
                                 Dim jpg As New Bitmap(sImageName.Replace("\", "/"))

@@ -515,9 +515,9 @@ Partial Friend Module modGenerateHTML
                                     sBodyText += "<div class=""textImage"">Front Image</div>" & vbCrLf
                                     sBodyText += "</td>" & vbCrLf
 
-                                    ' The Back Image heading depends only on Image2 being
-                                    ' non-empty, not on the Image2 setting.
-                                    If udtFabric.Image2 <> "" Then
+                                    ' The Back Image heading needs Image2 to be non-empty and
+                                    ' the Image2 setting on.
+                                    If udtFabric.Image2 <> "" And udtFabricSettings.Image2 Then
                                         sBodyText += "<td>" & vbCrLf
                                         sBodyText += "<div>&nbsp;</div>" & vbCrLf
                                         sBodyText += "</td>" & vbCrLf
@@ -529,7 +529,7 @@ Partial Friend Module modGenerateHTML
                                     sImageName = sImagePath & udtFabric.Image1
                                     ' When the file is missing, no cell or img tag is written for
                                     ' this image.
-                                    If File.Exists(sImageName) = True Then
+                                    If udtFabricSettings.Image1 AndAlso File.Exists(sImageName) = True Then
                                         ' The bitmap is loaded only to read its pixel width and
                                         ' height. The img tag then shows the picture at its stored
                                         ' size.
@@ -545,7 +545,7 @@ Partial Friend Module modGenerateHTML
                                     End If
 
                                     sImageName = sImagePath & udtFabric.Image2
-                                    If File.Exists(sImageName) = True Then
+                                    If udtFabricSettings.Image2 AndAlso File.Exists(sImageName) = True Then
                                         Dim objSourceImage As New Bitmap(sImageName.Replace("\", "/"))
                                         sBodyText += "<td>" & vbCrLf
                                         sBodyText += "<div>&nbsp;</div>" & vbCrLf

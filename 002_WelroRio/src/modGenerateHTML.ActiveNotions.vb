@@ -517,8 +517,8 @@ Partial Module modGenerateHTML
                                     GetReportsFilePath("Notion", sReportPath, sImagePath)
 
                                     ' This section opens when either image is both named and
-                                    ' enabled. Inside it, though, each image is written whenever
-                                    ' its file exists, without checking its own setting again.
+                                    ' enabled. Inside it, each image is written when its own
+                                    ' setting is on and its file exists.
                                     sBodyText &= "<table>" & vbCrLf
 
                                     sBodyText &= "<tr>" & vbCrLf
@@ -541,9 +541,9 @@ Partial Module modGenerateHTML
                                     sBodyText &= "<div class=""textImage"">Front Image</div>" & vbCrLf
                                     sBodyText &= "</td>" & vbCrLf
                                     ' The spacer cell and the Back Image label are added only when
-                                    ' Image2 is named. They line up with the spacer and back-image
-                                    ' cells written further down.
-                                    If udtNotion.Image2 <> "" Then
+                                    ' Image2 is named and enabled. They line up with the spacer and
+                                    ' back-image cells written further down.
+                                    If udtNotion.Image2 <> "" And udtNotionSettings.Image2 Then
                                         sBodyText &= "<td>" & vbCrLf
                                         sBodyText &= "<div>&nbsp;</div>" & vbCrLf
                                         sBodyText &= "</td>" & vbCrLf
@@ -555,7 +555,7 @@ Partial Module modGenerateHTML
 
                                     ' Notions Front Image
                                     sImageName = sImagePath & udtNotion.Image1
-                                    If File.Exists(sImageName) Then
+                                    If udtNotionSettings.Image1 AndAlso File.Exists(sImageName) Then
                                         ' The Bitmap is opened only to read the image's pixel
                                         ' width and height, which go into the img tag. The src is
                                         ' the local file path, so the page shows the image only
@@ -570,7 +570,7 @@ Partial Module modGenerateHTML
 
                                     ' Notions Back Image
                                     sImageName = sImagePath & udtNotion.Image2
-                                    If File.Exists(sImageName) Then
+                                    If udtNotionSettings.Image2 AndAlso File.Exists(sImageName) Then
                                         Dim imgBack As Bitmap = New Bitmap(sImageName.Replace("\", "/"))
                                         sBodyText &= "<td>" & vbCrLf
                                         sBodyText &= "<div>&nbsp;</div>" & vbCrLf

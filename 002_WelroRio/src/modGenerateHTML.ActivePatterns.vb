@@ -466,9 +466,9 @@ Partial Module modGenerateHTML
                                         sBodyText += "<td>" & vbCrLf
                                         sBodyText += "<div class=" & Chr(34) & "textImage" & Chr(34) & ">Front Image</div>" & vbCrLf
                                         sBodyText += "</td>" & vbCrLf
-                                        ' The Back Image heading depends only on Image2 having a
-                                        ' name, not on its setting.
-                                        If udtPattern.Image2 <> "" Then
+                                        ' The Back Image heading needs Image2 to have a name and
+                                        ' its setting on.
+                                        If udtPattern.Image2 <> "" And udtPatternSettings.Image2 Then
                                             sBodyText += "<td>" & vbCrLf
                                             sBodyText += "<div>" & "&" & "nbsp;" & "</div>" & vbCrLf
                                             sBodyText += "</td>" & vbCrLf
@@ -479,10 +479,11 @@ Partial Module modGenerateHTML
 
                                         ' When Image1 is empty this path is just the folder, and
                                         ' File.Exists gives False for a folder, so no cell is
-                                        ' written. A missing file also drops its cell, and the
-                                        ' second image then moves into the first column.
+                                        ' written. A missing file or the Image1 setting off also
+                                        ' drops its cell, and the second image then moves into
+                                        ' the first column.
                                         sImageName = sImagePath & udtPattern.Image1
-                                        If File.Exists(sImageName) = True Then
+                                        If udtPatternSettings.Image1 AndAlso File.Exists(sImageName) = True Then
                                             ' A file that exists but is not a readable image makes
                                             ' New Bitmap throw. Nothing has been written yet at
                                             ' that point, so the whole report is lost rather than
@@ -502,7 +503,7 @@ Partial Module modGenerateHTML
                                         ' A missing or empty Image2 leaves the row with only the
                                         ' front image.
                                         sImageName = sImagePath & udtPattern.Image2
-                                        If File.Exists(sImageName) = True Then
+                                        If udtPatternSettings.Image2 AndAlso File.Exists(sImageName) = True Then
                                             Dim bmp2 As Bitmap = New Bitmap(sImageName.Replace("\", "/"))
 
                                             sBodyText += "<td>" & vbCrLf
@@ -536,7 +537,7 @@ Partial Module modGenerateHTML
                                         sBodyText += "<td>" & vbCrLf
                                         sBodyText += "<div class=" & Chr(34) & "textImage" & Chr(34) & ">Image</div>" & vbCrLf
                                         sBodyText += "</td>" & vbCrLf
-                                        If udtPattern.Image4 <> "" Then
+                                        If udtPattern.Image4 <> "" And udtPatternSettings.Image4 Then
                                             sBodyText += "<td>" & vbCrLf
                                             sBodyText += "<div>" & "&" & "nbsp;" & "</div>" & vbCrLf
                                             sBodyText += "</td>" & vbCrLf
@@ -545,10 +546,10 @@ Partial Module modGenerateHTML
                                             sBodyText += "</td>" & vbCrLf
                                         End If
 
-                                        ' As with Image1, an empty name or a missing file writes
-                                        ' no cell for this image.
+                                        ' As with Image1, an empty name, a missing file or its
+                                        ' setting off writes no cell for this image.
                                         sImageName = sImagePath & udtPattern.Image3
-                                        If File.Exists(sImageName) = True Then
+                                        If udtPatternSettings.Image3 AndAlso File.Exists(sImageName) = True Then
                                             Dim bmp1 As Bitmap = New Bitmap(sImageName.Replace("\", "/"))
 
                                             sBodyText += "<tr>" & vbCrLf
@@ -561,7 +562,7 @@ Partial Module modGenerateHTML
                                         End If
 
                                         sImageName = sImagePath & udtPattern.Image4
-                                        If File.Exists(sImageName) = True Then
+                                        If udtPatternSettings.Image4 AndAlso File.Exists(sImageName) = True Then
                                             Dim bmp2 As Bitmap = New Bitmap(sImageName.Replace("\", "/"))
 
                                             sBodyText += "<td>" & vbCrLf

@@ -271,8 +271,8 @@ Partial Module modGenerateHTML
                             Call GetReportsFilePath("Project", sReportPath, sImagePath)
 
                             ' The pair is shown when either Image1 or Image2 is both set and
-                            ' enabled. The "Back Image" heading depends only on Image2 being
-                            ' non-empty, not on its setting.
+                            ' enabled. The "Back Image" heading needs Image2 to be non-empty
+                            ' and its setting on.
                             If (udtProject.Image1 <> "" And udtProjectSettings.Image1) Or (udtProject.Image2 <> "" And udtProjectSettings.Image2) Then
                                 sBodyText += "<tr>" & vbCrLf
                                 sBodyText += "<td colspan=""5"">" & vbCrLf
@@ -293,7 +293,7 @@ Partial Module modGenerateHTML
                                 sBodyText += "<td>" & vbCrLf
                                 sBodyText += "<div class=""textImage"">Front Image</div>" & vbCrLf
                                 sBodyText += "</td>" & vbCrLf
-                                If udtProject.Image2 <> "" Then
+                                If udtProject.Image2 <> "" And udtProjectSettings.Image2 Then
                                     sBodyText += "<td>" & vbCrLf
                                     sBodyText += "<div>&nbsp;</div>" & vbCrLf
                                     sBodyText += "</td>" & vbCrLf
@@ -305,9 +305,10 @@ Partial Module modGenerateHTML
                                 ' Plain concatenation with no separator added, so sImagePath must
                                 ' already end with one.
                                 sImageName = sImagePath & udtProject.Image1
-                                ' A missing file leaves out its cell without any message. The
-                                ' heading row above has already been written.
-                                If File.Exists(sImageName) Then
+                                ' A missing file, or the photo's setting off, leaves out its cell
+                                ' without any message. The heading row above has already been
+                                ' written.
+                                If udtProjectSettings.Image1 AndAlso File.Exists(sImageName) Then
                                     ' The Bitmap is read only for its pixel size. Those numbers go
                                     ' into the width and height attributes, so the page shows the
                                     ' photo at full size. A file that exists but is not a readable
@@ -324,7 +325,7 @@ Partial Module modGenerateHTML
                                 End If
 
                                 sImageName = sImagePath & udtProject.Image2
-                                If File.Exists(sImageName) Then
+                                If udtProjectSettings.Image2 AndAlso File.Exists(sImageName) Then
                                     Dim img As New Bitmap(sImageName.Replace("\", "/"))
 
                                     sBodyText += "<td>" & vbCrLf
@@ -340,7 +341,7 @@ Partial Module modGenerateHTML
                             End If
 
                             ' Same layout as the Image1/Image2 pair, but both headings read
-                            ' "Image". The second heading depends only on Image4 being non-empty.
+                            ' "Image". The second heading needs Image4 non-empty and its setting on.
                             If (udtProject.Image3 <> "" And udtProjectSettings.Image3) Or (udtProject.Image4 <> "" And udtProjectSettings.Image4) Then
                                 sBodyText += "<tr>" & vbCrLf
                                 sBodyText += "<td colspan=""5"">" & vbCrLf
@@ -354,7 +355,7 @@ Partial Module modGenerateHTML
                                 sBodyText += "<td>" & vbCrLf
                                 sBodyText += "<div class=""textImage"">Image</div>" & vbCrLf
                                 sBodyText += "</td>" & vbCrLf
-                                If udtProject.Image4 <> "" Then
+                                If udtProject.Image4 <> "" And udtProjectSettings.Image4 Then
                                     sBodyText += "<td>" & vbCrLf
                                     sBodyText += "<div>&nbsp;</div>" & vbCrLf
                                     sBodyText += "</td>" & vbCrLf
@@ -364,7 +365,7 @@ Partial Module modGenerateHTML
                                 End If
 
                                 sImageName = sImagePath & udtProject.Image3
-                                If File.Exists(sImageName) Then
+                                If udtProjectSettings.Image3 AndAlso File.Exists(sImageName) Then
                                     Dim img As New Bitmap(sImageName.Replace("\", "/"))
                                     sBodyText += "<tr>" & vbCrLf
                                     sBodyText += "<td align=""center"">" & vbCrLf
@@ -374,7 +375,7 @@ Partial Module modGenerateHTML
                                 End If
 
                                 sImageName = sImagePath & udtProject.Image4
-                                If File.Exists(sImageName) Then
+                                If udtProjectSettings.Image4 AndAlso File.Exists(sImageName) Then
                                     Dim img As New Bitmap(sImageName.Replace("\", "/"))
 
                                     sBodyText += "<td>" & vbCrLf

@@ -412,9 +412,9 @@ Partial Module modGenerateHTML
                                                 sBodyText += "<div class=""textImage"">Front Image</div>" & vbCrLf
                                                 sBodyText += "</td>" & vbCrLf
                                                 ' The "Back Image" label appears whenever Image2 has
-                                                ' a name, even if that file is missing and no
-                                                ' picture follows it.
-                                                If udtBook.Image2 <> "" Then
+                                                ' a name and its setting is on, even if that file is
+                                                ' missing and no picture follows it.
+                                                If udtBook.Image2 <> "" And udtBookSettings.Image2 Then
                                                     sBodyText += "<td>" & vbCrLf
                                                     sBodyText += "<div>&nbsp;</div>" & vbCrLf
                                                     sBodyText += "</td>" & vbCrLf
@@ -423,12 +423,10 @@ Partial Module modGenerateHTML
                                                     sBodyText += "</td>" & vbCrLf
                                                 End If
 
-                                                ' Which images print depends only on whether the
-                                                ' file exists, not on udtBookSettings.Image1. Image1
-                                                ' is still written when only Image2's setting turned
-                                                ' this block on.
+                                                ' Each image prints when its own setting is on and
+                                                ' its file exists.
                                                 sImageName = sImagePath & udtBook.Image1
-                                                If System.IO.File.Exists(sImageName) Then
+                                                If udtBookSettings.Image1 AndAlso System.IO.File.Exists(sImageName) Then
                                                     ' The bitmap is opened only to read its pixel size.
                                                     ' A 600 by 800 file is written as width="600"
                                                     ' height="800", so the page shows it at its stored
@@ -451,7 +449,7 @@ Partial Module modGenerateHTML
                                                 End If
 
                                                 sImageName = sImagePath & udtBook.Image2
-                                                If System.IO.File.Exists(sImageName) Then
+                                                If udtBookSettings.Image2 AndAlso System.IO.File.Exists(sImageName) Then
                                                     Dim myBitmap = New System.Drawing.Bitmap(sImageName.Replace("\", "/"))
 
                                                     sBodyText += "<td>" & vbCrLf
@@ -481,7 +479,7 @@ Partial Module modGenerateHTML
                                                 ' and back pair, but with generic "Image" labels.
                                                 sBodyText += "<div class=""textImage"">Image</div>" & vbCrLf
                                                 sBodyText += "</td>" & vbCrLf
-                                                If udtBook.Image4 <> "" Then
+                                                If udtBook.Image4 <> "" And udtBookSettings.Image4 Then
                                                     sBodyText += "<td>" & vbCrLf
                                                     sBodyText += "<div>&nbsp;</div>" & vbCrLf
                                                     sBodyText += "</td>" & vbCrLf
@@ -491,7 +489,7 @@ Partial Module modGenerateHTML
                                                 End If
 
                                                 sImageName = sImagePath & udtBook.Image3
-                                                If System.IO.File.Exists(sImageName) Then
+                                                If udtBookSettings.Image3 AndAlso System.IO.File.Exists(sImageName) Then
                                                     Dim myBitmap = New System.Drawing.Bitmap(sImageName.Replace("\", "/"))
 
                                                     sBodyText += "<tr>" & vbCrLf
@@ -503,7 +501,7 @@ Partial Module modGenerateHTML
 
                                                 sImageName = sImagePath & udtBook.Image4
 
-                                                If System.IO.File.Exists(sImageName) Then
+                                                If udtBookSettings.Image4 AndAlso System.IO.File.Exists(sImageName) Then
                                                     Dim myBitmap = New System.Drawing.Bitmap(sImageName.Replace("\", "/"))
 
                                                     sBodyText += "<td>" & vbCrLf

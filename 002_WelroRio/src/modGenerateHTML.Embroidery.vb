@@ -423,10 +423,10 @@ Partial Module modGenerateHTML
                          & "<td>" & vbCrLf _
                          & "<div class=""textImage"">Front Image</div>" & vbCrLf _
                          & "</td>" & vbCrLf
-            ' The Back Image label depends only on Image2 being non-empty. It does not check the
-            ' Image2 settings flag or whether the file exists, so the label can appear without an
+            ' The Back Image label needs Image2 to be non-empty and its settings flag on. It does
+            ' not check whether the file exists, so the label can appear without an
             ' image under it.
-            If udtEmbroidery.Image2 <> "" Then
+            If udtEmbroidery.Image2 <> "" And udtEmbroiderySettings.Image2 Then
                 sBodyText &= "<td>" & vbCrLf _
                              & "<div>&nbsp;</div>" & vbCrLf _
                              & "</td>" & vbCrLf _
@@ -435,12 +435,12 @@ Partial Module modGenerateHTML
                              & "</td>" & vbCrLf
             End If
 
-            ' If the front image file does not exist, its cell is skipped along with the "<tr>"
-            ' that opens the image row. The back image cell then follows straight after the label
-            ' row.
+            ' If the front image file does not exist or its flag is off, its cell is skipped along
+            ' with the "<tr>" that opens the image row. The back image cell then follows straight
+            ' after the label row.
             sImageName = sImagePath & udtEmbroidery.Image1
 
-            If File.Exists(sImageName) Then
+            If udtEmbroiderySettings.Image1 AndAlso File.Exists(sImageName) Then
 
                 ' The bitmap is loaded only to read its Width and Height, so the image is printed
                 ' at its natural pixel size.
@@ -459,9 +459,8 @@ Partial Module modGenerateHTML
             ' matches the spacer in the label row.
             sImageName = sImagePath & udtEmbroidery.Image2
 
-            ' This checks only that the file exists, not the Image2 settings flag. A back image on
-            ' disk is printed even when only Image1 enabled this section.
-            If File.Exists(sImageName) Then
+            ' This checks the Image2 settings flag and that the file exists.
+            If udtEmbroiderySettings.Image2 AndAlso File.Exists(sImageName) Then
 
                 Dim bmp As New Bitmap(sImageName.Replace("\", "/"))
 

@@ -406,7 +406,7 @@ Partial Module modGenerateHTML
         sBodyText &= "</table>"
 
         ' The section opens when at least one image is both named and enabled. After that, each
-        ' image is drawn whenever its file exists, whatever its own setting is.
+        ' image is drawn when its own setting is on and its file exists.
         If (udtEquipment.Image1 <> "" And udtEquipmentSettings.Image1) Or (udtEquipment.Image2 <> "" And udtEquipmentSettings.Image2) Then
 
             ' sImagePath is prefixed to each image name by plain concatenation. It must therefore
@@ -444,9 +444,10 @@ Partial Module modGenerateHTML
             sBodyText &= "</td>" & vbCrLf
 
             'column 2
-            If udtEquipment.Image2 <> "" Then
+            If udtEquipment.Image2 <> "" And udtEquipmentSettings.Image2 Then
 
-                ' The spacer cell and the Image 2 label are added only when Image2 has a name.
+                ' The spacer cell and the Image 2 label are added only when Image2 has a name and its
+                ' setting is on.
                 ' This matches the spacer and image cells added for the second image further down.
                 sBodyText &= "<td>" & vbCrLf
                 sBodyText &= "<div>&nbsp;</div>" & vbCrLf
@@ -462,7 +463,7 @@ Partial Module modGenerateHTML
             sImageName = sImagePath & udtEquipment.Image1
 
             'image 1
-            If File.Exists(sImageName) Then
+            If udtEquipmentSettings.Image1 AndAlso File.Exists(sImageName) Then
 
                 ' The bitmap is opened only to read its pixel size, which becomes the width and
                 ' height attributes so the image prints at its native size. For example, an 800 by
@@ -486,7 +487,7 @@ Partial Module modGenerateHTML
 
             ' When Image2 is empty, sImageName is just the folder path. File.Exists returns False
             ' for a directory, so no second image cell is added.
-            If File.Exists(sImageName) Then
+            If udtEquipmentSettings.Image2 AndAlso File.Exists(sImageName) Then
 
                 Dim img As New Bitmap(sImageName.Replace("\", "/"))
 

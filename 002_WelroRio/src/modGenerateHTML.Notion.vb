@@ -440,9 +440,8 @@ Partial Module modGenerateHTML
             sBodyText &= "<div class=""textImage"">Front Image" & "</div>" & vbNewLine
             sBodyText &= "</td>" & vbNewLine
 
-            ' The Back Image heading depends only on Image2 being named, not on its display
-            ' setting.
-            If udtNotion.Image2 <> "" Then
+            ' The Back Image heading needs Image2 to be named and its display setting on.
+            If udtNotion.Image2 <> "" And udtNotionSettings.Image2 Then
                 sBodyText &= "<td>" & vbNewLine
                 sBodyText &= "<div>&nbsp;</div>" & vbNewLine
                 sBodyText &= "</td>" & vbNewLine
@@ -456,7 +455,7 @@ Partial Module modGenerateHTML
 
             ' An image that is named but not on disk is skipped instead of failing. File.Exists
             ' returns False for an empty or invalid path rather than throwing.
-            If System.IO.File.Exists(sImageName) Then
+            If udtNotionSettings.Image1 AndAlso System.IO.File.Exists(sImageName) Then
 
                 ' The bitmap is opened only to read its pixel size, so the img tag shows the photo
                 ' at its native width and height.
@@ -476,7 +475,7 @@ Partial Module modGenerateHTML
             ' after this line.
             sImageName = sImagePath & udtNotion.Image2
 
-            If System.IO.File.Exists(sImageName) Then
+            If udtNotionSettings.Image2 AndAlso System.IO.File.Exists(sImageName) Then
 
                 Dim oImage As New Bitmap(sImageName.Replace("\", "/"))
 

@@ -490,10 +490,9 @@ Partial Module modGenerateHTML
                 sBodyText += "<td>" & vbNewLine
                 sBodyText += "<div class=""textImage"">Front Image</div>" & vbNewLine
                 sBodyText += "</td>" & vbNewLine
-                ' Inside this block, the second caption and picture depend on the stored name and
-                ' the file, not on the Image2 setting. The settings only decide whether the block
-                ' runs at all.
-                If udtPattern.Image2 <> "" Then
+                ' Inside this block, the second caption needs the stored name and the Image2
+                ' setting, and each picture its own setting and its file.
+                If udtPattern.Image2 <> "" And udtPatternSettings.Image2 Then
                     sBodyText += "<td>" & vbNewLine
                     sBodyText += "<div>&nbsp;</div>" & vbNewLine
                     sBodyText += "</td>" & vbNewLine
@@ -505,7 +504,7 @@ Partial Module modGenerateHTML
 
                 'Get the first image file and if available, add the file to the report
                 sImageName = sImagePath & udtPattern.Image1
-                If IO.File.Exists(sImageName) = True Then
+                If udtPatternSettings.Image1 AndAlso IO.File.Exists(sImageName) = True Then
                     ' The bitmap is opened only to read its pixel size, so the page shows the
                     ' picture at actual size. For example, a 600 by 800 pixel file gives
                     ' width="600" height="800". A file that exists but cannot be read as an image
@@ -523,7 +522,7 @@ Partial Module modGenerateHTML
                 'Get the next image file and if available, add the file to the report
                 sImageName = sImagePath & udtPattern.Image2
 
-                If IO.File.Exists(sImageName) = True Then
+                If udtPatternSettings.Image2 AndAlso IO.File.Exists(sImageName) = True Then
                     Dim oImage2 As New Bitmap(sImageName.Replace("\", "/"))
 
                     sBodyText += "<td>" & vbNewLine
@@ -554,7 +553,7 @@ Partial Module modGenerateHTML
                 sBodyText += "<td>" & vbNewLine
                 sBodyText += "<div class=""textImage"">Image</div>" & vbNewLine
                 sBodyText += "</td>" & vbNewLine
-                If udtPattern.Image4 <> "" Then
+                If udtPattern.Image4 <> "" And udtPatternSettings.Image4 Then
                     sBodyText += "<td>" & vbNewLine
                     sBodyText += "<div>&nbsp;</div>" & vbNewLine
                     sBodyText += "</td>" & vbNewLine
@@ -566,7 +565,7 @@ Partial Module modGenerateHTML
 
                 'Get the next image file and if available, add the file to the report
                 sImageName = sImagePath & udtPattern.Image3
-                If IO.File.Exists(sImageName) = True Then
+                If udtPatternSettings.Image3 AndAlso IO.File.Exists(sImageName) = True Then
                     Dim oImage3 As New Bitmap(sImageName.Replace("\", "/"))
 
                     sBodyText += "<tr>" & vbNewLine
@@ -579,7 +578,7 @@ Partial Module modGenerateHTML
 
                 'Get the next image file and if available, add the file to the report
                 sImageName = sImagePath & udtPattern.Image4
-                If IO.File.Exists(sImageName) = True Then
+                If udtPatternSettings.Image4 AndAlso IO.File.Exists(sImageName) = True Then
                     Dim oImage4 As New Bitmap(sImageName.Replace("\", "/"))
 
                     sBodyText += "<td>" & vbNewLine

@@ -326,9 +326,9 @@ Partial Module modGenerateHTML
                 sBodyText &= "<td>" & vbNewLine
                 sBodyText &= "<div class=" & DQ & "textImage" & DQ & ">Front Image</div>" & vbNewLine
                 sBodyText &= "</td>" & vbNewLine
-                ' The spacer and Back Image heading depend only on Image2 having a name, not on
-                ' its print flag or on the file existing.
-                If udtProject.Image2 <> "" Then
+                ' The spacer and Back Image heading depend on Image2 having a name and its print
+                ' flag on, not on the file existing.
+                If udtProject.Image2 <> "" And udtProjectSettings.Image2 Then
                     sBodyText &= "<td>" & vbNewLine
                     sBodyText &= "<div>&nbsp;</div>" & vbNewLine
                     sBodyText &= "</td>" & vbNewLine
@@ -403,8 +403,8 @@ Partial Module modGenerateHTML
                 sBodyText &= "<td>" & vbNewLine
                 sBodyText &= "<div class=" & DQ & "textImage" & DQ & ">Image</div>" & vbNewLine
                 sBodyText &= "</td>" & vbNewLine
-                ' As with the first pair, the second heading depends only on Image4 having a name.
-                If udtProject.Image4 <> "" Then
+                ' As with the first pair, the second heading needs Image4's name and print flag.
+                If udtProject.Image4 <> "" And udtProjectSettings.Image4 Then
                     sBodyText &= "<td>" & vbNewLine
                     sBodyText &= "<div>&nbsp;</div>" & vbNewLine
                     sBodyText &= "</td>" & vbNewLine

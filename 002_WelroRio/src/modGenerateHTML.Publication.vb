@@ -311,7 +311,7 @@ Partial Module modGenerateHTML
                 ' The back header is preceded by an empty spacer cell, so front and back
                 ' labels sit in columns one and three. The picture row below repeats the
                 ' spacer for the same reason.
-                If udtBook.Image2 <> "" Then
+                If udtBook.Image2 <> "" And udtBookSettings.Image2 Then
                     sBodyText += "<td>" & vbNewLine
                     sBodyText += "<div>&nbsp;</div>" & vbNewLine
                     sBodyText += "</td>" & vbNewLine
@@ -326,7 +326,7 @@ Partial Module modGenerateHTML
                 ' The Bitmap constructor throws when the file is missing. This check skips the
                 ' picture cell instead, so a stored name whose file is gone produces no image
                 ' rather than an error.
-                If File.Exists(sImageName) Then
+                If udtBookSettings.Image1 AndAlso File.Exists(sImageName) Then
                     ' The bitmap is opened only to read its pixel Width and Height. These are
                     ' written as img attributes so the page shows each picture at its natural
                     ' size.
@@ -340,7 +340,7 @@ Partial Module modGenerateHTML
                     sBodyText += "</td>" & vbNewLine
                 End If
                 sImageName = sImagePath & udtBook.Image2
-                If File.Exists(sImageName) Then
+                If udtBookSettings.Image2 AndAlso File.Exists(sImageName) Then
                     Dim oImage As New Bitmap(sImageName.Replace("\", "/"))
                     ' This spacer matches the one in the header row, keeping the back picture
                     ' under its label.
@@ -371,7 +371,7 @@ Partial Module modGenerateHTML
                 sBodyText += "<td>" & vbNewLine
                 sBodyText += "<div class=""textImage"">Image</div>" & vbNewLine
                 sBodyText += "</td>" & vbNewLine
-                If udtBook.Image4 <> "" Then
+                If udtBook.Image4 <> "" And udtBookSettings.Image4 Then
                     sBodyText += "<td>" & vbNewLine
                     sBodyText += "<div>&nbsp;</div>" & vbNewLine
                     sBodyText += "</td>" & vbNewLine
@@ -380,7 +380,7 @@ Partial Module modGenerateHTML
                     sBodyText += "</td>" & vbNewLine
                 End If
                 sImageName = sImagePath & udtBook.Image3
-                If File.Exists(sImageName) Then
+                If udtBookSettings.Image3 AndAlso File.Exists(sImageName) Then
                     Dim oImage As New Bitmap(sImageName.Replace("\", "/"))
                     sBodyText += "<tr>" & vbNewLine
                     sBodyText += "<td align=""center"">" & vbNewLine
@@ -389,7 +389,7 @@ Partial Module modGenerateHTML
                     sBodyText += "</td>" & vbNewLine
                 End If
                 sImageName = sImagePath & udtBook.Image4
-                If File.Exists(sImageName) Then
+                If udtBookSettings.Image4 AndAlso File.Exists(sImageName) Then
                     Dim oImage As New Bitmap(sImageName.Replace("\", "/"))
                     sBodyText += "<td>" & vbNewLine
                     sBodyText += "<div>&nbsp;</div>" & vbNewLine

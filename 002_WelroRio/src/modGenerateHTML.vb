@@ -586,7 +586,7 @@ Partial Module modGenerateHTML
             sBodyText &= "<div class=" & Chr(34) & "textImage" & Chr(34) & ">" & "Front Image" & "</div>" & vbCrLf
             sBodyText &= "</td>" & vbCrLf
             '===============================================================================================
-            If udtFabric.Image2 <> "" Then
+            If udtFabric.Image2 <> "" And udtFabricSettings.Image2 Then
                 sBodyText &= "<td>" & vbCrLf
                 sBodyText &= "<div>" & "&nbsp;" & "</div>" & vbCrLf
                 sBodyText &= "</td>" & vbCrLf
@@ -601,7 +601,7 @@ Partial Module modGenerateHTML
             ' File.Exists returns False for a missing file and for a directory. An empty Image1
             ' leaves sImageName equal to sImagePath, so the front picture cell is simply omitted,
             ' with no error.
-            If File.Exists(sImageName) Then
+            If udtFabricSettings.Image1 AndAlso File.Exists(sImageName) Then
 
                 ' The Bitmap is opened only to read its pixel width and height for the img tag. A
                 ' file that exists but is not a readable image makes this constructor throw, and
@@ -621,7 +621,7 @@ Partial Module modGenerateHTML
             sImageName = sImagePath & udtFabric.Image2
             ' The spacer cell before the back picture puts it in the third column, under the Back
             ' Image label.
-            If File.Exists(sImageName) Then
+            If udtFabricSettings.Image2 AndAlso File.Exists(sImageName) Then
                 Dim Picture As New Bitmap(sImageName.Replace("\", "/"))
 
                 sBodyText &= "<td>" & vbCrLf

@@ -145,6 +145,25 @@ Public Class PublicationsTests
     End Sub
 
     <Fact>
+    Public Sub PrintRecordLeavesOutTheBackPhotoAndItsLabelWhenItsSettingIsOff()
+        f.txtTitle1.Text = "Quilts"
+        f.tabAll.SelectedTabPage = f.tabFront : AddPhoto(f.btnPicOpen1)
+        f.tabAll.SelectedTabPage = f.tabBack : AddPhoto(f.btnPicOpen2)
+        Save("Quilts")
+        AssertReportShows(f.btnPrint, sDir & "/Publications/Publication.htm", "Quilts")
+        Using New FormAction(Of frmPublicationSettings)(Sub(oSettings)
+                                                             oSettings.chkSet16.Checked = False
+                                                             oSettings.btnSave.PerformClick()
+                                                         End Sub)
+            Forms.frmReport.btnSettings.PerformClick()
+        End Using
+        Dim sHtml As String = File.ReadAllText(sDir & "/Publications/Publication.htm")
+        Assert.Contains("Quilts_1.jpg", sHtml)
+        Assert.DoesNotContain("Quilts_2.jpg", sHtml)
+        Assert.DoesNotContain("Back Image", sHtml)
+    End Sub
+
+    <Fact>
     Public Sub PrintSelectedViewsReportsOnlyRecordsPassingTheFilters()
         Save("Quilts")
         Save("Knits", "Bo Lee")
